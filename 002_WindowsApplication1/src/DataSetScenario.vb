@@ -1,0 +1,2 @@
+Partial Class DataSetScenario
+End Class
