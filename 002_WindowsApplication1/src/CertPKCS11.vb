@@ -7,7 +7,7 @@ Public Class CertPKCS11
     Public Property KeyUsages As List(Of System.Security.Cryptography.X509Certificates.X509KeyUsageFlags)
     Public Property NbTentativesRestantes As Integer
     Public Property CheminDLL As String
-    Public Property SlotInfo As Net.Pkcs11Interop.HighLevelAPI.SlotInfo
+    Public Property SlotInfo As Net.Pkcs11Interop.HighLevelAPI.ISlotInfo
     Public Overrides Function Equals(ByVal obj As Object) As Boolean
         If obj Is Nothing Then
             Return False

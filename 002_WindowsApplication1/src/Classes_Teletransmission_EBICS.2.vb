@@ -428,7 +428,7 @@ Partial Public Module Classes_Teletransmission_EBICS
             .static.Product.Language = "FR"
             .static.Product.Value = "SUITE ENTREPRISE"
 
-            .static.OrderDetails.OrderType = EBICS_H005.OrderTType.BTU
+            .static.OrderDetails.OrderType = OrderTType.BTU
             Dim BTUOrder = New WindowsApplication1.EBICS_H005.BTUParamsType
             With BTUOrder
                 .Service = New WindowsApplication1.EBICS_H005.RestrictedServiceType
@@ -437,7 +437,7 @@ Partial Public Module Classes_Teletransmission_EBICS
 
             'LES TYPES DE TRANSFERT VONT DANS LES PARAMETRES 
             If MyCLSTeletransmissionEBICS.Parameters IsNot Nothing Then
-                For Each MyParam As WindowsApplication1.EBICS_H005.Parameter In MyCLSTeletransmissionEBICS.Parameters
+                For Each MyParam As Parameter In MyCLSTeletransmissionEBICS.Parameters
                     ' Parameters with an empty Name are dropped. When Parameters is Nothing, no
                     ' parameter is added.
                     If MyParam.Name <> "" Then

@@ -115,7 +115,7 @@ Partial Module Classes_Teletransmission_EBICS
         'ecriture du fichier            
         Dim mypath As String = Application.StartupPath & "\key\" & Global_CLSTeletransmissionEBICS.Serveur.HostId & ".HPD"
 
-        IO.File.WriteAllText(mypath, StrContenu)
+        System.IO.File.WriteAllText(mypath, StrContenu)
 
 #End Region
         'Insertion de l'user
@@ -719,7 +719,7 @@ Partial Module Classes_Teletransmission_EBICS
     ''' Serializes an object to indented UTF-8 XML text. On a serializer error only a debug line is
     ''' written, and String.Empty is returned.
     ''' </summary>
-    Public Function SerializeObjectToXML(ByVal input As Object, ByVal type As Type) As String
+    Public Function SerializeObjectToXML(ByVal input As Object, ByVal type As System.Type) As String
         Dim output As String = String.Empty
 
         Dim Mymemstr As New MemoryStream()

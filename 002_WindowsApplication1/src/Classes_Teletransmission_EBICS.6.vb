@@ -22,7 +22,7 @@ Partial Module Classes_Teletransmission_EBICS
     ''' Binds the ebics prefix to the H000 namespace. On failure the exception is only written to
     ''' Debug and an empty string is returned, so callers must treat "" as failure.
     ''' </summary>
-    Public Function SerializeObjectToXMLH000(ByVal [input] As Object, ByVal type As Type) As String
+    Public Function SerializeObjectToXMLH000(ByVal [input] As Object, ByVal type As System.Type) As String
 
         Dim Retour As String = String.Empty
 

@@ -440,7 +440,7 @@ Partial Module Classes_Teletransmission_EBICS
     ''' SignedInfo is then serialized inside an otherwise empty request and signed by ZaldaLix. The
     ''' three Generate_AuthSignature variants differ only in the generated type set they fill.
     ''' </summary>
-    Public Function H005_Generate_AuthSignature_ebicsRequest(ByRef Myrequest As Object, TypeRequest As Type, ByRef MyCLSTeletransmissionEBICS As CLSTeletransmissionEBICS) As EBICS_H005_ebicsRequest.SignatureType
+    Public Function H005_Generate_AuthSignature_ebicsRequest(ByRef Myrequest As Object, TypeRequest As System.Type, ByRef MyCLSTeletransmissionEBICS As CLSTeletransmissionEBICS) As EBICS_H005_ebicsRequest.SignatureType
 
         Dim requestAuth As New EBICS_H005_ebicsRequest.ebicsRequest
         Dim ReturnValue As New EBICS_H005_ebicsRequest.SignatureType
@@ -500,7 +500,7 @@ Partial Module Classes_Teletransmission_EBICS
     ''' Same steps as H005_Generate_AuthSignature, but built from the key-management type set for
     ''' requests sent without bank key digests.
     ''' </summary>
-    Public Function H005_Generate_AuthSignature(ByRef Myrequest As Object, TypeRequest As Type, ByRef MyCLSTeletransmissionEBICS As CLSTeletransmissionEBICS) As EBICS_H005_keymgmt_request.SignatureType
+    Public Function H005_Generate_AuthSignature(ByRef Myrequest As Object, TypeRequest As System.Type, ByRef MyCLSTeletransmissionEBICS As CLSTeletransmissionEBICS) As EBICS_H005_keymgmt_request.SignatureType
 
         Dim requestAuth As New EBICS_H005_keymgmt_request.ebicsNoPubKeyDigestsRequest
         Dim ReturnValue As New EBICS_H005_keymgmt_request.SignatureType
@@ -553,7 +553,7 @@ Partial Module Classes_Teletransmission_EBICS
     ''' Same steps, using the older non-H005 types. It serves both request kinds through the typed
     ''' overloads below.
     ''' </summary>
-    Public Function Generate_AuthSignature(ByRef Myrequest As Object, TypeRequest As Type, ByRef MyCLSTeletransmissionEBICS As CLSTeletransmissionEBICS) As AuthSignature
+    Public Function Generate_AuthSignature(ByRef Myrequest As Object, TypeRequest As System.Type, ByRef MyCLSTeletransmissionEBICS As CLSTeletransmissionEBICS) As AuthSignature
 
         Dim requestAuth As New ebicsRequest
         Dim ReturnValue As New AuthSignature
@@ -597,12 +597,12 @@ Partial Module Classes_Teletransmission_EBICS
         ReturnValue.SignatureValue.Value = SignatureValue
         Return ReturnValue
     End Function
-    Public Function Generate_AuthSignature(ByRef Myrequest As ebicsRequest, TypeRequest As Type, ByRef MyCLSTeletransmissionEBICS As CLSTeletransmissionEBICS) As AuthSignature
+    Public Function Generate_AuthSignature(ByRef Myrequest As ebicsRequest, TypeRequest As System.Type, ByRef MyCLSTeletransmissionEBICS As CLSTeletransmissionEBICS) As AuthSignature
         ' The cast to Object makes overload resolution pick the general version above instead of
         ' this one.
         Return Generate_AuthSignature(CType(Myrequest, Object), TypeRequest, MyCLSTeletransmissionEBICS)
     End Function
-    Public Function Generate_AuthSignature(ByRef Myrequest As ebicsNoPubKeyDigestsRequest, TypeRequest As Type, ByRef MyCLSTeletransmissionEBICS As CLSTeletransmissionEBICS) As AuthSignature
+    Public Function Generate_AuthSignature(ByRef Myrequest As ebicsNoPubKeyDigestsRequest, TypeRequest As System.Type, ByRef MyCLSTeletransmissionEBICS As CLSTeletransmissionEBICS) As AuthSignature
         Return Generate_AuthSignature(CType(Myrequest, Object), TypeRequest, MyCLSTeletransmissionEBICS)
     End Function
 

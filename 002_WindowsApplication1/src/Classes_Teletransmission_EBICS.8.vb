@@ -273,7 +273,7 @@ Partial Module Classes_Teletransmission_EBICS
             Dim intResult As Integer = 0
             'SI ON EST EN SQL
             If glstBddSql IsNot Nothing AndAlso glstBddSql.Contains(SQLGetDbNameFromModule(Acces_Donnees.ListeModule.ModuleTransmission.BDD)) Then
-                intResult = ExecuterRequete(StrQuery, Acces_Donnees.ListeModule.ModuleTransmission.BDD, True, Nothing, True, -1, Nothing)
+                intResult = BaseDeDonnees.ExecuterRequete(StrQuery, Acces_Donnees.ListeModule.ModuleTransmission.BDD, True, Nothing, True, -1, Nothing)
             Else
                 intResult = General.ExecuterRequete(StrQuery, "")
             End If

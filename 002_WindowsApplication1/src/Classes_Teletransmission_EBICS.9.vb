@@ -125,7 +125,7 @@ Partial Public Module Classes_Teletransmission_EBICS
             Dim CLSPAram_encr As New CLSParamCertificat(myclsEBICS.Config_Cert_encr)
             Dim CLSPAram_Auth As New CLSParamCertificat(myclsEBICS.Config_Cert_Auth)
 
-            If ForcePKCS11 = True Then
+            If Tests.ForcePKCS11 = True Then
                 'FORCER PKCS#11 OK 
                 CLSPAram_Sign.Type_Certificat = "PKCS11"
             End If

@@ -594,11 +594,11 @@ LecturePasswordOK:
             Dim privatekeystruct As RsaPrivateKeyStructure = RsaPrivateKeyStructure.GetInstance(seq)
             Dim rsaPrivateParams As New RsaPrivateCrtKeyParameters(privatekeystruct.Modulus, privatekeystruct.PublicExponent, privatekeystruct.PrivateExponent, privatekeystruct.Prime1, privatekeystruct.Prime2, privatekeystruct.Exponent1, privatekeystruct.Exponent2, privatekeystruct.Coefficient)
 
-            Dim CertificatPfx As New X509Certificate2(DotNetUtilities.ToX509Certificate(certificate))
-            CertificatPfx.PrivateKey = DotNetUtilities.ToRSA(rsaPrivateParams)
-            CertificatPfx.FriendlyName = FriendlyName
-            Dim pfxBytes As Byte() = CertificatPfx.Export(X509ContentType.Pfx, password)
-            CertificatPfx.Reset()
+            Dim CertificatPfx As New Pkcs12Store()
+            CertificatPfx.SetKeyEntry(FriendlyName, New AsymmetricKeyEntry(rsaPrivateParams), {New X509CertificateEntry(certificate)})
+            Dim FluxPfx As New MemoryStream()
+            CertificatPfx.Save(FluxPfx, password.ToCharArray(), random)
+            Dim pfxBytes As Byte() = FluxPfx.ToArray()
 
             Try
                 File.WriteAllBytes(KeyPathCertSign, pfxBytes)

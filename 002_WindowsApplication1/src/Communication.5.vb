@@ -119,9 +119,9 @@ Partial Public Module Communication
                                         If ligne <> "" Then
                                             Dim Param As New Parameter
                                             Param.Name = Split(ligne, ";")(0)
-                                            Param.Value = Split(ligne, ";")(1)
+                                            Param.Value.Value = Split(ligne, ";")(1)
                                             If Param.Name.ToLower = "test" Then
-                                                If Param.Value.ToLower = "true" Then
+                                                If Param.Value.Value.ToLower = "true" Then
                                                     strMessageFTP += TurboDLL.General.Traduire(" - Fichier émis en mode TEST")
                                                     msg = TurboDLL.General.Traduire(" - Fichier émis en mode TEST")
                                                     Ecrit_Journal(msg)

@@ -5,7 +5,7 @@ Module Connexion
     ''' Lock rows are inserted, refreshed and deleted under this id. The check in
     ''' ConnexionVerrouillage skips rows that carry it.
     ''' </summary>
-    Private gintIdUtilisateur As Integer = 0
+    Private gintIdUtilisateur As Integer = TurboDLL.General.gintIdUtilisateur
     Private strNomMachine As String = System.Windows.Forms.SystemInformation.ComputerName()
 
     Public WithEvents TimerRAZ As New Timer

@@ -23,9 +23,9 @@ Module Ebics
     Const NB_OCTETS_MAX_DATA As Integer = 100000
     Const NB_FICHIERS_MAX As Integer = 1000
     'Fonction d'initialisation de la requete
-    Function ebics_request_initialisation(ByVal Operation As ClsOperationEBICS) As ebicsRequest
+    Function ebics_request_initialisation(ByVal Operation As ClsOperationEBICS) As ebics_request_simplifie.ebicsRequest
         Try
-            ebics_request_initialisation = New ebicsRequest() With _
+            ebics_request_initialisation = New ebics_request_simplifie.ebicsRequest() With _
             {
                 .Version = "H002",
                 .Revision = "1"
@@ -82,9 +82,9 @@ Module Ebics
             Return Nothing
         End Try
     End Function
-    Function ebics_request_transfer(ByVal Operation As ClsOperationEBICS, ByVal tab_donnees() As Byte, intNumSegment As Integer, intNbTotalSegments As Integer) As ebicsRequest
+    Function ebics_request_transfer(ByVal Operation As ClsOperationEBICS, ByVal tab_donnees() As Byte, intNumSegment As Integer, intNbTotalSegments As Integer) As ebics_request_simplifie.ebicsRequest
         Try
-            ebics_request_transfer = New ebicsRequest() With
+            ebics_request_transfer = New ebics_request_simplifie.ebicsRequest() With
             {
                 .Revision = "Revision",
                 .Version = "1"
@@ -126,9 +126,9 @@ Module Ebics
             Return Nothing
         End Try
     End Function
-    Function ebics_request_receipt(ByVal Operation As ClsOperationEBICS, Optional ByVal blnReceiptCode As Boolean = False) As ebicsRequest
+    Function ebics_request_receipt(ByVal Operation As ClsOperationEBICS, Optional ByVal blnReceiptCode As Boolean = False) As ebics_request_simplifie.ebicsRequest
         Try
-            ebics_request_receipt = New ebicsRequest()
+            ebics_request_receipt = New ebics_request_simplifie.ebicsRequest()
             With ebics_request_receipt
                 'Génération de l'en tête 
                 With .header
@@ -393,9 +393,9 @@ Module Ebics
             ' output.
             If strType = "Request" Then
             ElseIf strType = "Request_simplifie" Then
-                x = New System.Xml.Serialization.XmlSerializer(GetType(ebicsRequest))
+                x = New System.Xml.Serialization.XmlSerializer(GetType(ebics_request_simplifie.ebicsRequest))
             ElseIf strType = "Response" Then
-                x = New System.Xml.Serialization.XmlSerializer(GetType(ebicsResponse))
+                x = New System.Xml.Serialization.XmlSerializer(GetType(ebics_response.ebicsResponse))
             End If
 
             'écriture directe dans le fichier xml
@@ -434,9 +434,9 @@ Module Ebics
 
             If strType = "Request" Then
             ElseIf strType = "Request_simplifie" Then
-                x = New System.Xml.Serialization.XmlSerializer(GetType(ebicsRequest))
+                x = New System.Xml.Serialization.XmlSerializer(GetType(ebics_request_simplifie.ebicsRequest))
             ElseIf strType = "Response" Then
-                x = New System.Xml.Serialization.XmlSerializer(GetType(ebicsResponse))
+                x = New System.Xml.Serialization.XmlSerializer(GetType(ebics_response.ebicsResponse))
             End If
             x.Serialize(stream, objetASerialiser)
 
@@ -468,24 +468,24 @@ Module Ebics
         'fonction de chargement d'un objet depuis une chaine de caractere 
 
         Dim WrtieStringObj As StringReader = Nothing
-        Dim objXmlReader As Xml.XmlTextReader
+        Dim objXmlReader As System.Xml.XmlTextReader
         Dim x As System.Xml.Serialization.XmlSerializer = Nothing
-        Dim RequestObj As ebicsRequest = Nothing
-        Dim ResponseObj As ebicsResponse = Nothing
+        Dim RequestObj As ebics_request_simplifie.ebicsRequest = Nothing
+        Dim ResponseObj As ebics_response.ebicsResponse = Nothing
         Dim blnErreur As Boolean = True
 
         Try
 
             If strType = "Request" Then
             ElseIf strType = "Request_simplifie" Then
-                x = New System.Xml.Serialization.XmlSerializer(GetType(ebicsRequest))
+                x = New System.Xml.Serialization.XmlSerializer(GetType(ebics_request_simplifie.ebicsRequest))
             ElseIf strType = "Response" Then
-                x = New System.Xml.Serialization.XmlSerializer(GetType(ebicsResponse))
+                x = New System.Xml.Serialization.XmlSerializer(GetType(ebics_response.ebicsResponse))
             End If
 
             'lecteur XML 
             WrtieStringObj = New StringReader(strChaineXMLSource)
-            objXmlReader = New Xml.XmlTextReader(WrtieStringObj)
+            objXmlReader = New System.Xml.XmlTextReader(WrtieStringObj)
             ' With no resolver, external entities and DTDs named in the server's response are not
             ' fetched.
             objXmlReader.XmlResolver = Nothing
@@ -533,10 +533,10 @@ Module Ebics
         'fonction de chargement d'un objet depuis un fichier 
         Dim objReader As FileStream = Nothing
 
-        Dim objXmlReader As Xml.XmlTextReader
+        Dim objXmlReader As System.Xml.XmlTextReader
         Dim x As System.Xml.Serialization.XmlSerializer = Nothing
-        Dim RequestObj As ebicsRequest = Nothing
-        Dim ResponseObj As ebicsResponse = Nothing
+        Dim RequestObj As ebics_request_simplifie.ebicsRequest = Nothing
+        Dim ResponseObj As ebics_response.ebicsResponse = Nothing
         Dim blnErreur As Boolean = True
 
 
@@ -545,13 +545,13 @@ Module Ebics
 
             If strType = "Request" Then
             ElseIf strType = "Request_simplifie" Then
-                x = New System.Xml.Serialization.XmlSerializer(GetType(ebicsRequest))
+                x = New System.Xml.Serialization.XmlSerializer(GetType(ebics_request_simplifie.ebicsRequest))
             ElseIf strType = "Response" Then
-                x = New System.Xml.Serialization.XmlSerializer(GetType(ebicsResponse))
+                x = New System.Xml.Serialization.XmlSerializer(GetType(ebics_response.ebicsResponse))
             End If
 
             objReader = New FileStream(strfichierXMLSource, FileMode.Open, FileAccess.Read)
-            objXmlReader = New Xml.XmlTextReader(objReader)
+            objXmlReader = New System.Xml.XmlTextReader(objReader)
             objXmlReader.XmlResolver = Nothing
             If strType = "Request" Then
             ElseIf strType = "Request_simplifie" Then
@@ -593,14 +593,14 @@ Module Ebics
     Public Sub LireXML(ByVal strFilePath As String)
 
         'procedure de test pour charger un fichier xml avec une DTD et verifie que tout est OK
-        Dim XmlReader As Xml.XmlTextReader = Nothing
-        Dim xDoc As New Xml.XmlDocument
+        Dim XmlReader As System.Xml.XmlTextReader = Nothing
+        Dim xDoc As New System.Xml.XmlDocument
 
         Try
 
             'charge le XML dans le XML reader
 
-            XmlReader = New Xml.XmlTextReader(strFilePath)
+            XmlReader = New System.Xml.XmlTextReader(strFilePath)
 
             'charge le document 
 
@@ -712,8 +712,8 @@ Module Ebics
         'Initialise a nouveau la transaction choisie et verifie que le serveur est operationnel
         Dim Reponse As String = ""
         Dim strRequetes As String = ""
-        Dim ebicsRequest_simplifie As ebicsRequest
-        Dim ebicsResponse As ebicsResponse
+        Dim ebicsRequest_simplifie As ebics_request_simplifie.ebicsRequest
+        Dim ebicsResponse As ebics_response.ebicsResponse
 
         ebicsRequest_simplifie = Ebics.ebics_request_initialisation(OperationEBICS)
 
@@ -733,7 +733,7 @@ Module Ebics
             OperationEBICS.Resultat = "Pas de réponse du serveur EBICS"
             Return OperationEBICS
         End If
-        ebicsResponse = CType(DeserializeChaine(Reponse, "Response"), ebicsResponse)
+        ebicsResponse = CType(DeserializeChaine(Reponse, "Response"), ebics_response.ebicsResponse)
         If GestionErreur(ebicsResponse) = False Then
 
             OperationEBICS.Resultat = "Deserialisation Impossible"
@@ -761,9 +761,9 @@ Module Ebics
         'Retourne un message d'erreur le cas echeant
         Dim Reponse As String = ""
         Dim strRequetes As String = ""
-        Dim ebicsRequest_simplifie As ebicsRequest
+        Dim ebicsRequest_simplifie As ebics_request_simplifie.ebicsRequest
 
-        Dim ebicsResponse As ebicsResponse
+        Dim ebicsResponse As ebics_response.ebicsResponse
 
         Dim fichier As FileStream = Nothing
 
@@ -815,7 +815,7 @@ Module Ebics
                     Exit Function
                 End If
 
-                ebicsResponse = CType(DeserializeChaine(Reponse, "Response"), ebicsResponse)
+                ebicsResponse = CType(DeserializeChaine(Reponse, "Response"), ebics_response.ebicsResponse)
                 If GestionErreur(ebicsResponse) = False Then
                     OperationEBICS.Resultat = "Deserialisation Impossible"
                     Transfer_EBICS = OperationEBICS
@@ -865,8 +865,8 @@ Module Ebics
 
         Dim Reponse As String = ""
         Dim strRequetes As String = ""
-        Dim ebicsRequest_simplifie As ebicsRequest
-        Dim ebicsResponse As ebicsResponse = Nothing
+        Dim ebicsRequest_simplifie As ebics_request_simplifie.ebicsRequest
+        Dim ebicsResponse As ebics_response.ebicsResponse = Nothing
         Dim ByteArray As Byte()
 
         Communication.MyNotification(0, 10001, -1, "*** Envoi de la requete de receipt :")
@@ -892,7 +892,7 @@ Module Ebics
                 Return OperationEBICS
             End If
 
-            ebicsResponse = CType(DeserializeChaine(Reponse, "Response"), ebicsResponse)
+            ebicsResponse = CType(DeserializeChaine(Reponse, "Response"), ebics_response.ebicsResponse)
             If GestionErreur(ebicsResponse) = False Then
                 OperationEBICS.Resultat = "Deserialisation impossible"
                 Return OperationEBICS
@@ -962,7 +962,7 @@ Module Ebics
             OperationEBICS.Resultat = "Connexion impossible au serveur TurboEbics"
             Return OperationEBICS
         End If
-        ebicsResponse = CType(DeserializeChaine(Reponse, "Response"), ebicsResponse)
+        ebicsResponse = CType(DeserializeChaine(Reponse, "Response"), ebics_response.ebicsResponse)
         If GestionErreur(ebicsResponse) = False Then
             OperationEBICS.Resultat = "Deserialisation impossible"
             Return OperationEBICS

@@ -1445,7 +1445,7 @@ Public Module Ebics3Helper
 
                     standardParams.Name = param.Name
                     standardParams.Value = New EBICS_H005_ebicsRequest.ParameterValue()
-                    standardParams.Value.Value = param.Value.j
+                    standardParams.Value.Value = param.Value.Value
                     standardParams.Value.Type = "string"
 
                     lstStandarParams.Add(standardParams)
@@ -1576,9 +1576,9 @@ Public Module Ebics3Helper
                     ' them with the current culture, so a text the culture cannot read throws
                     ' here.
                     If param.Name = "DATE DE DEBUT" Then
-                        myOrderDateRange_MinDate = CDate(param.Value.j)
+                        myOrderDateRange_MinDate = CDate(param.Value.Value)
                     ElseIf param.Name = "DATE DE FIN" Then
-                        myOrderDateRange_MaxDate = CDate(param.Value.j)
+                        myOrderDateRange_MaxDate = CDate(param.Value.Value)
                     Else
                         lstStandarParamsTemp.Add(param)
                     End If
@@ -1610,7 +1610,7 @@ Public Module Ebics3Helper
 
                 standardParams.Name = param.Name
                 standardParams.Value = New EBICS_H005_ebicsRequest.ParameterValue()
-                standardParams.Value.Value = param.Value.j
+                standardParams.Value.Value = param.Value.Value
 
                 lstStandarParams.Add(standardParams)
             Next
@@ -1678,7 +1678,7 @@ Public Module Ebics3Helper
                         ' Filtering is applied per chunk, so each byte is filtered exactly
                         ' once whatever the chunk size.
                         If supprimerCRLF Then
-                            tmpHasController_Sav = GestionDesFichiers.Filtrage_char_EBICS(buf)
+                            tmpHasController_Sav = ClsZALDALIX.Filtrage_char_EBICS(buf)
                         Else
                             tmpHasController_Sav = buf
                         End If
@@ -2067,7 +2067,7 @@ Public Module Ebics3Helper
 
             Dim strHevRequest As String = SerializeObjectToXMLH000(hevRequest, GetType(ebicsHEVRequest))
 
-            Dim request As Net.HttpWebRequest = Net.WebRequest.Create(strURL)
+            Dim request As System.Net.HttpWebRequest = System.Net.WebRequest.Create(strURL)
             request.ContentType = "text/xml"
             request.Method = "POST"
             ' ContentLength counts characters while StreamWriter writes UTF-8, so the two

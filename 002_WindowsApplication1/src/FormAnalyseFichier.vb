@@ -31,19 +31,19 @@ Public Class FormAnalyseFichier
 
     Private Sub FormAnalyseFichier_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         'Gestion des traductions manuelles
-        Me.Text = General.Traduire("Rapport d'analyse")
+        Me.Text = TurboDLL.General.Traduire("Rapport d'analyse")
         ' These translations must run before the option check below, which overwrites the cancel
         ' button's text.
-        Me.sbIgnorer.Text = General.Traduire("Ne pas envoyer ce fichier")
-        Me.sbEnvoyer.Text = General.Traduire("Envoyer ce fichier")
-        Me.sbAnnuler.Text = General.Traduire("Annuler tous les envois")
+        Me.sbIgnorer.Text = TurboDLL.General.Traduire("Ne pas envoyer ce fichier")
+        Me.sbEnvoyer.Text = TurboDLL.General.Traduire("Envoyer ce fichier")
+        Me.sbAnnuler.Text = TurboDLL.General.Traduire("Annuler tous les envois")
 
         Dim oFic As New GestionDesFichiersIni.GestionFichierIni(My.Application.Info.DirectoryPath & "\BPEuro.ini")
         ' With this option on, only quitting remains, and that button still returns Abort, so
         ' callers cancel every send.
-        If General.TransformeCInt(oFic.LireINI("Transmission", "ComportementControleBbanIban", 0), 0D) Then
+        If TurboDLL.General.TransformeCInt(oFic.LireINI("Transmission", "ComportementControleBbanIban", 0), 0D) Then
             ' bascule systématique en annuler si l'option est active
-            Me.sbAnnuler.Text = General.Traduire("Quitter")
+            Me.sbAnnuler.Text = TurboDLL.General.Traduire("Quitter")
             Me.sbEnvoyer.Visible = False
             Me.sbIgnorer.Visible = False
 

@@ -525,7 +525,7 @@ Public Class FormSignature
 
                     ' With automatic transmission set in AUTH_SEV2, the user is only told the file
                     ' will be sent.
-                    If TurboDLL.TSS.IsSuiteActive() AndAlso TurboDLL.General.TransformeCBool(TurboDLL.BaseDeDonnees.RecupererDonneeChamp(TurboDLL.AccesModules.ListeModule.ModuleTSS.BDD, "AUTH_SEV2", "TRANSMISSION_AUTO", "", "", Nothing, Nothing)) Then
+                    If TurboDLL.TSS.IsSuiteActive() AndAlso TurboDLL.General.TransformeCBool(General.RecupererDonneeChamp(TurboDLL.AccesModules.ListeModule.ModuleTSS.BDD, "AUTH_SEV2", "TRANSMISSION_AUTO", "", "")) Then
                         XtraMessageBox.Show(TurboDLL.General.Traduire("L'opération de signature du fichier") & " " & System.IO.Path.GetFileName(myNom_Fichier) & " " & TurboDLL.General.Traduire("s'est effectuée avec succès.") & vbNewLine & vbNewLine & TurboDLL.General.Traduire("Le fichier sera transmis automatiquement d'ici quelques instants."), TurboDLL.General.Traduire("Opération de signature du fichier"), MessageBoxButtons.OK, MessageBoxIcon.Information)
                     Else
                         Dim inc As Windows.Forms.DialogResult

@@ -12,7 +12,7 @@ Public Class FrmSelectionFichierMOPE
 
         ' Cet appel est requis par le concepteur.
         InitializeComponent()
-        Me.Icon = TurboDLL.General.IconeSuiteEntreprise
+        Me.Icon = General.IconeSuiteEntreprise
 
         ' Ajoutez une initialisation quelconque après l'appel InitializeComponent()
         Me.Text = Titre

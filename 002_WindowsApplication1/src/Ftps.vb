@@ -27,8 +27,8 @@ Module Ftps
             FTPS.RemoteFileName = Params.RemoteFileName
 
             FTPS.Connect()
+            If Params.LocalFileName = "" Then Params.LocalFileName = operation.Fichier
             If Params.Sens = TSens.Upload Then
-                If Params.LocalFileName = "" Then Params.LocalFileName = operation.Fichier
                 FTPS.SendFile(Params.LocalFileName, Params.RemoteFileName)
             Else
                 FTPS.GetFile(Params.LocalFileName, Params.RemoteFileName)

@@ -803,13 +803,13 @@ Module General
 
             Randomize()
             ' Unlike gintIDEXE, the user id is redrawn on every Main call, including nested ones.
-            TurboDLL.General.gintIdUtilisateur = Int((1000000000 * Rnd()) + 1)
+            TurboDLL.General.gintIdUtilisateur = Int((1000000000 * VBMath.Rnd()) + 1)
             ' The execution id is drawn only once per process. Nested Main calls (renewal lines,
             ' /MOPE+ after signing, SEPAmail) keep the same id, so their RELANCE rows stay
             ' attributed to one execution. Rnd is in [0,1), so the value ranges from 1 to
             ' 1000000000, which fits an Integer.
             If gintIDEXE = 0 Then
-                gintIDEXE = Int((1000000000 * Rnd()) + 1)
+                gintIDEXE = Int((1000000000 * VBMath.Rnd()) + 1)
             End If
             IniFile = System.Windows.Forms.Application.StartupPath & "\bp_etew.ini"
             GBPEuroIniFile = System.Windows.Forms.Application.StartupPath & "\bpeuro.ini"
@@ -823,7 +823,7 @@ Module General
             Communication.GPathLogCommunication = LireFichierINI(IniFile, "LOG", "PATH_LOG_COMMUNICATION", "")
 
             'Modif 16/02/2016 : Récupération des parametres SQL Serveur à partir du Bpeuro.ini
-            Call TurboDLL.SQLHelper.GetParametresSQLServer(Nothing)
+            Call GetParametresSQLServer(Nothing)
 
             '04/03/2015  Ajout d'un paramétrage pour la gestion du meilleur niveau de  log. Par défaut, le paramétrage est mis à false dans le fichier Bpeuro.ini
             TurboDLL.TSS.gblnFullLogDebug = CType(LireFichierINI(GBPEuroIniFile, "TSS", "Debug_Log", "False"), Boolean)
@@ -1132,7 +1132,7 @@ Module General
 
                         ' When the TSS suite is active with automatic transmission, the files are
                         ' left for it and the user is only informed.
-                        If TurboDLL.TSS.IsSuiteActive() = True AndAlso TurboDLL.General.TransformeCBool(BDD.RecupererDonneeChamp(TurboDLL.AccesModules.ListeModule.ModuleTSS.BDD(), "AUTH_SEV2", "TRANSMISSION_AUTO", "", "", Nothing, Nothing)) = True Then
+                        If TurboDLL.TSS.IsSuiteActive() = True AndAlso TurboDLL.General.TransformeCBool(RecupererDonneeChamp(TurboDLL.AccesModules.ListeModule.ModuleTSS.BDD(), "AUTH_SEV2", "TRANSMISSION_AUTO", "", "")) = True Then
                             DevExpress.XtraEditors.XtraMessageBox.Show("L'opération de signature de fichier s'est effectuée avec succès." & vbNewLine & vbNewLine & _
                                                      "Les fichiers seront transmis automatiquement d'ici quelques instants.", "Opération de signature du fichier", MessageBoxButtons.OK, MessageBoxIcon.Information)
                         Else

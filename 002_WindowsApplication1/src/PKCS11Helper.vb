@@ -14,6 +14,7 @@ Public Class PKCS11Helper
     ''' The log path is relative to the application folder.
     ''' </summary>
     Private Shared CheminLog As String = IO.Path.Combine(Application.StartupPath, "log\logPKCS11.txt")
+    Private Shared Factories As New Pkcs11InteropFactories()
 
     Public Shared Function GetListeAllCertificats(ByRef err As String) As List(Of CertPKCS11)
 
@@ -131,13 +132,13 @@ Public Class PKCS11Helper
 
         Dim liste_certs As New List(Of CertPKCS11)
 
-        Dim pkcs11 As Pkcs11 = Nothing
-        Dim session As Session = Nothing
+        Dim pkcs11 As IPkcs11Library = Nothing
+        Dim session As ISession = Nothing
 
-        Dim slots_avec_token As New List(Of Slot)
+        Dim slots_avec_token As New List(Of ISlot)
 
-        Dim slots_with_token As New List(Of Slot)
-        Dim slots_without_token As New List(Of Slot)
+        Dim slots_with_token As New List(Of ISlot)
+        Dim slots_without_token As New List(Of ISlot)
 
         Dim nbSlots As Integer, nbSlotsTotal As Integer
         Dim infosSlot As String
@@ -145,7 +146,7 @@ Public Class PKCS11Helper
         Try
 
             ' Loading the module here is undone by Dispose in the Finally block.
-            pkcs11 = New Pkcs11(cheminDLLPKCS11, AppType.MultiThreaded)
+            pkcs11 = Factories.Pkcs11LibraryFactory.LoadPkcs11Library(Factories, cheminDLLPKCS11, AppType.MultiThreaded)
 
             ' Récupération des slots avec et sans token
             slots_avec_token = pkcs11.GetSlotList(SlotsType.WithTokenPresent)
@@ -186,7 +187,7 @@ Public Class PKCS11Helper
 
                 Try
 
-                    Dim infosToken As TokenInfo = Nothing
+                    Dim infosToken As ITokenInfo = Nothing
 
                     Try
                         infosToken = slot.GetTokenInfo()
@@ -204,11 +205,11 @@ Public Class PKCS11Helper
                     ' enough to list them.
                     session = slot.OpenSession(SessionType.ReadOnly)
 
-                    Dim certificateSearchAttributes As New List(Of ObjectAttribute)()
-                    certificateSearchAttributes.Add(New ObjectAttribute(CKA.CKA_CLASS, CULng(CKO.CKO_CERTIFICATE)))
+                    Dim certificateSearchAttributes As New List(Of IObjectAttribute)()
+                    certificateSearchAttributes.Add(Factories.ObjectAttributeFactory.Create(CKA.CKA_CLASS, CULng(CKO.CKO_CERTIFICATE)))
 
                     ' Recherche des certificats avec cet objet comme critere
-                    Dim certObjectHandles As List(Of ObjectHandle) = session.FindAllObjects(certificateSearchAttributes)
+                    Dim certObjectHandles As List(Of IObjectHandle) = session.FindAllObjects(certificateSearchAttributes)
 
                     ' This counter is one-based and is used only in log messages, unlike the
                     ' zero-based index in EbicsSign.
@@ -226,7 +227,7 @@ Public Class PKCS11Helper
                             valueAttributes.Add(CKA.CKA_VALUE)
 
                             ' Get value of specified attribute for the given key (certificate)
-                            Dim values As List(Of ObjectAttribute) = session.GetAttributeValue(certObjectHandle, valueAttributes)
+                            Dim values As List(Of IObjectAttribute) = session.GetAttributeValue(certObjectHandle, valueAttributes)
 
                             ' Calcul du nombre d'essais possibles
                             Dim NbTentativesRestantes As Integer = 3
@@ -353,9 +354,9 @@ Public Class PKCS11Helper
     ''' </summary>
     Public Shared Function isCodePinCorrect(CheminDLL As String, Password_Materiel As String, CertRawData As String, ByRef isPinLocked As Boolean) As Boolean
 
-        Dim slots As List(Of Slot) = Nothing
-        Dim pkcs11 As Pkcs11 = Nothing
-        Dim session As Session = Nothing
+        Dim slots As List(Of ISlot) = Nothing
+        Dim pkcs11 As IPkcs11Library = Nothing
+        Dim session As ISession = Nothing
 
         Try
 
@@ -365,12 +366,12 @@ Public Class PKCS11Helper
                 Throw New Exception(String.Format("DLL {0} introuvable", CheminDLL))
             End If
 
-            pkcs11 = New Pkcs11(CheminDLL, AppType.MultiThreaded)
+            pkcs11 = Factories.Pkcs11LibraryFactory.LoadPkcs11Library(Factories, CheminDLL, AppType.MultiThreaded)
 
             ' AJOUT TEST SWIFT
             slots = pkcs11.GetSlotList(SlotsType.WithTokenPresent)
 
-            Dim libraryInfo As LibraryInfo = pkcs11.GetInfo()
+            Dim libraryInfo As ILibraryInfo = pkcs11.GetInfo()
 
             If slots Is Nothing OrElse slots.Count = 0 Then
                 log_e("Aucun slot avec token trouvé")
@@ -378,7 +379,7 @@ Public Class PKCS11Helper
 
             For Each slot In slots
 
-                Dim infosToken As TokenInfo = Nothing
+                Dim infosToken As ITokenInfo = Nothing
 
                 Try
                     infosToken = slot.GetTokenInfo()
@@ -396,11 +397,11 @@ Public Class PKCS11Helper
 
                 Dim infosSlot = slot.GetTokenInfo()
 
-                Dim certificateSearchAttributes As New List(Of ObjectAttribute)()
-                certificateSearchAttributes.Add(New ObjectAttribute(CKA.CKA_CLASS, CULng(CKO.CKO_CERTIFICATE)))
+                Dim certificateSearchAttributes As New List(Of IObjectAttribute)()
+                certificateSearchAttributes.Add(Factories.ObjectAttributeFactory.Create(CKA.CKA_CLASS, CULng(CKO.CKO_CERTIFICATE)))
 
                 ' Recherche des certificats avec cet objet comme critere
-                Dim certs As List(Of ObjectHandle) = session.FindAllObjects(certificateSearchAttributes)
+                Dim certs As List(Of IObjectHandle) = session.FindAllObjects(certificateSearchAttributes)
 
                 For Each cert In certs
 
@@ -411,7 +412,7 @@ Public Class PKCS11Helper
                     valueAttributes.Add(CKA.CKA_VALUE)
 
                     ' Get value of specified attribute for the given key (certificate)
-                    Dim values As List(Of ObjectAttribute) = session.GetAttributeValue(cert, valueAttributes)
+                    Dim values As List(Of IObjectAttribute) = session.GetAttributeValue(cert, valueAttributes)
 
                     Dim rawData As Byte() = values(0).GetValueAsByteArray()
 
@@ -524,7 +525,7 @@ Public Class PKCS11Helper
 
     End Function
 
-    Private Shared Function GetInfosSlot(slot As Slot) As String
+    Private Shared Function GetInfosSlot(slot As ISlot) As String
 
         Dim info As String = String.Empty
 
@@ -627,9 +628,9 @@ Public Class PKCS11Helper
         Dim code_erreur As Integer = 0
 
         ' Objet pkcs11Interop
-        Dim pkcs11 As Pkcs11 = Nothing
+        Dim pkcs11 As IPkcs11Library = Nothing
 
-        Dim pkcs11Slots As List(Of Slot) = Nothing
+        Dim pkcs11Slots As List(Of ISlot) = Nothing
 
         Try
 
@@ -715,9 +716,9 @@ Public Class PKCS11Helper
 
             ' The library is loaded again because isCodePinCorrect disposed its own instance in
             ' its Finally block.
-            pkcs11 = New Pkcs11(certSign.CheminDLL, AppType.MultiThreaded)
+            pkcs11 = Factories.Pkcs11LibraryFactory.LoadPkcs11Library(Factories, certSign.CheminDLL, AppType.MultiThreaded)
 
-            Dim session As Session = Nothing
+            Dim session As ISession = Nothing
 
             ' 2.16.840.1.101.3.4.2.1
 
@@ -725,7 +726,7 @@ Public Class PKCS11Helper
 
             For Each slot In pkcs11Slots
 
-                Dim infosToken As TokenInfo = Nothing
+                Dim infosToken As ITokenInfo = Nothing
 
                 Try
                     infosToken = slot.GetTokenInfo()
@@ -747,11 +748,11 @@ Public Class PKCS11Helper
                 session = slot.OpenSession(SessionType.ReadWrite)
 
                 'Read
-                Dim certificateSearchAttributes = New List(Of ObjectAttribute)()
-                certificateSearchAttributes.Add(New ObjectAttribute(CKA.CKA_CLASS, CKO.CKO_CERTIFICATE))
+                Dim certificateSearchAttributes = New List(Of IObjectAttribute)()
+                certificateSearchAttributes.Add(Factories.ObjectAttributeFactory.Create(CKA.CKA_CLASS, CKO.CKO_CERTIFICATE))
 
                 ' Recherche des certificats avec cet objet comme critere
-                Dim certs As List(Of ObjectHandle) = session.FindAllObjects(certificateSearchAttributes)
+                Dim certs As List(Of IObjectHandle) = session.FindAllObjects(certificateSearchAttributes)
 
                 Dim idcert As Integer = -1
 
@@ -763,7 +764,7 @@ Public Class PKCS11Helper
                     valueAttributes.Add(CKA.CKA_VALUE)
 
                     ' Get value of specified attribute for the given key (certificate)
-                    Dim values As List(Of ObjectAttribute) = session.GetAttributeValue(cert, valueAttributes)
+                    Dim values As List(Of IObjectAttribute) = session.GetAttributeValue(cert, valueAttributes)
 
                     Dim rawData As Byte() = values(0).GetValueAsByteArray()
 
@@ -782,22 +783,22 @@ Public Class PKCS11Helper
                         Dim data() As Byte = bFilesansCRLF
 
                         'signature
-                        Dim mechanism As Mechanism = Nothing
+                        Dim mechanism As IMechanism = Nothing
 
                         Dim hashOid As String = "SHA256"
 
                         If isHash Then
-                            mechanism = New Mechanism(CKM.CKM_RSA_PKCS)
+                            mechanism = Factories.MechanismFactory.Create(CKM.CKM_RSA_PKCS)
                         Else
-                            mechanism = New Mechanism(CKM.CKM_SHA256_RSA_PKCS)
+                            mechanism = Factories.MechanismFactory.Create(CKM.CKM_SHA256_RSA_PKCS)
                         End If
 
-                        Dim searchAttributes As New List(Of ObjectAttribute)()
-                        searchAttributes.Add(New ObjectAttribute(CKA.CKA_CLASS, CKO.CKO_PRIVATE_KEY))
+                        Dim searchAttributes As New List(Of IObjectAttribute)()
+                        searchAttributes.Add(Factories.ObjectAttributeFactory.Create(CKA.CKA_CLASS, CKO.CKO_PRIVATE_KEY))
 
-                        Dim keys As List(Of ObjectHandle) = session.FindAllObjects(searchAttributes)
+                        Dim keys As List(Of IObjectHandle) = session.FindAllObjects(searchAttributes)
 
-                        Dim key As ObjectHandle = Nothing
+                        Dim key As IObjectHandle = Nothing
 
                         ' A key is chosen by position: the n-th certificate is paired with the
                         ' n-th private key the token returns. If the token returns fewer keys, the

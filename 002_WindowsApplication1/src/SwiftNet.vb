@@ -52,11 +52,11 @@ Friend Module SWIFT_Net
         If (InStr(swift_Params.Overrides.FileInfo.ToLower, "SwCompression=zip".ToLower) > 0) Then
             Dim zFICHIERORIG As New ZipFile(CheminFichier_ZIP)
             zFICHIERORIG.Add(Operation.Fichier)
-            z.Add(zFICHIERORIG.ZipFileName())
+            z.Add(zFICHIERORIG.ZipFileName)
         ElseIf (InStr(swift_Params.Overrides.FileInfo.ToLower, "SwCompression=gzip".ToLower) > 0) Then
             Dim FICHIERORIG As New GZipFile(CheminFichier_ZIP)
             FICHIERORIG.Add(Operation.Fichier)
-            z.Add(FICHIERORIG.GZipFileName())
+            z.Add(FICHIERORIG.GZipFileName)
         Else
             z.Add(Operation.Fichier)
         End If

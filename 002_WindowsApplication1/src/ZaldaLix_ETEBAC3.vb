@@ -49,6 +49,8 @@ Module ZaldaLix_ETEBAC3
 
     ' Delegate de notification
     Public Delegate Function MyNotificationDelegate(ByVal source As Integer, ByVal evt As Integer, ByVal cr As Integer, ByVal Message As String) As Integer
+    ' Held by the module, so that the delegate the library calls lives through the whole exchange.
+    Private cbk As MyNotificationDelegate
     Declare Function VEtb3SetNotifCallBack Lib "SimpleEtebac3c" Alias "_VEtb3SetNotifCallBack@8" (ByVal HandleZaldaLix As Integer, ByVal lVal As MyNotificationDelegate) As Integer
     Declare Function VEtb3SetNotifLevel Lib "SimpleEtebac3c" Alias "_VEtb3SetNotifLevel@8" (ByVal HandleZaldaLix As Integer, ByVal NotifLevel As Integer) As Integer
 
@@ -134,7 +136,7 @@ Module ZaldaLix_ETEBAC3
 
             ' The native library calls MyNotification through this delegate, passing source,
             ' event, return code and message.
-            Dim cbk As MyNotificationDelegate = AddressOf MyNotification
+            cbk = AddressOf MyNotification
             RetourFichierReception = VEtb3SetNotifCallBack(HandleZaldaLix, cbk)
             RetourFichierReception = VEtb3SetDebugFile(HandleZaldaLix, LogDebugFile)
         End If

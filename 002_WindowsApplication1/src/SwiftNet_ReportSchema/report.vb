@@ -21,7 +21,7 @@ Namespace SwiftNet_ReportSchema
         ''' </summary>
         <System.Xml.Serialization.XmlElementAttribute(GetType(String), ElementName:="ThirdPartyDN", IsNullable:=false, Form:=System.Xml.Schema.XmlSchemaForm.Qualified, DataType:="string", Namespace:="urn:swift:sag:xsd:fta.report.1.0"),  _
          System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
-        Public __ThirdPartyDNCollection As ThirdPartyDNCollection
+        Public __ThirdPartyDNCollection As SwiftNet.ThirdPartyDNCollection
         
         ''' <summary>
         ''' DispId -4 is the COM enumerator id, so COM clients can use For Each on this object as
@@ -80,12 +80,12 @@ Namespace SwiftNet_ReportSchema
         ''' throwing.
         ''' </summary>
         <System.Xml.Serialization.XmlIgnoreAttribute()>  _
-        Public Property ThirdPartyDNCollection() As ThirdPartyDNCollection
+        Public Property ThirdPartyDNCollection() As SwiftNet.ThirdPartyDNCollection
             Get
                 ' Creating the list here is harmless for output, because an empty flat list writes
                 ' no ThirdPartyDN elements.
                 If (__ThirdPartyDNCollection Is Nothing) Then
-                    __ThirdPartyDNCollection = New ThirdPartyDNCollection
+                    __ThirdPartyDNCollection = New SwiftNet.ThirdPartyDNCollection
                 End If
                 Return __ThirdPartyDNCollection
             End Get
@@ -377,7 +377,7 @@ Namespace SwiftNet_ReportSchema
         ''' </summary>
         <System.Xml.Serialization.XmlElementAttribute(GetType(String), ElementName:="RecipientDN", IsNullable:=false, Form:=System.Xml.Schema.XmlSchemaForm.Qualified, DataType:="string", Namespace:="urn:swift:sag:xsd:fta.report.1.0"),  _
          System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
-        Public __RecipientDNCollection As RecipientDNCollection
+        Public __RecipientDNCollection As SwiftNet.RecipientDNCollection
         
         ''' <summary>
         ''' DispId -4 marks this as the COM enumerator, so For Each works from COM clients.
@@ -426,12 +426,12 @@ Namespace SwiftNet_ReportSchema
         End Sub
         
         <System.Xml.Serialization.XmlIgnoreAttribute()>  _
-        Public Property RecipientDNCollection() As RecipientDNCollection
+        Public Property RecipientDNCollection() As SwiftNet.RecipientDNCollection
             Get
                 ' An empty list is created on first access so that Count is 0 rather than an
                 ' error. An empty list still writes no RecipientDN elements.
                 If (__RecipientDNCollection Is Nothing) Then
-                    __RecipientDNCollection = New RecipientDNCollection
+                    __RecipientDNCollection = New SwiftNet.RecipientDNCollection
                 End If
                 Return __RecipientDNCollection
             End Get
