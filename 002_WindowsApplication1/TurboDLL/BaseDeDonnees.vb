@@ -11,7 +11,7 @@ Namespace Global.TurboDLL
     ''' </summary>
     Public Module BaseDeDonnees
 
-        Public objConnTRANS As OleDbConnection
+        Public objConnTRANS As New OleDbConnection
         Public objConnSOC As OleDbConnection
         Public objConnLOG As OleDbConnection
         Public objConnCONNEXION As OleDbConnection
@@ -65,7 +65,7 @@ Namespace Global.TurboDLL
                     If objConnBPEURO Is Nothing Then objConnBPEURO = NouvelleConnexionAccess(Application.StartupPath, "SE_BPEuro")
                     objConnexion = objConnBPEURO
                 Case Else
-                    If objConnTRANS Is Nothing Then objConnTRANS = NouvelleConnexionAccess(gstrCheminDonnees, "SE_ETEW")
+                    If objConnTRANS Is Nothing OrElse objConnTRANS.ConnectionString = "" Then objConnTRANS = NouvelleConnexionAccess(gstrCheminDonnees, "SE_ETEW")
                     objConnexion = objConnTRANS
             End Select
             If objConnexion.State <> ConnectionState.Open Then objConnexion.Open()

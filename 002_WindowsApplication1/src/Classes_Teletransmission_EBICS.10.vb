@@ -33,7 +33,7 @@ Partial Module Classes_Teletransmission_EBICS 'module dans des namespaces pour Ã
             ' These order types are sent without the bank's keys being loaded. HPB is the exchange
             ' that fetches them, so only the other order types need the stored HPB.
             Select Case OrderType
-                Case OrderTType.HPB, OrderTType.HCA, OrderTType.HEV, OrderTType.INI
+                Case OrderTType.HPB, OrderTType.HCA, OrderTType.HEV, OrderTType.INI, OrderTType.HIA
                     'on fait rien car il y a le certificat d'authentification et d'encryption
 
                 Case Else
@@ -310,7 +310,7 @@ Partial Module Classes_Teletransmission_EBICS 'module dans des namespaces pour Ã
 
             If Not ContentType = "" Then
                 request.ContentType = ContentType
-                request.ContentLength = PostData.Length
+                request.ContentLength = System.Text.Encoding.UTF8.GetByteCount(PostData)
             End If
 
             ' Only the exact value "TRUE" takes effect. Setting Proxy to Nothing makes the request

@@ -460,15 +460,14 @@ Partial Module Classes_Teletransmission_EBICS
             f.Seek(0, SeekOrigin.Begin)
 
             Dim StrNomFichierSortie As String = Path.Combine(Path.GetDirectoryName(MyCSLTeletransmission.NomFichier), Path.GetFileNameWithoutExtension(MyCSLTeletransmission.NomFichier) & "_" & 1 & Path.GetExtension(MyCSLTeletransmission.NomFichier))
-            FileOpen(1, StrNomFichierSortie, OpenMode.Output)
+            Dim Sortie As New FileStream(StrNomFichierSortie, FileMode.Create)
             For j As Integer = 0 To NbRec_Max - 1
                 Dim Cbuffer(LgEnr - 1) As Byte
                 f.Read(Cbuffer, 0, LgEnr)
-                ' PrintLine adds a line break after each record. Records are decoded as UTF-8
-                ' here, while the check above used Encoding.Default.
-                PrintLine(1, System.Text.Encoding.UTF8.GetString(Cbuffer))
+                ' Each record is written as received, followed by a line break.
+                Sortie.Write(Cbuffer, 0, LgEnr) : Sortie.Write({13, 10}, 0, 2)
             Next
-            FileClose(1)
+            Sortie.Close()
             f.Close()
 
             ' The split file replaces the original under the original name.

@@ -50,8 +50,9 @@ Partial Module Classes_Teletransmission_EBICS
 
     ''' <summary>
     ''' Lists the certificates of the PKCS#11 tokens and of the user's CAPI store into
-    ''' ListeCertificats.txt in the given folder, one certificate configuration a line
-    ''' ("PKCS11;CN=..;SN=..;Provider=..;PEM=.." or "CAPI;CN=..;SN=..;Provider=CAPI;PEM=..").
+    ''' ListeCertificats.txt in the given folder, one certificate configuration a line, as
+    ''' CLSParamCertificat reads the profiles' CERT_*_CONFIG ("PKCS11;CN=..;SN=..;Provider=..;PEM=.."
+    ''' or "CAPI;CN=..;SN=..;Provider=CAPI;PEM=.."). With no hardware certificate it says so first.
     ''' </summary>
     Public Sub Liste_Certificat_PKCS11_CAPI(ByVal PathCreationFichier As String, ByVal FormDetection As FormDetectionCertificat)
         Dim Lignes As New List(Of String)
@@ -60,6 +61,9 @@ Partial Module Classes_Teletransmission_EBICS
         For Each Cert As CertPKCS11 In PKCS11Helper.GetListeAllCertificats(Erreur)
             Lignes.Add("PKCS11;CN=" & Cert.CommonName & ";SN=" & Cert.NumeroSerie & ";Provider=" & Cert.CheminDLL & ";PEM=" & Cert.RawData)
         Next
+        If Erreur = "" AndAlso Lignes.Count = 0 Then
+            Erreur = "Aucun certificat matériel connu n'a été trouvé. " & vbCrLf & "Veuillez contacter le service technique de votre banque."
+        End If
         If Erreur <> "" Then
             FormDetection.ShowModalMsgBoxDialog(New ClsModalMsgBox(TurboDLL.General.Traduire("Détection des certificats"), Erreur, MessageBoxButtons.OK, MessageBoxIcon.Warning))
             While FormDetection.gBlnAttenteForm

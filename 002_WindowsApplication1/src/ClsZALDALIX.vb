@@ -897,6 +897,7 @@ LecturePasswordOK:
                 End If
                 If Not blnPasswordTrouve Then Throw New Exception("Password PKCS11 not Found")
                 cr = PKCS11Helper.EbicsSign(True, Params_Sign, Hash, strPassword, Signature, Nothing)
+                lgSignature = Signature.Length
             End If
         Catch ex As Exception
             GestionLogs.Ecrit_Log_Exception("Problème lors de la signature : " & vbCrLf & ex.Message)
@@ -916,11 +917,11 @@ LecturePasswordOK:
             Dim Bloc(TailleBloc - 1) As Byte
             Dim NbLus As Integer = FluxDonnees.Read(Bloc, 0, TailleBloc)
             If Not NbLus = TailleBloc Then ReDim Preserve Bloc(NbLus - 1)
-            Dim strBloc As String = Encoding.Default.GetString(Bloc)
+            Dim strBloc As String = Encoding.GetEncoding(28591).GetString(Bloc)
             strBloc = strBloc.Replace(vbCr, "")
             strBloc = strBloc.Replace(vbLf, "")
             strBloc = strBloc.Replace(ChrW(26), "")
-            Dim btBloc As Byte() = Encoding.Default.GetBytes(strBloc)
+            Dim btBloc As Byte() = Encoding.GetEncoding(28591).GetBytes(strBloc)
             ReDim Preserve Resultat(Resultat.Length + btBloc.Length - 1)
             Buffer.BlockCopy(btBloc, 0, Resultat, Resultat.Length - btBloc.Length, btBloc.Length)
             GC.Collect()

@@ -618,6 +618,7 @@ Public Module Ebics3Helper
                 .static.TransactionID = ByteArrayToHexString(MyClsTeletransmissionEBICS.TransactionID)
 
                 'creation du mutable
+                .mutable.SegmentNumber = New EBICS_H005_ebicsRequest.MutableHeaderTypeSegmentNumber
                 .mutable.SegmentNumber.Value = CurrentSegment
                 ' lastSegment is true only on the request for the announced last number. If
                 ' the count grows, the next request carries the flag instead.
@@ -1305,6 +1306,10 @@ Public Module Ebics3Helper
         If err <> 0 Then
             Call GestionExceptionEBICS(err, "")
         End If
+
+        ' In H005 the bank gives the order id: the RELANCE row of the file keeps that one.
+        BaseDeDonnees.ExecuterRequete("UPDATE RELANCE SET ORDERID = @ORDERID WHERE NOM_FICHIER = @NOM_FICHIER AND IDEXE = @IDEXE", ListeModule.ModuleTransmission.BDD, True, Nothing, True, -1,
+            New List(Of SqlClient.SqlParameter) From {New SqlClient.SqlParameter("@ORDERID", MyCLSTeletransmissionEBICS.OrderId), New SqlClient.SqlParameter("@NOM_FICHIER", MyCLSTeletransmissionEBICS.NomFichier), New SqlClient.SqlParameter("@IDEXE", General.gintIDEXE)})
 
         Dim strSQL As String
         strSQL = "UPDATE SERV_EBICS_PROFIL SET STATUS = 'OK' " &

@@ -91,7 +91,7 @@ Public Class FormSignature
                 ' Refused only when the total is above both limits. With a single limit of 10000
                 ' and a double limit of 50000, a total of 30000 passes and 60000 is refused.
                 If CLSInfoFichier.Montant_Global.Value > DecSimple AndAlso CLSInfoFichier.Montant_Global.Value > DecDouble Then
-                    LblMessage.Text = "Votre profil utilisateur (" & myProfil & ") n'est pas autorisé à signer des remises d'un montant total de " & CLSInfoFichier.Montant_Global.Value & "." & vbNewLine & vbNewLine & "(Limite simple signature : " & Format_Montant_Text(DtbSign_Profil.Rows(0)("MONTANT_SIMPLE_SIGNATURE"), CLSInfoFichier.Type_Fichier) & ", limite double signature : " & Format_Montant_Text(DtbSign_Profil.Rows(0)("MONTANT_DOUBLE_SIGNATURE"), CLSInfoFichier.Type_Fichier) & ")"
+                    LblMessage.Text = "Votre profil utilisateur (" & myProfil & ") n'est pas autorisé à signer des remises d'un montant total de " & CLSInfoFichier.Montant_Global.Value & "." & vbNewLine & vbNewLine & "(Limite simple signature : " & Format_Montant_Text(New TurboDLL.Montant_Devise With {.Value = DecSimple, .Currency = CLSInfoFichier.Montant_Global.Currency}, CLSInfoFichier.Type_Fichier) & ", limite double signature : " & Format_Montant_Text(New TurboDLL.Montant_Devise With {.Value = DecDouble, .Currency = CLSInfoFichier.Montant_Global.Currency}, CLSInfoFichier.Type_Fichier) & ")"
                     BtnOK.Enabled = False
                     Exit Sub
                 Else

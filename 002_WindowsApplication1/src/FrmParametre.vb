@@ -422,6 +422,12 @@ Public Class FrmParametre
         End If
     End Sub
 
+    Private Sub BtnFile_Click(sender As Object, e As EventArgs) Handles BtnFile.Click
+        If OpenFileDialog1.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
+            TxtAutre.Text = OpenFileDialog1.FileName
+        End If
+    End Sub
+
     ''' <summary>
     ''' The copy path can be edited only while duplication is the selected return action.
     ''' </summary>

@@ -180,7 +180,7 @@ Friend Module SWIFT_Net
                     ret = "Mode de transfert non reconnu (" & Mode_Reseau & ")"
             End Select
 
-            If ret.StartsWith("Erreur") = False Then
+            If ret.StartsWith("Erreur") = False AndAlso IO.File.Exists(Operation.Fichier_Package_SwiftNet) Then
                 Extraction_Package_SWIFNET(Operation)
             End If
         End If

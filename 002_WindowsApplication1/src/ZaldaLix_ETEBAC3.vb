@@ -169,9 +169,9 @@ Module ZaldaLix_ETEBAC3
             If NewFile.Exists Then NewFile.Delete()
             OldFile.CopyTo(FichierReceiveToSend, True)
 
-            ' Reading and writing both use Encoding.Default, so text in the system code page keeps
-            ' its bytes.
-            Dim StreamFichierOpened As New System.IO.StreamReader(Operation_en_cours.Fichier, System.Text.Encoding.Default)
+            ' Reading and writing both use the Windows ANSI code page, with no byte order mark, so
+            ' the records keep their bytes and their length.
+            Dim StreamFichierOpened As New System.IO.StreamReader(Operation_en_cours.Fichier, System.Text.Encoding.GetEncoding(1252))
             Dim StreamContain As String = StreamFichierOpened.ReadToEnd()
             StreamFichierOpened.Close()
 
@@ -180,7 +180,7 @@ Module ZaldaLix_ETEBAC3
             StreamContain = Replace(StreamContain, vbCrLf, "")
 
             Dim StreamWriterNewFile As System.IO.StreamWriter
-            StreamWriterNewFile = New System.IO.StreamWriter(FichierReceiveToSend, False, System.Text.Encoding.Default)
+            StreamWriterNewFile = New System.IO.StreamWriter(FichierReceiveToSend, False, System.Text.Encoding.GetEncoding(1252))
             StreamWriterNewFile.Write(StreamContain)
             StreamWriterNewFile.Close()
         End If

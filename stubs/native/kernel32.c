@@ -29,8 +29,9 @@ static char *unix_path(const char *path)
 
 static int load(struct ini *ini, const char *path)
 {
-    char *name = unix_path(path);
-    FILE *f = fopen(name, "rb");
+    /* No file name reads as an empty file (Windows would read win.ini). */
+    char *name = path ? unix_path(path) : NULL;
+    FILE *f = name ? fopen(name, "rb") : NULL;
     size_t i, start = 0;
     free(name);
     ini->text = NULL;

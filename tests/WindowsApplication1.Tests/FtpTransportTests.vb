@@ -63,4 +63,68 @@ Public Class FtpTransportTests
 
         Assert.StartsWith("Erreur : ", Executer(Mode, Port, "ftptest", Dossier, "aucun-*.txt", TSens.Download))
     End Sub
+
+    ''' <summary>Runs the program or tool in the folder; one that has not ended within two minutes is killed.</summary>
+    Private Shared Sub Lancer(ByVal Programme As String, ByVal Arguments As String, ByVal Dossier As String)
+        Dim Info As New Diagnostics.ProcessStartInfo(Programme, Arguments) With {.UseShellExecute = False, .WorkingDirectory = Dossier}
+        Info.EnvironmentVariables("MONO_IOMAP") = "all"
+        Using Processus As Diagnostics.Process = Diagnostics.Process.Start(Info)
+            If Not Processus.WaitForExit(120000) Then Processus.Kill()
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' A SwiftNet server over SFTP from the program's start, in a run folder laid out by
+    ''' runfolder/layout.sh: /ope+ sends the package (file, .par, .bic) into /duCLIENT, /ido+ of the
+    ''' reception fetches what waits in /versCLIENT and unpacks it into TempSwifnet.
+    ''' </summary>
+    <Fact>
+    Public Sub SwiftNet_Envoi_Et_Reception_Depuis_Le_Demarrage()
+        Dim Run As String = Path.Combine(Path.GetTempPath(), "swift-" & Guid.NewGuid().ToString("N"))
+        Dim Racine As New DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory)
+        While Not File.Exists(Path.Combine(Racine.FullName, "002_WindowsApplication1", "runfolder", "layout.sh"))
+            Racine = Racine.Parent
+        End While
+        Lancer("sh", """" & Path.Combine(Racine.FullName, "002_WindowsApplication1", "runfolder", "layout.sh") & """ """ & Run & """ """ & AppDomain.CurrentDomain.BaseDirectory & """", Racine.FullName)
+        Dim Remise As String = Path.Combine(Run, "REMISES", "pain.xml")
+        File.WriteAllText(Remise, "<Document>virement</Document>")
+        Lancer("sqlite3", """" & Path.Combine(Run, "Donnees", "SE_ETEW.accdb") & """ ""INSERT INTO SERVEUR (ID_SERVEUR, NOM_SERVEUR, TYPE_SERVEUR) VALUES (7, 'SWIFT', 'SWIFTNet');" &
+            " INSERT INTO OPERATION (ID_OPERATION, ID_SERVEUR, NOM_OPERATION, NOM_FICHIER, TYPE_SERVEUR, SENS_TRANSFERT, PLAGE_HORAIRE, SEQUENCE) VALUES (7, 7, 'ENVOI', '" & Remise & "', 'SWIFTNet', 'A', 'non', '0'), (8, 7, 'RECEPTION', '" & Path.Combine(Run, "AFB", "recu.xml") & "', 'SWIFTNet', 'R', 'non', '0');" &
+            " INSERT INTO SERV_SWIFT VALUES (7, 'localhost', '2222', 'swifttest', 'swifttest', 'SFTP');" &
+            " INSERT INTO OPE_SWIFT VALUES (7, 'pain.001.001.03', 'cn=banque', 'swift.corp.fa', 'SwCompression=None', 'cn=client', 'BANKFRPPXXX', NULL), (8, 'camt.053.001.02', 'cn=banque', 'swift.corp.fa', 'SwCompression=None', 'cn=client', 'BANKFRPPXXX', NULL);""", Run)
+        Dim Depot As String = Path.Combine(DossierServeurs, "swift", "duCLIENT")
+        For Each Ancien As String In Directory.GetFiles(Depot)
+            File.Delete(Ancien)
+        Next
+
+        Lancer("mono", "WindowsApplication1.exe /ope+" & Remise & " /profils+_DEFAULT_ /auto+ /service", Run)
+        Dim Paquet As String = Directory.GetFiles(Depot, "pain_xml-*.zip").Single()
+        Using Archive As New IO.Compression.ZipArchive(File.OpenRead(Paquet))
+            Assert.Equal({"pain.xml", "pain.xml.bic", "pain.xml.par"}, Archive.Entries.Select(Function(E) E.Name).OrderBy(Function(N) N).ToArray())
+            Using Lecteur As New StreamReader(Archive.GetEntry("pain.xml").Open())
+                Assert.Equal("<Document>virement</Document>", Lecteur.ReadToEnd())
+            End Using
+            Using Lecteur As New StreamReader(Archive.GetEntry("pain.xml.bic").Open())
+                Assert.Equal("BANKFRPPXXX", Lecteur.ReadToEnd())
+            End Using
+        End Using
+
+        Dim Attente As String = Path.Combine(DossierServeurs, "swift", "versCLIENT", "releve.zip")
+        File.Delete(Attente)
+        Using Archive As New IO.Compression.ZipArchive(File.Create(Attente), IO.Compression.ZipArchiveMode.Create)
+            Using Ecrivain As New StreamWriter(Archive.CreateEntry("releve.xml").Open())
+                Ecrivain.Write("<Document>releve</Document>")
+            End Using
+            Using Ecrivain As New StreamWriter(Archive.CreateEntry("releve.xml.par").Open())
+                Ecrivain.Write("<Parameters xmlns=""urn:swift:sag:xsd:fta.param.1.0""><RequestDetails><LogicalName>releve.xml</LogicalName><FileInfo>SwCompression=None</FileInfo></RequestDetails></Parameters>")
+            End Using
+        End Using
+        Lancer("mono", "WindowsApplication1.exe /ido+8 /profils+_DEFAULT_ /auto+ /service", Run)
+        Assert.Equal({"releve.xml"}, Directory.GetFiles(Path.Combine(Run, "TempSwifnet")).Select(Function(F) Path.GetFileName(F)).ToArray())
+        Assert.Equal("<Document>releve</Document>", File.ReadAllText(Path.Combine(Run, "TempSwifnet", "releve.xml")))
+        Dim Journal As String = String.Concat(Directory.GetFiles(Path.Combine(Run, "LogCommunication")).Select(Function(F) File.ReadAllText(F)))
+        Assert.Contains("pain.xml envoyé avec succès", Journal)
+        Assert.Contains("recu.xml reçu avec succès", Journal)
+        Directory.Delete(Run, True)
+    End Sub
 End Class
