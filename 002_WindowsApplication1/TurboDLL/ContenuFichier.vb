@@ -24,7 +24,7 @@ Namespace Global.TurboDLL
             Get
                 Dim strCompte As String = If(Numero_Compte, "").Replace(" ", "").ToUpperInvariant()
                 If strCompte.Length > 4 AndAlso Char.IsLetter(strCompte(0)) AndAlso Char.IsLetter(strCompte(1)) Then
-                    If Modulo97(strCompte.Substring(4) & strCompte.Substring(0, 4), True) <> 1 Then Return "Clé IBAN incorrecte"
+                    If Modulo97(strCompte.Substring(4) & strCompte.Substring(0, 4)) <> 1 Then Return "Clé IBAN incorrecte"
                     If strCompte.StartsWith("FR") AndAlso strCompte.Length = 27 Then strCompte = strCompte.Substring(4) Else Return Nothing
                 End If
                 If strCompte.Length <> 23 Then Return Nothing
@@ -35,7 +35,7 @@ Namespace Global.TurboDLL
             End Get
         End Property
 
-        Private Shared Function Modulo97(ByVal strTexte As String, ByVal blnLettresIban As Boolean) As Integer
+        Private Shared Function Modulo97(ByVal strTexte As String) As Integer
             Dim intReste As Integer = 0
             For Each c As Char In strTexte
                 Dim strValeur As String = If(Char.IsLetter(c), (AscW(c) - AscW("A"c) + 10).ToString(), c.ToString())

@@ -189,6 +189,9 @@ Namespace Global.TurboDLL
                 objSettings.ValidationType = ValidationType.Schema
                 objSettings.XmlResolver = Nothing
                 objSettings.Schemas.Add(Nothing, strXsd)
+                ' A root element that the schema does not declare is only a warning: it fails too.
+                objSettings.ValidationFlags = objSettings.ValidationFlags Or Schema.XmlSchemaValidationFlags.ReportValidationWarnings
+                AddHandler objSettings.ValidationEventHandler, Sub(sender, e) Throw e.Exception
                 Using objLecteur As XmlReader = XmlReader.Create(GestionDesFichiersIni.CheminReel(strCheminFichier), objSettings)
                     While objLecteur.Read()
                     End While

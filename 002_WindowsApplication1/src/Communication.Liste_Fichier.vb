@@ -16,10 +16,6 @@ Partial Public Module Communication
             Return obj
         End Function
 
-        Public Overloads Sub Remove(ByVal obj As Fichier)
-            MyBase.Remove(obj)
-        End Sub
-
         Default Public Overloads Property Item(ByVal index As Integer) As Fichier
             Get
                 Return CType(MyBase.Item(index), Fichier)
@@ -61,12 +57,6 @@ Partial Public Module Communication
         Public Overloads Function Add(ByVal obj As Fichier) As Fichier
             Return Me.FichierCollection.Add(obj)
         End Function
-
-        <XmlIgnore()> Default Public ReadOnly Property Item(ByVal index As Integer) As Fichier
-            Get
-                Return Me.FichierCollection.Item(index)
-            End Get
-        End Property
 
         <XmlIgnore()> Public ReadOnly Property Count() As Integer
             Get

@@ -20,10 +20,10 @@ Partial Public Module Communication
         Return DtbProfil IsNot Nothing AndAlso DtbProfil.Rows.Count > 0
     End Function
 
-    Private Function CreerTripleDes(ByVal Cle As String) As TripleDES
+    Private Function CreerTripleDes() As TripleDES
         Dim Algo As TripleDES = TripleDES.Create()
         Using Sha As SHA256 = SHA256.Create()
-            Algo.Key = Sha.ComputeHash(Encoding.UTF8.GetBytes(Cle)).Take(24).ToArray()
+            Algo.Key = Sha.ComputeHash(Encoding.UTF8.GetBytes(CleTripleDes)).Take(24).ToArray()
         End Using
         Algo.Mode = CipherMode.CBC
         Algo.Padding = PaddingMode.PKCS7
@@ -33,8 +33,8 @@ Partial Public Module Communication
     ''' <summary>
     ''' Encrypts a text (UTF-8) with TripleDES; the random IV leads the result.
     ''' </summary>
-    Public Function TripleDesEncrypt(ByVal Texte As String, Optional ByVal Cle As String = CleTripleDes) As Byte()
-        Using Algo As TripleDES = CreerTripleDes(Cle)
+    Public Function TripleDesEncrypt(ByVal Texte As String) As Byte()
+        Using Algo As TripleDES = CreerTripleDes()
             Algo.GenerateIV()
             Using ms As New MemoryStream
                 ms.Write(Algo.IV, 0, Algo.IV.Length)
@@ -48,11 +48,10 @@ Partial Public Module Communication
     End Function
 
     ''' <summary>
-    ''' Gives back the text encrypted by TripleDesEncrypt. A wrong key or damaged data throws a
-    ''' CryptographicException.
+    ''' Gives back the text encrypted by TripleDesEncrypt. Damaged data throws a CryptographicException.
     ''' </summary>
-    Public Function TripleDesDecrypt(ByVal Donnees As Byte(), Optional ByVal Cle As String = CleTripleDes) As String
-        Using Algo As TripleDES = CreerTripleDes(Cle)
+    Public Function TripleDesDecrypt(ByVal Donnees As Byte()) As String
+        Using Algo As TripleDES = CreerTripleDes()
             Dim IV(Algo.BlockSize \ 8 - 1) As Byte
             Array.Copy(Donnees, IV, IV.Length)
             Algo.IV = IV

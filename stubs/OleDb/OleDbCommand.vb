@@ -12,21 +12,9 @@ Namespace Global.System.Data.OleDb
         Private mTransaction As OleDbTransaction
         Private ReadOnly mParametres As New OleDbParameterCollection
 
-        Public Sub New()
-        End Sub
-
-        Public Sub New(ByVal cmdText As String)
-            CommandText = cmdText
-        End Sub
-
         Public Sub New(ByVal cmdText As String, ByVal connection As OleDbConnection)
             CommandText = cmdText
             mConnexion = connection
-        End Sub
-
-        Public Sub New(ByVal cmdText As String, ByVal connection As OleDbConnection, ByVal transaction As OleDbTransaction)
-            Me.New(cmdText, connection)
-            mTransaction = transaction
         End Sub
 
         Public Overrides Property CommandText As String = ""
@@ -116,10 +104,6 @@ Namespace Global.System.Data.OleDb
             End Try
         End Function
 
-        Public Shadows Function ExecuteReader() As OleDbDataReader
-            Return ExecuteReader(CommandBehavior.Default)
-        End Function
-
         Public Shadows Function ExecuteReader(ByVal behavior As CommandBehavior) As OleDbDataReader
             Try
                 Dim commande As SqliteCommand = Preparer()
@@ -191,15 +175,6 @@ Namespace Global.System.Data.OleDb
             mListe.Add(CType(value, OleDbParameter))
             Return mListe.Count - 1
         End Function
-
-        Default Public Shadows Property Item(ByVal index As Integer) As OleDbParameter
-            Get
-                Return mListe(index)
-            End Get
-            Set(ByVal value As OleDbParameter)
-                mListe(index) = value
-            End Set
-        End Property
 
         Public Overrides ReadOnly Property Count As Integer
             Get

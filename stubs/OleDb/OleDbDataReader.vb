@@ -40,7 +40,8 @@ Namespace Global.System.Data.OleDb
                 If element = "*" Then
                     tailles.Add(-1)
                 ElseIf etoile.Success Then
-                    Using compte As New SqliteCommand("SELECT COUNT(*) FROM pragma_table_info('" & etoile.Groups(1).Value & "')", commande.Connection)
+                    Using compte As New SqliteCommand("SELECT COUNT(*) FROM pragma_table_info(?)", commande.Connection)
+                        compte.Parameters.Add(New SqliteParameter With {.Value = etoile.Groups(1).Value})
                         tailles.Add(CInt(compte.ExecuteScalar()))
                     End Using
                 Else
@@ -228,9 +229,6 @@ Namespace Global.System.Data.OleDb
     ''' </summary>
     Public Class OleDbDataAdapter
         Inherits DbDataAdapter
-
-        Public Sub New()
-        End Sub
 
         Public Sub New(ByVal selectCommand As OleDbCommand)
             Me.SelectCommand = selectCommand

@@ -36,8 +36,8 @@
 typedef int (*notification)(int source, int evt, int cr, const char *message);
 
 struct file_info {
-    char *card, *name, *type, *user;
-    int format, code, size;
+    char *card, *name, *type;
+    int format;
 };
 
 struct context {
@@ -136,10 +136,7 @@ static int send_file(struct context *c, struct file_info *f, const char *bank, i
     while (code == OK && (n = fread(record, 1, length, in)) > 0) {
         if (c->stop) code = STOPPED;
         else if (fwrite(record, 1, n, out) != n || fputs("\r\n", out) < 0) code = LINE_CUT;
-        else {
-            f->size += n;
-            notify(c, 307, 0, "Enregistrement envoyé");
-        }
+        else notify(c, 307, 0, "Enregistrement envoyé");
     }
     if (code == LINE_CUT) c->internal = errno;
     if (in) fclose(in);
@@ -165,10 +162,7 @@ static int receive_file(struct context *c, struct file_info *f, const char *bank
         size_t n = strlen(line);
         if (c->stop) code = STOPPED;
         else if (fwrite(line, 1, n, out) != n) code = LINE_CUT;
-        else {
-            f->size += n;
-            if (line[n - 1] == '\n' || feof(in)) notify(c, 308, 0, "Enregistrement reçu");
-        }
+        else if (line[n - 1] == '\n' || feof(in)) notify(c, 308, 0, "Enregistrement reçu");
     }
     if (in) fclose(in);
     if (out && fclose(out) != 0 && code == OK) code = LINE_CUT;
@@ -210,7 +204,6 @@ static int exchange(struct context *c)
     const char *at;
     if (!bank || !*bank) bank = "etebac3_bank";
     c->code = c->internal = 0;
-    for (i = 0; i < c->files_count; i++) c->files[i].code = c->files[i].size = 0;
     at = c->remote ? strchr(c->remote, '@') : NULL;
     snprintf(number, sizeof number, "%.*s", at ? (int)(at - c->remote) : (int)strlen(c->remote ? c->remote : ""), c->remote ? c->remote : "");
     snprintf(message, sizeof message, "Appel %s@%s", at ? at + 1 : "", number);
@@ -220,7 +213,7 @@ static int exchange(struct context *c)
     notify(c, 301, code, "Connexion");
     for (i = 0; code == OK && i < c->files_count; i++) {
         if (!c->files[i].card || !c->files[i].name) continue;
-        code = c->files[i].code = exchange_file(c, &c->files[i], bank);
+        code = exchange_file(c, &c->files[i], bank);
     }
     notify(c, 309, 0, "Déconnexion");
     c->code = code;
@@ -271,7 +264,6 @@ int VEtb3FreeContext(int handle)
         free(c->files[i].card);
         free(c->files[i].name);
         free(c->files[i].type);
-        free(c->files[i].user);
     }
     free(c->remote);
     free(c->local);
@@ -281,15 +273,6 @@ int VEtb3FreeContext(int handle)
     free(c->debug_file);
     c->used = 0;
     return OK;
-}
-
-int VEtb3FilesExchange(int handle)
-{
-    struct context *c = get(handle);
-    if (!c) return INVALID_CONTEXT;
-    join(c);
-    c->stop = 0;
-    return exchange(c);
 }
 
 /* Runs the exchange in a thread; returns the thread's handle, 0 on failure. */
@@ -326,32 +309,6 @@ int StopThread(int handle, int thread)
     c->stop = 1;
     join(c);
     return OK;
-}
-
-/* Copies the version into the caller's buffer, no longer than the text it holds. */
-int VEtb3GetVersion(int handle, char *version)
-{
-    const char *text = "SimpleEtebac3c stand-in 1.0";
-    size_t room = version ? strlen(version) : 0;
-    if (!get(handle)) return INVALID_CONTEXT;
-    if (room > strlen(text)) room = strlen(text) + 1;
-    if (room > 0) {
-        memcpy(version, text, room - 1);
-        version[room - 1] = 0;
-    }
-    return OK;
-}
-
-int VEtb3GetCode(int handle)
-{
-    struct context *c = get(handle);
-    return c ? c->code : INVALID_CONTEXT;
-}
-
-int VEtbGetFilesInfoNumber(int handle)
-{
-    struct context *c = get(handle);
-    return c ? c->files_count : INVALID_CONTEXT;
 }
 
 int VEtb3SetFilesInfoNumber(int handle, int count)
@@ -403,12 +360,6 @@ int VEtb3SetNumber(int handle, int number)
     return OK;
 }
 
-int VEtb3GetNumber(int handle)
-{
-    struct context *c = get(handle);
-    return c ? c->number : INVALID_CONTEXT;
-}
-
 /* The file slot index of a context, or NULL. */
 static struct file_info *slot(int handle, int index)
 {
@@ -427,12 +378,6 @@ int VEtb3SetCarteAppel(int handle, int index, const char *card)
     return OK;
 }
 
-int VEtb3GetReturnCode(int handle, int index)
-{
-    SLOT_OR_FAIL(f);
-    return f->code;
-}
-
 int VEtb3SetFileName(int handle, int index, const char *name)
 {
     SLOT_OR_FAIL(f);
@@ -447,30 +392,11 @@ int VEtb3SetFileType(int handle, int index, const char *type)
     return OK;
 }
 
-int VEtb3SetUser(int handle, int index, const char *user)
-{
-    SLOT_OR_FAIL(f);
-    set_text(&f->user, user);
-    return OK;
-}
-
-int VEtb3GetRecordLength(int handle, int index)
-{
-    SLOT_OR_FAIL(f);
-    return record_length(f->card);
-}
-
 int VEtb3SetDataFormat(int handle, int index, int format)
 {
     SLOT_OR_FAIL(f);
     f->format = format;
     return OK;
-}
-
-int VEtb3GetExchangedFileSize(int handle, int index)
-{
-    SLOT_OR_FAIL(f);
-    return f->size;
 }
 
 int VEtb3SetCommParams(int handle, const char *remote, const char *local, int user_data_length,

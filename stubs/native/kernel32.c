@@ -193,7 +193,7 @@ static size_t after_line(struct ini *ini, int i)
     return p;
 }
 
-/* A NULL value deletes the key, a NULL key deletes the section. Returns non-zero on success. */
+/* Sets the key of the section to the value. Returns non-zero on success. */
 long WritePrivateProfileStringA(const char *section, const char *key, const char *value, const char *path)
 {
     struct ini ini;
@@ -201,30 +201,19 @@ long WritePrivateProfileStringA(const char *section, const char *key, const char
     size_t vs, ve;
     char *insert;
     const char *nl;
-    if (!section || !path) return 0;
+    if (!section || !key || !value || !path) return 0;
     load(&ini, path);
     nl = ini.length == 0 || strstr(ini.text, "\r\n") ? "\r\n" : "\n";
-    insert = malloc(strlen(section) + (key ? strlen(key) : 0) + (value ? strlen(value) : 0) + 16);
+    insert = malloc(strlen(section) + strlen(key) + strlen(value) + 16);
     header = find_section(&ini, section);
     if (header < 0) {
-        if (key && value) {
-            int joined = ini.length == 0 || ini.text[ini.length - 1] == '\n';
-            sprintf(insert, "%s[%s]%s%s=%s%s", joined ? "" : nl, section, nl, key, value, nl);
-            ok = save(&ini, path, ini.length, insert, ini.length);
-        }
-    } else if (!key) {
-        for (last = header + 1; last < ini.count && !is_section(&ini, last); last++)
-            ;
-        ok = save(&ini, path, ini.lines[header].start, "",
-                  last < ini.count ? ini.lines[last].start : ini.length);
+        int joined = ini.length == 0 || ini.text[ini.length - 1] == '\n';
+        sprintf(insert, "%s[%s]%s%s=%s%s", joined ? "" : nl, section, nl, key, value, nl);
+        ok = save(&ini, path, ini.length, insert, ini.length);
     } else if ((found = find_key(&ini, header, key, &vs, &ve)) >= 0) {
-        if (value) {
-            sprintf(insert, "%s", value);
-            ok = save(&ini, path, vs == ve ? ini.lines[found].end : vs, insert, ve);
-        } else {
-            ok = save(&ini, path, ini.lines[found].start, "", after_line(&ini, found));
-        }
-    } else if (value) {
+        sprintf(insert, "%s", value);
+        ok = save(&ini, path, vs == ve ? ini.lines[found].end : vs, insert, ve);
+    } else {
         /* The new key goes after the last line of the section that is not blank. */
         last = header;
         for (i = header + 1; i < ini.count && !is_section(&ini, i); i++) {

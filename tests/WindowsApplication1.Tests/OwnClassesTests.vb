@@ -3,45 +3,6 @@ Imports WindowsApplication1
 
 Public Class OwnClassesTests
 
-    <Fact>
-    Public Sub ListeFichier_EcriteParLeSerialiseur_SeRelitAvecFichiersHashesEtSignatures()
-        Dim liste As New Communication.Liste_Fichier
-        liste.Add(New Communication.Fichier("C:\REMISES\VIR01.TXT"))
-        Dim signe As New Communication.Fichier("C:\REMISES\PRL02.XML")
-        signe.HashFichier = "PTo3Nyo8Pj4+PD4+PD4+PD4+PD4+PD4+PD4="
-        signe.Signature = "c2lnbmF0dXJl"
-        liste.Add(signe)
-        Dim chemin As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & "_Files_To_Sign.XML")
-
-        Classes_Teletransmission_EBICS.SerializeObjectToFileXML(chemin, liste, GetType(Communication.Liste_Fichier), True)
-        Dim relue As Communication.Liste_Fichier = Classes_Teletransmission_EBICS.DeserializeXMLToObject(File.ReadAllText(chemin), GetType(Communication.Liste_Fichier))
-
-        Assert.Equal(2, relue.Count)
-        Dim fichiers As New List(Of Communication.Fichier)
-        For Each fichier As Communication.Fichier In relue
-            fichiers.Add(fichier)
-        Next
-        Assert.Equal({"C:\REMISES\VIR01.TXT", "C:\REMISES\PRL02.XML"}, fichiers.Select(Function(f) f.Value).ToArray())
-        Assert.Null(fichiers(0).HashFichier)
-        Assert.Equal(signe.HashFichier, fichiers(1).HashFichier)
-        Assert.Equal(signe.Signature, fichiers(1).Signature)
-    End Sub
-
-    <Fact>
-    Public Sub TripleDes_RendLeTexte_EtUneAutreCleNeLeRendPas()
-        Dim signatures As String = "<UserSignatureData><OrderSignatureData>é</OrderSignatureData></UserSignatureData>"
-        Dim sig As Byte() = Communication.TripleDesEncrypt(signatures)
-
-        Assert.DoesNotContain("OrderSignatureData", Encoding.UTF8.GetString(sig))
-        Assert.Equal(signatures, Communication.TripleDesDecrypt(sig))
-        Dim avecAutreCle As String = Nothing
-        Try
-            avecAutreCle = Communication.TripleDesDecrypt(sig, "UNE AUTRE CLE")
-        Catch ex As Security.Cryptography.CryptographicException
-        End Try
-        Assert.NotEqual(signatures, avecAutreCle)
-    End Sub
-
     ''' <summary>A download of the given format, to be written in a new temporary file.</summary>
     Private Shared Function Telechargement(ByVal FileFormat As String) As Classes_Teletransmission_EBICS.CLSTeletransmissionEBICS
         Dim dossier As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))

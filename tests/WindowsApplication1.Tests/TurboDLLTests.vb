@@ -58,8 +58,8 @@ Public Class TurboDLLTests
 
             Assert.Equal(1, Acces_Donnees.InsertionRelanceSansOperation(remise))
 
-            Dim relance As Data.DataTable = BaseDeDonnees.RecupererDonneesBase("SELECT NOM_SERVEUR, NOM_OPERATION, TAILLE, ORDERTYPE FROM RELANCE WHERE IDEXE=" & General.gintIDEXE,
-                                                                          Acces_Donnees.ListeModule.ModuleTransmission.ValeurModule, False, Nothing, -1, Nothing, Nothing)
+            Dim relance As Data.DataTable = BaseDeDonnees.RecupererDonneesBase("SELECT NOM_SERVEUR, NOM_OPERATION, TAILLE, ORDERTYPE FROM RELANCE WHERE IDEXE = @IDEXE",
+                                                                          Acces_Donnees.ListeModule.ModuleTransmission.ValeurModule, False, Nothing, -1, {New SqlParameter("@IDEXE", General.gintIDEXE)}.ToList(), Nothing)
             Dim ligne As Data.DataRow = Assert.Single(relance.Rows.Cast(Of Data.DataRow)())
             Assert.Equal("BANQUE CONTENU", ligne("NOM_SERVEUR"))
             Assert.Equal("VIR 30004 pain.xxx.cfonb160", ligne("NOM_OPERATION"))
@@ -90,15 +90,15 @@ Public Class TurboDLLTests
             Crypto.ValiderCeFlux(flux)
 
             Dim empreinte As String = Convert.ToBase64String(TurboDLL.TSS.CalculHashFichierAValider(flux))
-            Dim suivi As Data.DataRow = BaseDeDonnees.RecupererDonneesDataRow("SELECT ETAT, ACTEUR, NOM_FICHIER FROM SYNC_FILE_TSS WHERE HASH_B64 = '" & empreinte & "'",
-                                                                         AccesModules.ListeModule.ModuleTSS.BDD(), Nothing, False, -1, Nothing, Nothing)
+            Dim suivi As Data.DataRow = BaseDeDonnees.RecupererDonneesDataRow("SELECT ETAT, ACTEUR, NOM_FICHIER FROM SYNC_FILE_TSS WHERE HASH_B64 = @HASH_B64",
+                                                                         AccesModules.ListeModule.ModuleTSS.BDD(), Nothing, False, -1, {New SqlParameter("@HASH_B64", empreinte)}.ToList(), Nothing)
             Assert.NotNull(suivi)
             Assert.Equal("ACCEPTED", suivi("ETAT"))
             Assert.Equal("_DEFAULT_ (Suite Entreprise)", suivi("ACTEUR"))
             Assert.Equal(Path.GetFileName(flux), suivi("NOM_FICHIER"))
 
-            Dim journal As Data.DataTable = BaseDeDonnees.RecupererDonneesBase("SELECT MODULE, CODE_ACTION, VALEUR, UTILISATEUR FROM LOG WHERE ELEMENT = '" & Path.GetFileName(flux) & "'",
-                                                                          General.ListeBDD.LOG, False, Nothing, -1, Nothing, Nothing)
+            Dim journal As Data.DataTable = BaseDeDonnees.RecupererDonneesBase("SELECT MODULE, CODE_ACTION, VALEUR, UTILISATEUR FROM LOG WHERE ELEMENT = @ELEMENT",
+                                                                          General.ListeBDD.LOG, False, Nothing, -1, {New SqlParameter("@ELEMENT", Path.GetFileName(flux))}.ToList(), Nothing)
             Dim action As Data.DataRow = Assert.Single(journal.Rows.Cast(Of Data.DataRow)())
             Assert.Equal("TSS", action("MODULE"))
             Assert.Equal(CInt(GestionLogs.CodeActionLog.Action_Visualisation), CInt(action("CODE_ACTION")))
