@@ -25,6 +25,28 @@ Public Class DossierExecution
     End Sub
 End Class
 
+''' <summary>
+''' Rows of a run folder's base for the tests that start the program: one statement, its values as
+''' parameters, through the program's Access provider (reached late-bound, as its OleDb names are also
+''' in System.Data).
+''' </summary>
+Friend Module BaseDeTest
+    Friend Sub Executer(ByVal fichier As String, ByVal sql As String, ByVal ParamArray valeurs() As Object)
+        Dim connexion As Object = Activator.CreateInstance(GetType(TurboDLL.BaseDeDonnees).Assembly.GetType("System.Data.OleDb.OleDbConnection", True), "Data Source=" & fichier)
+        Try
+            connexion.Open()
+            Dim commande As Object = connexion.CreateCommand()
+            commande.CommandText = sql
+            For Each valeur As Object In valeurs
+                commande.Parameters.AddWithValue("?", valeur)
+            Next
+            commande.ExecuteNonQuery()
+        Finally
+            connexion.Dispose()
+        End Try
+    End Sub
+End Module
+
 Public Class AccessBasesTests
     Implements IClassFixture(Of DossierExecution)
 

@@ -46,8 +46,10 @@ Public Class Etebac3Tests
         Return CStr(General.RecupererDonneesBase_obsolete("SELECT OK FROM RELANCE WHERE NOM_FICHIER='" & fichier & "' AND IDEXE=" & General.gintIDEXE, False, "").Rows(0)("OK"))
     End Function
 
-    Private Function Messages() As String()
-        Return General.FrmDialogCommunication.LstMessage.Items.Cast(Of Object)().Select(Function(m) m.ToString()).ToArray()
+    ' The last lines of the communication window: earlier runs of the same process may stand before them.
+    Private Function Messages(Optional ByVal derniers As Integer = Integer.MaxValue) As String()
+        Dim lignes As String() = General.FrmDialogCommunication.LstMessage.Items.Cast(Of Object)().Select(Function(m) m.ToString()).ToArray()
+        Return lignes.Skip(Math.Max(0, lignes.Length - derniers)).ToArray()
     End Function
 
     <Fact>
@@ -61,7 +63,7 @@ Public Class Etebac3Tests
             Assert.Equal("OK", Lancer("X28", 31, "A", "A   0160 CLIENT01", remise))
             ' The device sends the Temp copy, records back to back, and the bank keeps a record a line.
             Assert.Equal(File.ReadAllBytes(remise), File.ReadAllBytes(Path.Combine(mBanque, "VIR160.txt.~~~")))
-            Assert.Equal({"Appel du numéro Transpac 196288927", " ... OK", "Envoi de la carte paramètre", " ... OK", "Attente de la réponse du serveur", " ... OK", "Envoi du fichier VIR160.txt", " ... OK"}, Messages())
+            Assert.Equal({"Appel du numéro Transpac 196288927", " ... OK", "Envoi de la carte paramètre", " ... OK", "Attente de la réponse du serveur", " ... OK", "Envoi du fichier VIR160.txt", " ... OK"}, Messages(8))
 
             Dim releve As String = Path.Combine(mDossier.Dossier, "REMISES", "RELEVE120.txt")
             File.WriteAllText(Path.Combine(mBanque, "RELEVE120.txt"), "01" & New String("R"c, 118) & vbCrLf & "07" & New String("S"c, 118) & vbCrLf)
@@ -82,7 +84,7 @@ Public Class Etebac3Tests
             File.WriteAllText(remise, New String("X"c, 160) & vbCrLf)
 
             Assert.Equal("Connexion au serveur impossible", Lancer("X28", 33, "A", "A   0160 CLIENT01", remise))
-            Assert.Equal({"Appel du numéro Transpac 196288927", " ... Echec"}, Messages())
+            Assert.Equal({"Appel du numéro Transpac 196288927", " ... Echec"}, Messages(2))
         Finally
             General.FermetureBases()
         End Try

@@ -88,10 +88,14 @@ Public Class FtpTransportTests
         Lancer("sh", """" & Path.Combine(Racine.FullName, "002_WindowsApplication1", "runfolder", "layout.sh") & """ """ & Run & """ """ & AppDomain.CurrentDomain.BaseDirectory & """", Racine.FullName)
         Dim Remise As String = Path.Combine(Run, "REMISES", "pain.xml")
         File.WriteAllText(Remise, "<Document>virement</Document>")
-        Lancer("sqlite3", """" & Path.Combine(Run, "Donnees", "SE_ETEW.accdb") & """ ""INSERT INTO SERVEUR (ID_SERVEUR, NOM_SERVEUR, TYPE_SERVEUR) VALUES (7, 'SWIFT', 'SWIFTNet');" &
-            " INSERT INTO OPERATION (ID_OPERATION, ID_SERVEUR, NOM_OPERATION, NOM_FICHIER, TYPE_SERVEUR, SENS_TRANSFERT, PLAGE_HORAIRE, SEQUENCE) VALUES (7, 7, 'ENVOI', '" & Remise & "', 'SWIFTNet', 'A', 'non', '0'), (8, 7, 'RECEPTION', '" & Path.Combine(Run, "AFB", "recu.xml") & "', 'SWIFTNet', 'R', 'non', '0');" &
-            " INSERT INTO SERV_SWIFT VALUES (7, 'localhost', '2222', 'swifttest', 'swifttest', 'SFTP');" &
-            " INSERT INTO OPE_SWIFT VALUES (7, 'pain.001.001.03', 'cn=banque', 'swift.corp.fa', 'SwCompression=None', 'cn=client', 'BANKFRPPXXX', NULL), (8, 'camt.053.001.02', 'cn=banque', 'swift.corp.fa', 'SwCompression=None', 'cn=client', 'BANKFRPPXXX', NULL);""", Run)
+        Dim Base As String = Path.Combine(Run, "Donnees", "SE_ETEW.accdb")
+        BaseDeTest.Executer(Base, "INSERT INTO SERVEUR (ID_SERVEUR, NOM_SERVEUR, TYPE_SERVEUR) VALUES (?, ?, ?)", 7, "SWIFT", "SWIFTNet")
+        For Each Ligne As Object() In {New Object() {7, "ENVOI", Remise, "A", "pain.001.001.03"}, New Object() {8, "RECEPTION", Path.Combine(Run, "AFB", "recu.xml"), "R", "camt.053.001.02"}}
+            BaseDeTest.Executer(Base, "INSERT INTO OPERATION (ID_OPERATION, ID_SERVEUR, NOM_OPERATION, NOM_FICHIER, TYPE_SERVEUR, SENS_TRANSFERT, PLAGE_HORAIRE, SEQUENCE) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
+                                Ligne(0), 7, Ligne(1), Ligne(2), "SWIFTNet", Ligne(3), "non", "0")
+            BaseDeTest.Executer(Base, "INSERT INTO OPE_SWIFT VALUES (?, ?, ?, ?, ?, ?, ?, NULL)", Ligne(0), Ligne(4), "cn=banque", "swift.corp.fa", "SwCompression=None", "cn=client", "BANKFRPPXXX")
+        Next
+        BaseDeTest.Executer(Base, "INSERT INTO SERV_SWIFT VALUES (?, ?, ?, ?, ?, ?)", 7, "localhost", "2222", "swifttest", "swifttest", "SFTP")
         Dim Depot As String = Path.Combine(DossierServeurs, "swift", "duCLIENT")
         For Each Ancien As String In Directory.GetFiles(Depot)
             File.Delete(Ancien)

@@ -95,14 +95,15 @@ Public Class HardwareCertificateTests
         Executer("bash", Chemin("stubs/Bank/start-bank.sh") & " " & port & " """ & mBanque & """")
         mUrl = "http://127.0.0.1:" & port & "/ebics"
         Dim cle As String = Path.Combine(mRun, "key") & "/"
-        Base("INSERT INTO SERVEUR (ID_SERVEUR, NOM_SERVEUR, CODE_BANQUE, TYPE_SERVEUR) VALUES (1, 'BANQUE', '30001', 'EBICS');" &
-             "INSERT INTO SERV_EBICS (ID_SERVEUR, URL, HOSTID, PAYS, VERSION_SERV, PROFIL_T_ALLER, PROFIL_T_RETOUR) VALUES (1, '" & mUrl & "', 'HOSTLOC', 'FR', '2.4', 0, 0);" &
-             "INSERT INTO SERV_EBICS_PROFIL (ID_PROFIL, ID_SERVEUR, NOM_PROFIL_SE, USERID, PARTNERID, CERT_AUTH_CONFIG, CERT_ENCR_CONFIG, CERT_SIGN_CONFIG) VALUES (1, 1, '_DEFAULT_', 'USER1', 'PARTNER1', 'PKCS12;" & cle & "auth.p12', 'PKCS12;" & cle & "encr.p12', " &
-             "'PKCS11;CN=Token Tests;SN=" & mCertificat.SerialNumber & ";Provider=" & Bibliotheque & ";PEM=" & Convert.ToBase64String(mCertificat.RawData) & "');")
+        Base("INSERT INTO SERVEUR (ID_SERVEUR, NOM_SERVEUR, CODE_BANQUE, TYPE_SERVEUR) VALUES (?, ?, ?, ?)", 1, "BANQUE", "30001", "EBICS")
+        Base("INSERT INTO SERV_EBICS (ID_SERVEUR, URL, HOSTID, PAYS, VERSION_SERV, PROFIL_T_ALLER, PROFIL_T_RETOUR) VALUES (?, ?, ?, ?, ?, ?, ?)", 1, mUrl, "HOSTLOC", "FR", "2.4", 0, 0)
+        Base("INSERT INTO SERV_EBICS_PROFIL (ID_PROFIL, ID_SERVEUR, NOM_PROFIL_SE, USERID, PARTNERID, CERT_AUTH_CONFIG, CERT_ENCR_CONFIG, CERT_SIGN_CONFIG) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
+             1, 1, "_DEFAULT_", "USER1", "PARTNER1", "PKCS12;" & cle & "auth.p12", "PKCS12;" & cle & "encr.p12",
+             "PKCS11;CN=Token Tests;SN=" & mCertificat.SerialNumber & ";Provider=" & Bibliotheque & ";PEM=" & Convert.ToBase64String(mCertificat.RawData))
     End Sub
 
-    Private Sub Base(ByVal sql As String)
-        Executer("sqlite3", """" & Path.Combine(mRun, "Donnees", "SE_ETEW.accdb") & """ """ & sql & """")
+    Private Sub Base(ByVal sql As String, ByVal ParamArray valeurs() As Object)
+        BaseDeTest.Executer(Path.Combine(mRun, "Donnees", "SE_ETEW.accdb"), sql, valeurs)
     End Sub
 
     Private Function Ordre(ByVal type As String) As String
@@ -169,8 +170,9 @@ Public Class HardwareCertificateTests
         Initialiser()
         Dim virement As String = Path.Combine(mDossier, "virement.txt")
         File.WriteAllText(virement, "0302    0000001  VIREMENT" & vbCrLf)
-        Base("INSERT INTO OPERATION (ID_OPERATION, ID_SERVEUR, NOM_OPERATION, NOM_FICHIER, TYPE_SERVEUR, SENS_TRANSFERT, PLAGE_HORAIRE, SEQUENCE) VALUES (1, 1, 'Virements', '" & virement & "', 'EBICS', 'A', 'non', '0');" &
-             "INSERT INTO OPE_EBICS (ID_OPERATION, ORDER_TYPE, _PARAMETERS, FILE_FORMAT) VALUES (1, 'FUL', '', 'pain.001.001.03');")
+        Base("INSERT INTO OPERATION (ID_OPERATION, ID_SERVEUR, NOM_OPERATION, NOM_FICHIER, TYPE_SERVEUR, SENS_TRANSFERT, PLAGE_HORAIRE, SEQUENCE) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
+             1, 1, "Virements", virement, "EBICS", "A", "non", "0")
+        Base("INSERT INTO OPE_EBICS (ID_OPERATION, ORDER_TYPE, _PARAMETERS, FILE_FORMAT) VALUES (?, ?, ?, ?)", 1, "FUL", "", "pain.001.001.03")
         Demarrer("/ido+1")
         Pin("1234")
         Cliquer("^Quitter$")
@@ -185,7 +187,7 @@ Public Class HardwareCertificateTests
         Banque()
         Initialiser()
         Dim cle As String = Path.Combine(mRun, "key") & "/"
-        Base("UPDATE SERV_EBICS_PROFIL SET CERT_AUTH_CONFIG_NEW = 'PKCS12;" & cle & "auth2.p12', CERT_ENCR_CONFIG_NEW = 'PKCS12;" & cle & "encr2.p12', CERT_SIGN_CONFIG_NEW = CERT_SIGN_CONFIG;")
+        Base("UPDATE SERV_EBICS_PROFIL SET CERT_AUTH_CONFIG_NEW = ?, CERT_ENCR_CONFIG_NEW = ?, CERT_SIGN_CONFIG_NEW = CERT_SIGN_CONFIG", "PKCS12;" & cle & "auth2.p12", "PKCS12;" & cle & "encr2.p12")
         Dim commandes As String = Path.Combine(mDossier, "renouvellement.txt")
         File.WriteAllText(commandes, Ordre("HCS") & vbCrLf)
         Demarrer("/renewcerthard+ ""certificate=Token Tests;file=" & commandes & """")
