@@ -82,7 +82,7 @@ Public Class AccessBasesTests
                     70, 7, "Releve test", releve, "EBICS", "R", "non", "0")
             Inserer("INSERT INTO OPE_EBICS (ID_OPERATION, ORDER_TYPE, _PARAMETERS, FILE_FORMAT) VALUES (?, ?, ?, ?)", 70, "FDL", "", "camt.053")
 
-            Dim operation As Data.DataTable = General.RecupererDonneesBase_obsolete("SELECT * FROM OPERATION WHERE ID_OPERATION =" & 70 & ";", False, "")
+            Dim operation As Data.DataTable = General.RecupererDonneesBase_obsolete("SELECT * FROM OPERATION WHERE ID_OPERATION = 70;", False, "")
             Assert.Equal(1, Acces_Donnees.InsertionRelance(operation.Rows(0)))
             ' The row now marks the file as being sent, for other executions only.
             Assert.True(General.IsFichierDejaEnEnvoi(releve, General.gintIDEXE + 1))

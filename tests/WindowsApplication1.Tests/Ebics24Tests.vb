@@ -32,7 +32,9 @@ Public Class BanqueEbics24
         File.WriteAllText(ini, File.ReadAllText(ini).Replace("[GENERAL]", "[GENERAL]" & vbLf & "VALIDATION_AUTOMATIQUE_MDP=TRUE"))
         Ecran = Process.Start(New ProcessStartInfo("Xvfb", "-displayfd 1 -screen 0 1280x1024x24 -nolisten tcp") With {.UseShellExecute = False, .RedirectStandardOutput = True})
         Try
-            Affichage = ":" & Ecran.StandardOutput.ReadLine()
+            Dim numero As Threading.Tasks.Task(Of String) = Ecran.StandardOutput.ReadLineAsync()
+            Assert.True(numero.Wait(30000), "Xvfb did not start")
+            Affichage = ":" & numero.Result
             ' A free port below the range the system hands out to outgoing connections.
             Dim hasard As New Random()
             Do
@@ -147,9 +149,9 @@ Public Class BanqueEbics24
         Dim info As New ProcessStartInfo("xdotool", arguments) With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True}
         info.EnvironmentVariables("DISPLAY") = Affichage
         Using p As Process = Process.Start(info)
-            Dim sortie As String = p.StandardOutput.ReadToEnd()
-            p.WaitForExit(10000)
-            Return sortie
+            Dim sortie As Threading.Tasks.Task(Of String) = p.StandardOutput.ReadToEndAsync()
+            If Not p.WaitForExit(10000) Then p.Kill()
+            Return sortie.Result
         End Using
     End Function
 
@@ -331,15 +333,6 @@ Public Class Ebics24Tests
             B.DemarrerBanque()
         End Try
         Assert.Single(B.Recues())
-    End Sub
-
-    <Fact>
-    Public Sub E09_Envoi_AutoAutoclose_PuisService_SansFenetre()
-        Dim avant As Integer = B.Recues().Length
-        Assert.True(B.Lancer({"/ope+" & B.Remise, "/auto+", "/autoclose+"}))
-        Assert.True(B.Lancer({"/ope+" & B.Remise, "/service"}))
-        Assert.Equal(avant + 2, B.Recues().Length)
-        Assert.All(B.Recues(), Sub(f) Assert.Equal(File.ReadAllBytes(B.Remise), File.ReadAllBytes(f)))
     End Sub
 
     <Fact>

@@ -147,8 +147,9 @@ Public Class BanqueEbics30
                         Thread.Sleep(500)
                         Dim recherche As New ProcessStartInfo("xdotool", "search --onlyvisible --name """ & boite & """") With {.UseShellExecute = False, .RedirectStandardOutput = True}
                         Using outil As Process = Process.Start(recherche)
-                            fenetre = outil.StandardOutput.ReadToEnd().Split(ControlChars.Lf)(0).Trim()
-                            outil.WaitForExit()
+                            Dim sortieOutil As Threading.Tasks.Task(Of String) = outil.StandardOutput.ReadToEndAsync()
+                            If Not outil.WaitForExit(10000) Then outil.Kill()
+                            fenetre = sortieOutil.Result.Split(ControlChars.Lf)(0).Trim()
                         End Using
                     End While
                     Assert.True(fenetre <> "", "no message box " & boite & vbLf & sortie.ToString())
@@ -211,7 +212,7 @@ Public Class Ebics30Tests
     Public Sub Hpb_GardeLesClesDeLaBanqueSansQuestionQuandEllesSontEnListeBlanche()
         B.Pret(2)
 
-        Dim hpb As String = Text.Encoding.UTF8.GetString(Convert.FromBase64String(Convert.ToString(B.Requete("Donnees/SE_ETEW.accdb", "SELECT HPB FROM SERV_EBICS WHERE ID_SERVEUR = 2"))))
+        Dim hpb As String = Text.Encoding.UTF8.GetString(Convert.FromBase64String(Convert.ToString(B.Requete("Donnees/SE_ETEW.accdb", "SELECT HPB FROM SERV_EBICS WHERE ID_SERVEUR = ?", 2))))
         Assert.Equal(File.ReadAllText(Path.Combine(B.Dossier, "log", "HOST30.HPB")), hpb)
         Dim cles As String = File.ReadAllText(Path.Combine(B.Banque, "bank-keys.xml"))
         For Each certificat As Match In Regex.Matches(cles, "certificate=""([^""]+)""")

@@ -43,7 +43,11 @@ Public Class Etebac3Tests
         Acces_Donnees.Initialisation_Relance(fichier, "ope")
         General.FrmDialogCommunication = New FormDialogCommunication
         General.FrmDialogCommunication.Lancement_communication()
-        Return CStr(General.RecupererDonneesBase_obsolete("SELECT OK FROM RELANCE WHERE NOM_FICHIER='" & fichier & "' AND IDEXE=" & General.gintIDEXE, False, "").Rows(0)("OK"))
+        Dim statut As Object = TurboDLL.BaseDeDonnees.objConnTRANS.CreateCommand()
+        statut.CommandText = "SELECT OK FROM RELANCE WHERE NOM_FICHIER = ? AND IDEXE = ?"
+        statut.Parameters.AddWithValue("?", fichier)
+        statut.Parameters.AddWithValue("?", General.gintIDEXE)
+        Return CStr(statut.ExecuteScalar())
     End Function
 
     ' The last lines of the communication window: earlier runs of the same process may stand before them.
@@ -150,7 +154,9 @@ Public Class PasserelleEtebac3
         Directory.CreateDirectory(DossierBanque)
         Dim exeBanque As String = Directory.GetFiles(Path.Combine(racine.FullName, "stubs", "Bank", "bin"), "Bank.exe", SearchOption.AllDirectories).First()
         Banque = Diagnostics.Process.Start(New Diagnostics.ProcessStartInfo("mono", """" & exeBanque & """ " & port & " """ & DossierBanque & """") With {.UseShellExecute = False, .RedirectStandardOutput = True})
-        Assert.Contains("listening", Banque.StandardOutput.ReadLine())
+        Dim ligne As Threading.Tasks.Task(Of String) = Banque.StandardOutput.ReadLineAsync()
+        Assert.True(ligne.Wait(60000), "the bank stand-in did not start")
+        Assert.Contains("listening", ligne.Result)
     End Sub
 
     ''' <summary>Runs a command; True when it ends well within two minutes, else it is killed.</summary>

@@ -37,10 +37,10 @@ Public Class HardwareCertificateTests
 
     Private Shared Function Executer(ByVal programme As String, ByVal arguments As String) As String
         Using outil As Process = Process.Start(New ProcessStartInfo(programme, arguments) With {.UseShellExecute = False, .RedirectStandardOutput = True})
-            Dim sortie As String = outil.StandardOutput.ReadToEnd()
-            Assert.True(outil.WaitForExit(120000))
-            Assert.True(outil.ExitCode = 0, programme & " " & arguments)
-            Return sortie.Trim()
+            Dim sortie As Tasks.Task(Of String) = outil.StandardOutput.ReadToEndAsync()
+            If Not outil.WaitForExit(120000) Then outil.Kill()
+            Assert.True(outil.HasExited AndAlso outil.ExitCode = 0, programme & " " & arguments)
+            Return sortie.Result.Trim()
         End Using
     End Function
 
@@ -61,8 +61,9 @@ Public Class HardwareCertificateTests
         Dim limite As DateTime = DateTime.Now.AddSeconds(60)
         Do
             Dim trouve = Process.Start(New ProcessStartInfo("xdotool", "search --pid " & mProgramme.Id & " --onlyvisible --name """ & nom & """") With {.UseShellExecute = False, .RedirectStandardOutput = True})
-            Dim id As String = trouve.StandardOutput.ReadToEnd().Split(ControlChars.Lf)(0).Trim()
-            trouve.WaitForExit()
+            Dim sortie As Tasks.Task(Of String) = trouve.StandardOutput.ReadToEndAsync()
+            If Not trouve.WaitForExit(10000) Then trouve.Kill()
+            Dim id As String = sortie.Result.Split(ControlChars.Lf)(0).Trim()
             If id <> "" Then Return id
             Assert.True(DateTime.Now < limite AndAlso Not mProgramme.HasExited, "no window " & nom)
             Thread.Sleep(300)

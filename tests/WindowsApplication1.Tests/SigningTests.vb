@@ -22,7 +22,7 @@ Public Class DossierSignature
             racine = racine.Parent
         End While
         Using layout = Process.Start(New ProcessStartInfo("sh", """" & Path.Combine(racine.FullName, "002_WindowsApplication1", "runfolder", "layout.sh") & """ """ & Dossier & """ """ & AppDomain.CurrentDomain.BaseDirectory & """") With {.UseShellExecute = False})
-            layout.WaitForExit()
+            Assert.True(layout.WaitForExit(120000))
             Assert.Equal(0, layout.ExitCode)
         End Using
         General.GMode_automatique = True
@@ -41,8 +41,8 @@ Public Class DossierSignature
 
         Dim jeton As String = Path.Combine(Dossier, "jeton")
         Using creation = Process.Start(New ProcessStartInfo("sh", """" & Path.Combine(racine.FullName, "tests", "servers", "softhsm-token.sh") & """ """ & jeton & """") With {.UseShellExecute = False, .RedirectStandardOutput = True})
-            creation.StandardOutput.ReadToEnd()
-            creation.WaitForExit()
+            Dim sortie As Threading.Tasks.Task(Of String) = creation.StandardOutput.ReadToEndAsync()
+            Assert.True(creation.WaitForExit(120000))
             Assert.Equal(0, creation.ExitCode)
         End Using
         ConfigurationJeton = Path.Combine(jeton, "softhsm2.conf")
@@ -58,10 +58,10 @@ Public Class DossierSignature
 
     ''' <summary>Server ID_SERVEUR of bank code 99&lt;id&gt;, where the _DEFAULT_ profile signs with that certificate.</summary>
     Private Shared Sub Serveur(ByVal id As Integer, ByVal configuration As String, ByVal certificat As X509Certificate2)
-        Executer("INSERT INTO SERVEUR (ID_SERVEUR, NOM_SERVEUR, CODE_BANQUE, TYPE_SERVEUR) VALUES (@ID, 'BANQUE SIGNATURE', @CODE, 'EBICS')", New SqlParameter("@ID", id), New SqlParameter("@CODE", "99" & id))
-        Executer("INSERT INTO SERV_EBICS (ID_SERVEUR, URL, HOSTID, PAYS) VALUES (@ID, 'http://127.0.0.1/ebics', 'HOSTSIGN', 'FR')", New SqlParameter("@ID", id))
-        Executer("INSERT INTO SERV_EBICS_PROFIL (ID_PROFIL, ID_SERVEUR, NOM_PROFIL_SE, USERID, PARTNERID, CERT_SIGN_CONFIG, CERT_SIGN_X509) VALUES (@ID, @ID2, '_DEFAULT_', 'USERSIGN', 'PARTSIGN', @CONFIG, @X509)",
-                 New SqlParameter("@ID", id), New SqlParameter("@ID2", id), New SqlParameter("@CONFIG", configuration), New SqlParameter("@X509", Convert.ToBase64String(certificat.RawData)))
+        Executer("INSERT INTO SERVEUR (ID_SERVEUR, NOM_SERVEUR, CODE_BANQUE, TYPE_SERVEUR) VALUES (@ID, @NOM, @CODE, @TYPE)", New SqlParameter("@ID", id), New SqlParameter("@NOM", "BANQUE SIGNATURE"), New SqlParameter("@CODE", "99" & id), New SqlParameter("@TYPE", "EBICS"))
+        Executer("INSERT INTO SERV_EBICS (ID_SERVEUR, URL, HOSTID, PAYS) VALUES (@ID, @URL, @HOSTID, @PAYS)", New SqlParameter("@ID", id), New SqlParameter("@URL", "http://127.0.0.1/ebics"), New SqlParameter("@HOSTID", "HOSTSIGN"), New SqlParameter("@PAYS", "FR"))
+        Executer("INSERT INTO SERV_EBICS_PROFIL (ID_PROFIL, ID_SERVEUR, NOM_PROFIL_SE, USERID, PARTNERID, CERT_SIGN_CONFIG, CERT_SIGN_X509) VALUES (@ID, @ID2, @PROFIL, @USERID, @PARTNERID, @CONFIG, @X509)",
+                 New SqlParameter("@ID", id), New SqlParameter("@ID2", id), New SqlParameter("@PROFIL", "_DEFAULT_"), New SqlParameter("@USERID", "USERSIGN"), New SqlParameter("@PARTNERID", "PARTSIGN"), New SqlParameter("@CONFIG", configuration), New SqlParameter("@X509", Convert.ToBase64String(certificat.RawData)))
     End Sub
 
     ''' <summary>One row written through the program's own access to the transmission base.</summary>
@@ -110,9 +110,9 @@ Public Class SigningTests
 
     Private Shared Function XDoTool(ByVal arguments As String) As String
         Using outil = Process.Start(New ProcessStartInfo("xdotool", arguments) With {.UseShellExecute = False, .RedirectStandardOutput = True})
-            Dim sortie As String = outil.StandardOutput.ReadToEnd()
-            outil.WaitForExit()
-            Return sortie.Trim()
+            Dim sortie As Threading.Tasks.Task(Of String) = outil.StandardOutput.ReadToEndAsync()
+            If Not outil.WaitForExit(10000) Then outil.Kill()
+            Return sortie.Result.Trim()
         End Using
     End Function
 
@@ -170,8 +170,8 @@ Public Class SigningTests
         End Try
         VerifierSignature(fichier, mDossier.Certificat)
         ' The signing is logged (code SignatureDeFichier) with the whole .sig file as its value.
-        Dim journal As Data.DataRow = TurboDLL.BaseDeDonnees.RecupererDonneesDataRow("SELECT VALEUR FROM LOG WHERE ELEMENT = @ELEMENT AND CODE_ACTION = 3", "1200", Nothing, False, -1,
-                                                                                 New List(Of SqlParameter) From {New SqlParameter("@ELEMENT", fichier)})
+        Dim journal As Data.DataRow = TurboDLL.BaseDeDonnees.RecupererDonneesDataRow("SELECT VALEUR FROM LOG WHERE ELEMENT = @ELEMENT AND CODE_ACTION = @CODE_ACTION", "1200", Nothing, False, -1,
+                                                                                 New List(Of SqlParameter) From {New SqlParameter("@ELEMENT", fichier), New SqlParameter("@CODE_ACTION", 3)})
         Assert.Equal(Convert.ToBase64String(File.ReadAllBytes(fichier & ".sig")), journal("VALEUR"))
     End Sub
 
@@ -225,12 +225,13 @@ Public Class SigningTests
             Assert.True(double_.BtnOK.Enabled)
             Assert.Contains("Certificat : _DEFAULT_", double_.LblMessage.Text)
         End Using
-        DossierSignature.Executer("INSERT INTO SIGN_PROFIL (PROFIL_SE, DROITS_S, DROITS_T, MONTANT_SIMPLE_SIGNATURE, MONTANT_DOUBLE_SIGNATURE) VALUES ('HORS_PANIER', 1, 0, 10000, 50000)")
+        DossierSignature.Executer("INSERT INTO SIGN_PROFIL (PROFIL_SE, DROITS_S, DROITS_T, MONTANT_SIMPLE_SIGNATURE, MONTANT_DOUBLE_SIGNATURE) VALUES (@PROFIL_SE, @DROITS_S, @DROITS_T, @SIMPLE, @DOUBLE)",
+                                  New SqlParameter("@PROFIL_SE", "HORS_PANIER"), New SqlParameter("@DROITS_S", 1), New SqlParameter("@DROITS_T", CObj(0)), New SqlParameter("@SIMPLE", 10000), New SqlParameter("@DOUBLE", 50000))
         Using horsPanier As New FormSignature(Remise(1500), "HORS_PANIER")
             Assert.False(horsPanier.BtnOK.Enabled)
             Assert.Contains("n'est pas habilité à signer les remises de type VIR", horsPanier.LblMessage.Text)
         End Using
-        DossierSignature.Executer("INSERT INTO SIGN_SUPER_SIGNATAIRE (ID_SERVICE, PROFIL_SE) VALUES (1, 'HORS_PANIER')")
+        DossierSignature.Executer("INSERT INTO SIGN_SUPER_SIGNATAIRE (ID_SERVICE, PROFIL_SE) VALUES (@ID_SERVICE, @PROFIL_SE)", New SqlParameter("@ID_SERVICE", 1), New SqlParameter("@PROFIL_SE", "HORS_PANIER"))
         Using superSignataire As New FormSignature(Remise(1500), "HORS_PANIER")
             Assert.True(superSignataire.blnSuperSignataire)
             Assert.Contains("paramétrage de vos certificats pour ce compte n'a pas été trouvé", superSignataire.LblMessage.Text)

@@ -23,9 +23,9 @@ Public Class StartTests
     Private Shared Function Executer(ByVal programme As String, ByVal arguments As String) As String
         Dim info As New ProcessStartInfo(programme, arguments) With {.UseShellExecute = False, .RedirectStandardOutput = True}
         Using outil As Process = Process.Start(info)
-            Dim sortie As String = outil.StandardOutput.ReadToEnd()
-            outil.WaitForExit()
-            Return sortie.Trim()
+            Dim sortie As Tasks.Task(Of String) = outil.StandardOutput.ReadToEndAsync()
+            If Not outil.WaitForExit(120000) Then outil.Kill()
+            Return sortie.Result.Trim()
         End Using
     End Function
 
@@ -177,7 +177,7 @@ Public Class StartTests
             Demarrer("/param /profils+INCONNU")
             Dim messages As Integer = 0
             Dim boite As String = Fenetre(Message)
-            While boite <> ""
+            While boite <> "" AndAlso messages < 10
                 messages += 1
                 Assert.Equal("", Fenetre(Parametres, 0))
                 Valider(boite)
