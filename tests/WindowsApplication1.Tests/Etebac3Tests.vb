@@ -178,18 +178,7 @@ Public Class PasserelleEtebac3
 
     ''' <summary>A statement on the run folder's transmission base, through the program's stand-in of the Access provider.</summary>
     Public Sub Executer(ByVal sql As String, ByVal ParamArray valeurs() As Object)
-        Dim connexion As Object = Activator.CreateInstance(GetType(General).Assembly.GetType("System.Data.OleDb.OleDbConnection"), "Data Source=" & Path.Combine(Dossier, "Donnees", "SE_ETEW.accdb"))
-        connexion.Open()
-        Try
-            Dim commande As Object = connexion.CreateCommand()
-            commande.CommandText = sql
-            For Each valeur As Object In valeurs
-                commande.Parameters.AddWithValue("?", valeur)
-            Next
-            commande.ExecuteNonQuery()
-        Finally
-            connexion.Close()
-        End Try
+        BaseDeTest.Executer(Path.Combine(Dossier, "Donnees", "SE_ETEW.accdb"), sql, valeurs)
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
