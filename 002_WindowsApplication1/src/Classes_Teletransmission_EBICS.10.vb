@@ -33,8 +33,8 @@ Partial Module Classes_Teletransmission_EBICS 'module dans des namespaces pour �
             ' These order types are sent without the bank's keys being loaded. HPB is the exchange
             ' that fetches them, so only the other order types need the stored HPB.
             Select Case OrderType
-                Case OrderTType.HPB, OrderTType.HCA, OrderTType.HEV, OrderTType.INI, OrderTType.HIA
-                    'on fait rien car il y a le certificat d'authentification et d'encryption
+                Case OrderTType.HPB, OrderTType.HEV, OrderTType.INI, OrderTType.HIA
+                    'on fait rien car leurs données ne sont pas chiffrées pour la banque
 
                 Case Else
 

@@ -341,7 +341,7 @@ Partial Module Classes_Teletransmission_EBICS
 
                     strVersion = MyCLSEBICS.Operation.ClsEBICS.VersionServeurEBICS
 
-                    If strVersion = "3.0" Then
+                    If TypeOf Myrequest Is EBICS_H005_ebicsRequest.ebicsRequest Then
 
                         Dim xmlRequest0_4 As EBICS_H005_ebicsRequest.ebicsRequest = DirectCast(Myrequest, EBICS_H005_ebicsRequest.ebicsRequest)
                         Dim xmlResponse0_1_4 As New Ebics_H005_ebicsResponse.ebicsResponse

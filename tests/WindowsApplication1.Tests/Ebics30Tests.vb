@@ -9,7 +9,7 @@ Imports System.Threading
 ''' The EBICS 3.0 (H005) jobs as the program runs them from its start: a run folder laid out by
 ''' runfolder/layout.sh from this test's bin folder, the bank stand-in started by
 ''' stubs/Bank/start-bank.sh from its build output on a free loopback port (its certificates
-''' white-listed, downloads cut in segments of 400 characters), then
+''' white-listed, downloads cut in segments of 2000 characters), then
 ''' "mono WindowsApplication1.exe /ebi+... /auto+" or "/ope+file /service" on servers whose
 ''' SERV_EBICS row says VERSION_SERV "3.0". Message boxes are answered with xdotool; each
 ''' subscriber has its own server, partner and PKCS#12 files, made by the program's own
@@ -31,7 +31,7 @@ Public Class BanqueEbics30
         End While
         Executer("sh", Path.Combine(racine.FullName, "002_WindowsApplication1", "runfolder", "layout.sh"), Dossier, AppDomain.CurrentDomain.BaseDirectory)
         Directory.CreateDirectory(Banque)
-        File.WriteAllText(Path.Combine(Banque, "bank.ini"), "segment_size=400" & vbLf)
+        File.WriteAllText(Path.Combine(Banque, "bank.ini"), "segment_size=2000" & vbLf)
         Dim libre As New TcpListener(IPAddress.Loopback, 0)
         libre.Start()
         Dim port As Integer = CType(libre.LocalEndpoint, IPEndPoint).Port
@@ -294,6 +294,41 @@ Public Class Ebics30Tests
         File.WriteAllText(remise, "<Document/>")
         Assert.Contains(Ok, B.Lancer("""/ope+" & remise & """ /service"))
         Assert.Single(Directory.GetFiles(Path.Combine(B.Banque, "inbox", "SCT_FR_pain.001.05"), "*PART5_USER5*"))
+    End Sub
+
+    <Fact>
+    Public Sub Hca_RemplaceLesClesDAuthentificationEtDeChiffrementPuisHpdSAuthentifieAvec()
+        Dim n As Integer = B.Pret(7)
+        Assert.Equal(0, New ClsZALDALIX().ZaldaLix_Generate_Certificate("_DEFAULT_", B.Cle(n, "sign2"), B.Cle(n, "encr2"), B.Cle(n, "auth2"), BanqueEbics30.MotDePasse))
+        B.Inserer("Donnees/SE_ETEW.accdb", "UPDATE SERV_EBICS_PROFIL SET CERT_AUTH_CONFIG_NEW = ?, CERT_ENCR_CONFIG_NEW = ?, CERT_SIGN_CONFIG_NEW = CERT_SIGN_CONFIG WHERE ID_SERVEUR = ?",
+                  "PKCS12;" & B.Cle(n, "auth2"), "PKCS12;" & B.Cle(n, "encr2"), n)
+
+        B.Ebi("BANQUE30-" & n, "HCA", "^Confirmation de renouvellement des certificats$")
+
+        Assert.Equal("PKCS12;" & B.Cle(n, "auth2"), B.Profil(n, "CERT_AUTH_CONFIG"))
+        Assert.Equal("PKCS12;" & B.Cle(n, "encr2"), B.Profil(n, "CERT_ENCR_CONFIG"))
+        Dim abonnement As String = B.Abonnement(n)
+        Assert.Contains("X002=" & B.Profil(n, "CERT_AUTH_X509") & vbLf, abonnement)
+        Assert.Contains("E002=" & B.Profil(n, "CERT_ENCR_X509") & vbLf, abonnement)
+        B.Inserer("Donnees/SE_ETEW.accdb", "UPDATE SERV_EBICS_PROFIL SET MOT_DE_PASSE = ? WHERE ID_SERVEUR = ?", BanqueEbics30.MotDePasse, n)
+        Assert.Contains(Ok, B.Ebi("BANQUE30-" & n, "HPD"))
+    End Sub
+
+    <Fact>
+    Public Sub HpdHtdHkdPtk_PassentParH003EtEcriventLeursFichiers()
+        Dim n As Integer = B.Partage()
+        Dim cle As String = Path.Combine(B.Dossier, "key", "HOST30")
+        File.Delete(cle & ".HPD")
+
+        B.Ebi("BANQUE30-" & n, "HPD")
+        B.Ebi("BANQUE30-" & n, "HTD", "tat des utilisateurs$")
+        B.Ebi("BANQUE30-" & n, "HKD", "tat des utilisateurs$")
+        B.Ebi("BANQUE30-" & n, "PTK", "log de transmission$")
+
+        Assert.Contains("<HostID>HOST30</HostID>", File.ReadAllText(cle & ".HPD"))
+        Assert.Contains("<HTDResponseOrderData", File.ReadAllText(cle & "-PART" & n & ".htd"))
+        Assert.Contains("<HKDResponseOrderData", File.ReadAllText(cle & "-PART" & n & ".hkd"))
+        Assert.Contains("HKD", File.ReadAllText(cle & "-PART" & n & ".ptk"))
     End Sub
 
     <Fact>
