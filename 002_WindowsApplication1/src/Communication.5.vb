@@ -293,7 +293,7 @@ Partial Public Module Communication
                             Dim StFic As System.IO.StreamReader = Nothing
                             Dim SaveFile As System.IO.StreamWriter = Nothing
                             Try
-                                StFic = New System.IO.StreamReader(strFichier, System.Text.Encoding.Default)
+                                StFic = New System.IO.StreamReader(strFichier, System.Text.Encoding.GetEncoding(1252))
                                 Dim ligne As String
 
                                 ' The reader is closed straight after the first line so the file
@@ -306,8 +306,8 @@ Partial Public Module Communication
                                 ' is a substring match), and the line must be exactly 120
                                 ' characters long.
                                 If InStr(General.LireFichierINI(General.IniFile, "GENERAL", "CODE_BANQUE_RELEVE_ERRONE", "30007;10107"), Mid(ligne, 3, 5)) > 0 AndAlso ligne.Length = 120 Then
-                                    StFic = New System.IO.StreamReader(strFichier, System.Text.Encoding.Default)
-                                    SaveFile = New System.IO.StreamWriter(strFichier & "_temp_.tmp", False, System.Text.Encoding.Default)
+                                    StFic = New System.IO.StreamReader(strFichier, System.Text.Encoding.GetEncoding(1252))
+                                    SaveFile = New System.IO.StreamWriter(strFichier & "_temp_.tmp", False, System.Text.Encoding.GetEncoding(1252)) With {.NewLine = vbCrLf}
                                     While StFic.Peek() >= 0
                                         ligne = StFic.ReadLine
                                         If Mid(ligne, 104, 1).ToLower = "é" Then

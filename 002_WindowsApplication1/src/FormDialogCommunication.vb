@@ -399,6 +399,7 @@ Public Class FormDialogCommunication
             End Select
 
             Clsmsgbox.DialogResult = objform.ShowDialog()
+            objform.Dispose()
             gBlnAttenteForm = False
         End If
 

@@ -46,8 +46,9 @@ Public Class FormGenerationCertificat
 
     Private Sub FormGenerationCertificat_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         ' BtnOK_Click sets Retry when the passwords differ. Cancelling the close keeps the dialog
-        ' open for a new entry even though BtnOK's DialogResult is OK.
-        If DialogResult = Windows.Forms.DialogResult.Retry Then
+        ' open for a new entry even though BtnOK's DialogResult is OK, which may close the form
+        ' before BtnOK_Click runs: differing passwords then cancel that close too.
+        If DialogResult = Windows.Forms.DialogResult.Retry OrElse DialogResult = Windows.Forms.DialogResult.OK AndAlso TxtPassword.Text <> TxtPassword2.Text Then
             e.Cancel = True
         End If
     End Sub

@@ -57,12 +57,12 @@ Namespace Xceed.Compression.Formats
         End Function
 
         Public Sub Close()
+            ' A stream that read nothing is a compressor: with no byte written, it still gives a zlib stream, that of no data.
+            If Inflating Is Nothing Then Write(New Byte() {}, 0, 0)
             If Deflating IsNot Nothing Then
                 Deflating.Close()
-            ElseIf Inflating IsNot Nothing Then
-                Inflating.Close()
             Else
-                Inner.Close()
+                Inflating.Close()
             End If
         End Sub
 

@@ -16,7 +16,7 @@ Public Class BanqueEbics24
     Public ReadOnly DossierBanque As String = Path.Combine(Dossier, "banque")
     Public ReadOnly Remise As String = Path.Combine(Dossier, "REMISES", "VIR.txt")
     Public ReadOnly Releve As String = Path.Combine(Dossier, "AFB", "RELEVE.txt")
-    Public Url, Affichage As String, QuestionHpb As Boolean
+    Public Url, Affichage As String, QuestionHpb, MotsDePasseRedemandes As Boolean
     Private Port As Integer, ExeBanque As String, Banque, Ecran As Process
 
     Public Sub New()
@@ -159,13 +159,32 @@ Public Class BanqueEbics24
         Xdo("mousemove --window " & Xdo("search --onlyvisible --name ""^" & bouton & "$""").Split(CChar(vbLf))(0) & " 5 5 click 1")
     End Sub
 
-    ''' <summary>FormGenerationCertificat: the password twice, then OK.</summary>
+    ''' <summary>
+    ''' FormGenerationCertificat: two different passwords and OK, the warning answered, then the
+    ''' password twice and OK. MotsDePasseRedemandes: the warning showed and the screen was still
+    ''' there for the second try.
+    ''' </summary>
     Private Sub RemplirGeneration(ByVal fenetre As String)
-        For Each clic As String In {"302 66", "302 105"}
-            Xdo("mousemove --window " & fenetre & " " & clic & " click 1")
-            Xdo("type secret1")
+        Dim avertissement As String = ""
+        For Each premier As String In {"secret2", "secret1"}
+            If premier = "secret1" Then MotsDePasseRedemandes = avertissement <> "" AndAlso Xdo("search --onlyvisible --name ""ration des certificats$""").Split(CChar(vbLf)).Contains(fenetre)
+            For Each clic As String In {"302 66", "302 105", "164 184"}
+                Xdo("mousemove --window " & fenetre & " " & clic & " click 1")
+                If clic <> "164 184" Then Xdo("type " & If(clic = "302 66", premier, "secret1"))
+            Next
+            ' The warning is answered, then waited out.
+            For i As Integer = 1 To 50
+                If premier = "secret1" Then Exit For
+                Dim trouve As String = Xdo("search --onlyvisible --name ""certificats de transport""").Trim()
+                If trouve = "" AndAlso avertissement <> "" Then Exit For
+                If trouve <> "" AndAlso avertissement = "" Then
+                    avertissement = trouve
+                    Xdo("windowfocus --sync " & trouve)
+                    Xdo("key Return")
+                End If
+                Threading.Thread.Sleep(200)
+            Next
         Next
-        Xdo("mousemove --window " & fenetre & " 164 184 click 1")
     End Sub
 
     ''' <summary>
@@ -246,6 +265,11 @@ Public Class Ebics24Tests
         Assert.NotEmpty(CStr(B.Executer("SELECT CERT_SIGN_X509 FROM SERV_EBICS_PROFIL WHERE ID_PROFIL = ?", 1)))
         Assert.True(File.Exists(Path.Combine(B.Dossier, "key", "encr.p12")))
         Assert.Matches("INI PARTNER1/USER1 .*\n.*HIA PARTNER1/USER1 .*subscriber ready", B.JournalBanque())
+    End Sub
+
+    <Fact>
+    Public Sub E02_Initialisation_MotsDePasseDifferents_AvertissementPuisEcranRedemande()
+        Assert.True(B.MotsDePasseRedemandes)
     End Sub
 
     <Fact>
@@ -333,6 +357,30 @@ Public Class Ebics24Tests
             B.DemarrerBanque()
         End Try
         Assert.Single(B.Recues())
+    End Sub
+
+    <Fact>
+    Public Sub E09_Fdl_Banque10107_SeulLEAccentEnColonne104DevientAccolade()
+        Dim dossier As String = Path.Combine(B.DossierBanque, "outbox", "camt.xxx.cfonb120.stm")
+        Directory.CreateDirectory(dossier)
+        Dim lignes As String() = {"01", "04", "05", "07"}.Select(Function(code) BanqueEbics24.Enregistrement(120, 1, code, 3, "10107", 17, "EUR", 49, "OPÉRATION À DÉBITER", 104, If(code = "05", "é", ""))).ToArray()
+        File.WriteAllBytes(Path.Combine(dossier, "releve10107.txt"), BanqueEbics24.Latin1.GetBytes(String.Concat(lignes)))
+        File.Delete(B.Releve)
+        Assert.True(B.Lancer({"/ope+" & B.Releve, "/auto+", "/autoclose+"}))
+        lignes(2) = lignes(2).Remove(103, 1).Insert(103, "{")
+        Assert.Equal(BanqueEbics24.Latin1.GetBytes(String.Join(vbCrLf, lignes) & vbCrLf), File.ReadAllBytes(B.Releve))
+    End Sub
+
+    <Fact>
+    Public Sub E09_Ful_FichierVide_LaBanqueRefuseLOrdreVide()
+        Dim contenu As Byte() = File.ReadAllBytes(B.Remise)
+        File.WriteAllBytes(B.Remise, New Byte() {})
+        Try
+            Assert.True(B.Lancer({"/ope+" & B.Remise, "/auto+", "/autoclose+"}))
+        Finally
+            File.WriteAllBytes(B.Remise, contenu)
+        End Try
+        Assert.Contains("EBICS_INVALID_ORDER_DATA_FORMAT", B.CompteRendu())
     End Sub
 
     <Fact>
