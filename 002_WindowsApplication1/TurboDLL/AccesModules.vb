@@ -182,9 +182,18 @@ Namespace Global.TurboDLL
                 Return GetNbSignatairesAyantSigneLeFlux >= intNbMinimum
             End Function
 
+            ''' <summary>
+            ''' Le flux porte toutes ses signatures : VerifNbSignatures et, au-delà de la limite simple signature
+            ''' (SIGN_PROFIL) de son signataire, la signature d'un second signataire.
+            ''' </summary>
             Public ReadOnly Property FluxSigne As Boolean
                 Get
-                    Return VerifNbSignatures()
+                    If Not VerifNbSignatures() Then Return False
+                    Dim lstSignataires As List(Of String) = LireSignatures(strFichier).OrderSignatureDataCollection.Cast(Of Global.WindowsApplication1.OrderSignatureData)().Select(Function(s) s.X509Data.X509SubjectName).Distinct().ToList()
+                    If lstSignataires.Count > 1 Then Return True
+                    Dim objLigne As DataRow = BaseDeDonnees.RecupererDonneesDataRow("SELECT MONTANT_SIMPLE_SIGNATURE FROM SIGN_PROFIL WHERE PROFIL_SE = @PROFIL_SE AND DROITS_S = 1", AccesModules.ListeModule.ModuleTransmission.BDD(),
+                                                                                  Nothing, False, -1, New List(Of SqlParameter) From {New SqlParameter("@PROFIL_SE", lstSignataires(0))})
+                    Return objLigne Is Nothing OrElse Contenu_Fichier.Montant_Global.Value <= CDec(objLigne(0))
                 End Get
             End Property
 

@@ -78,7 +78,15 @@ Partial Module Classes_Teletransmission_EBICS
         Next
         Magasin.Close()
 
-        File.WriteAllLines(Path.Combine(PathCreationFichier, "ListeCertificats.txt"), Lignes)
+        ' A folder that cannot be written is reported like the errors above, and the detection ends.
+        Try
+            File.WriteAllLines(Path.Combine(PathCreationFichier, "ListeCertificats.txt"), Lignes)
+        Catch ex As Exception
+            FormDetection.ShowModalMsgBoxDialog(New ClsModalMsgBox(TurboDLL.General.Traduire("Détection des certificats"), ex.Message, MessageBoxButtons.OK, MessageBoxIcon.Error))
+            While FormDetection.gBlnAttenteForm
+                Threading.Thread.Sleep(100)
+            End While
+        End Try
     End Sub
 
 End Module

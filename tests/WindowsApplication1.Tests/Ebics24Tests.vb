@@ -160,7 +160,7 @@ Public Class BanqueEbics24
     End Sub
 
     ''' <summary>FormGenerationCertificat: the password twice, then OK.</summary>
-    Private Sub RemplirGeneration(ByVal fenetre As String)
+    Public Sub RemplirGeneration(ByVal fenetre As String)
         For Each clic As String In {"302 66", "302 105"}
             Xdo("mousemove --window " & fenetre & " " & clic & " click 1")
             Xdo("type secret1")

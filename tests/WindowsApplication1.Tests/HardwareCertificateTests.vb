@@ -153,6 +153,13 @@ Public Class HardwareCertificateTests
     End Sub
 
     <Fact>
+    Public Sub DetectionIntoAFolderThatDoesNotExistShowsTheErrorAndEnds()
+        Demarrer("/detectionpkcs11 ""/pathcreation=" & Path.Combine(mDossier, "absent") & """")
+        Valider("^OK$")
+        Fin()
+    End Sub
+
+    <Fact>
     Public Sub InitialisationRefusesAWrongPinThenSendsTheTokenCertificateToTheBank()
         Banque()
         Demarrer(Ordre("INITIALISATION"))

@@ -285,4 +285,51 @@ Public Class SigningThenSendingTests
                              "sultat de la communication", CType(Sub(w) B.Cliquer("Quitter"), Action(Of String))))
         Assert.Equal(avant + 2, B.Recues().Length)
     End Sub
+
+    ''' <summary>
+    ''' A file of 27 500 EUR, above the single-signature limit (10 000) of _DEFAULT_: signed by it
+    ''' alone it is not offered for sending; signed then by a second profile with its own subscriber
+    ''' and certificate, it is, and the bank keeps it once both signatures verify.
+    ''' </summary>
+    <Fact>
+    Public Sub Sign_AboveTheSingleLimit_IsOfferedForSendingOnlyOnceAnotherSignerHasSigned()
+        Dim config As String = Path.Combine(B.Dossier, "Config.XML")
+        Dim profils As XDocument = XDocument.Load(config)
+        Dim second As New XElement(profils.Root.Element("PROFILS"))
+        second.Element("NOM").Value = "SECOND"
+        profils.Root.Add(second)
+        profils.Save(config)
+        B.Executer("INSERT INTO SIGN_PROFIL (PROFIL_SE, DROITS_S, DROITS_T, MONTANT_SIMPLE_SIGNATURE, MONTANT_DOUBLE_SIGNATURE) VALUES (?, ?, ?, ?, ?)", "SECOND", 1, 1, 10000, 50000)
+        B.Executer("INSERT INTO SIGN_PANIER (ID_SERVICE, PROFIL_SE) VALUES (?, ?)", 1, "SECOND")
+        Dim cle = Function(nom As String) "PKCS12;" & Path.Combine(B.Dossier, "key", nom & "_second.p12")
+        B.Executer("INSERT INTO SERV_EBICS_PROFIL (ID_PROFIL, ID_SERVEUR, NOM_PROFIL_SE, USERID, PARTNERID, CERT_AUTH_CONFIG, CERT_ENCR_CONFIG, CERT_SIGN_CONFIG) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
+                   2, 1, "SECOND", "USER2", "PARTNER1", cle("auth"), cle("encr"), cle("sign"))
+        Assert.True(B.Lancer({B.EBI("INITIALISATION").Replace("_DEFAULT_", "SECOND")}, "ration des certificats", CType(AddressOf B.RemplirGeneration, Action(Of String)), "des certiticats", "", "Confirmation de r", ""))
+        B.Executer("UPDATE SERV_EBICS_PROFIL SET MOT_DE_PASSE = ? WHERE ID_PROFIL = ?", "secret1", 2)
+
+        Dim remise As String = Path.Combine(B.Dossier, "REMISES", "VIR27500.txt")
+        File.WriteAllText(remise, File.ReadAllText(B.Remise, BanqueEbics24.Latin1).Replace("0000000000012345", "0000000002750000"), BanqueEbics24.Latin1)
+        B.Executer("INSERT INTO OPERATION (ID_OPERATION, ID_SERVEUR, NOM_OPERATION, NOM_FICHIER, TYPE_SERVEUR, SENS_TRANSFERT, PLAGE_HORAIRE, SEQUENCE) VALUES (?, ?, ?, ?, ?, ?, ?, ?)", 17, 1, "ENVOI DOUBLE SIGNATURE", remise, "EBICS", "A", "non", "0")
+        ' Its own file format, so that the bank keeps it apart from the other tests' files.
+        B.Executer("INSERT INTO OPE_EBICS (ID_OPERATION, ORDER_TYPE, [_PARAMETERS], FILE_FORMAT) VALUES (?, ?, ?, ?)", 17, "FUL", "", "pain.001.001.03")
+        Dim recues As String = Path.Combine(B.DossierBanque, "inbox", "pain.001.001.03")
+        ' Signed once: the end of signing is a plain message, which Return closes (on the offer to
+        ' send, Return would answer Yes).
+        Assert.True(B.Lancer({"/sign", "/pathfichier=" & remise, "/profils+_DEFAULT_"},
+                             "^Confirmer la signature$", CType(Sub(w) B.Cliquer("Confirmer la signature"), Action(Of String)),
+                             "^Mot de passe requis$", "secret1",
+                             "ration de signature du fichier$", "",
+                             "sultat de la communication", CType(Sub(w) B.Cliquer("Quitter"), Action(Of String))))
+        Assert.False(Directory.Exists(recues))
+        Assert.True(B.Lancer({"/sign", "/pathfichier=" & remise, "/profils+SECOND"},
+                             "^Confirmer la signature$", CType(Sub(w) B.Cliquer("Confirmer la signature"), Action(Of String)),
+                             "^Mot de passe requis$", "secret1",
+                             "ration de signature du fichier$", CType(Sub(w) B.Cliquer("Yes"), Action(Of String)),
+                             "sultat de la communication", CType(Sub(w) B.Cliquer("Quitter"), Action(Of String))))
+        Dim recue As String = Assert.Single(Directory.GetFiles(recues))
+        Assert.Contains("_PARTNER1_USER2_", recue)
+        Assert.Equal(File.ReadAllBytes(remise), File.ReadAllBytes(recue))
+        ' The signatures attached to the order, which the bank verified, are those of both subscribers.
+        Assert.Equal({"USER1", "USER2"}, XDocument.Parse(Communication.TripleDesDecrypt(File.ReadAllBytes(remise & ".sig"))).Descendants().Where(Function(e) e.Name.LocalName = "UserID").Select(Function(e) e.Value))
+    End Sub
 End Class
