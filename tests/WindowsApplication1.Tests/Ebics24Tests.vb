@@ -164,7 +164,7 @@ Public Class BanqueEbics24
     ''' password twice and OK. MotsDePasseRedemandes: the warning showed and the screen was still
     ''' there for the second try.
     ''' </summary>
-    Private Sub RemplirGeneration(ByVal fenetre As String)
+    Public Sub RemplirGeneration(ByVal fenetre As String)
         Dim avertissement As String = ""
         For Each premier As String In {"secret2", "secret1"}
             If premier = "secret1" Then MotsDePasseRedemandes = avertissement <> "" AndAlso Xdo("search --onlyvisible --name ""ration des certificats$""").Split(CChar(vbLf)).Contains(fenetre)
