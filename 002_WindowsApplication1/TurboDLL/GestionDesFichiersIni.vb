@@ -154,10 +154,12 @@ Namespace Global.TurboDLL
 
         ''' <summary>
         ''' Un fichier XML reçu sur une seule ligne est réécrit un élément par ligne, comme les
-        ''' fichiers CFONB sont découpés en enregistrements.
+        ''' fichiers CFONB sont découpés en enregistrements ; un fichier déjà sur plusieurs lignes
+        ''' garde ses octets.
         ''' </summary>
         Public Sub DecoupageXMLBigFile(ByVal strCheminFichier As String)
             Dim strFichier As String = CheminReel(strCheminFichier)
+            If File.ReadAllText(strFichier).Trim().IndexOfAny(vbCrLf.ToCharArray()) >= 0 Then Exit Sub
             Dim objDocument As New XmlDocument()
             objDocument.PreserveWhitespace = False
             objDocument.XmlResolver = Nothing

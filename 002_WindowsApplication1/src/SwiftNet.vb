@@ -40,7 +40,7 @@ Friend Module SWIFT_Net
         IO.File.WriteAllText(fichier_BIC, Operation.Cls_Param_SWIFTNet.BIC)
 
         'Création du package SWIFTNET composé du fichier initial, du fichier PAR et du fichier BIC en mode CIRCUIT
-        FichierZIP = Replace(CheminFichier_ZIP, ".", "_") & "-" & Date.Now.Year & "-" & Date.Now.Month & "-" & Date.Now.Day & "-" & Date.Now.Hour & "_" & Date.Now.Minute & "_" & Date.Now.Second & ".zip"
+        FichierZIP = IO.Path.Combine(IO.Path.GetDirectoryName(CheminFichier_ZIP), Replace(IO.Path.GetFileName(CheminFichier_ZIP), ".", "_")) & "-" & Date.Now.Year & "-" & Date.Now.Month & "-" & Date.Now.Day & "-" & Date.Now.Hour & "_" & Date.Now.Minute & "_" & Date.Now.Second & ".zip"
         If IO.File.Exists(FichierZIP) Then
             IO.File.Delete(FichierZIP)
         End If
@@ -177,7 +177,7 @@ Friend Module SWIFT_Net
                     ret = SWIFTNet_SFTP(Operation)
                 Case "SAL"
                 Case Else
-                    ret = "Mode de transfert non reconnu (" & Mode_Reseau & ")"
+                    ret = "Mode de transfert non reconnu (" & Operation.Cls_Param_FTP.Mode_connexion & ")"
             End Select
 
             If ret.StartsWith("Erreur") = False AndAlso IO.File.Exists(Operation.Fichier_Package_SwiftNet) Then
@@ -200,11 +200,12 @@ Friend Module SWIFT_Net
             FTPS.RemoteFileName = Params.RemoteFileName
 
             FTPS.Connect()
+            If Params.LocalFileName = "" Then Params.LocalFileName = operation.Fichier
             If Params.Sens = TSens.Upload Then
-                If Params.LocalFileName = "" Then Params.LocalFileName = operation.Fichier
                 FTPS.SendFile(Params.LocalFileName, Params.RemoteFileName)
             Else
                 FTPS.GetFile(Params.LocalFileName, Params.RemoteFileName)
+                operation.Fichier_Package_SwiftNet = Params.LocalFileName
             End If
 
             Params = Nothing

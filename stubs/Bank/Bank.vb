@@ -13,7 +13,8 @@
 ' them. <folder> is the FileFormat (2.4) or the service's ServiceName_ServiceOption_Scope_MsgName, present
 ' parts only (3.0). The ETEBAC3 paths keep sent files in DATADIR/etebac/in/ (named after the parameter card)
 ' and serve every file of DATADIR/etebac/out/. DATADIR/journal.txt records every order (PTK and HAC are made
-' from it); DATADIR/bank.ini holds the settings; the log gives the SHA-256 of the bank's certificates.
+' from it); DATADIR/bank.ini holds the settings (a key it leaves out takes its default); the log gives the
+' SHA-256 of the bank's certificates.
 Imports System.Net
 Imports System.Security.Cryptography
 Imports System.Security.Cryptography.X509Certificates
@@ -67,7 +68,7 @@ Module Bank
         Url = "http://127.0.0.1:" & args(0) & "/ebics"
         Dim ini As String = Path.Combine(DataDir, "bank.ini")
         If Not File.Exists(ini) Then File.WriteAllText(ini, DefaultSettings)
-        For Each l As String In File.ReadAllLines(ini)
+        For Each l As String In DefaultSettings.Split(ChrW(10)).Concat(File.ReadAllLines(ini))
             If l.Contains("=") AndAlso Not l.StartsWith("#") Then Settings(l.Split("="c)(0).Trim()) = l.Substring(l.IndexOf("="c) + 1).Trim()
         Next
         LoadBankKeys()

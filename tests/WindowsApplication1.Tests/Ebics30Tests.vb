@@ -322,4 +322,37 @@ Public Class Ebics30Tests
         Assert.False(File.Exists(avis))
     End Sub
 
+    ''' <summary>HEV of a bank whose bank.ini gives only the segment size: the bank lists 2.4 and 3.0, the server is stored OK.</summary>
+    <Fact>
+    Public Sub Hev_DUneBanqueQuiNeRegleQueLaTailleDesSegmentsListe24Et30()
+        Dim n As Integer = B.Partage()
+
+        B.Ebi("BANQUE30-" & n, "HEV", "^Test de connexion EBICS$")
+
+        Assert.Equal("OK", B.Requete("Donnees/SE_ETEW.accdb", "SELECT HEV FROM SERV_EBICS WHERE ID_SERVEUR = ?", n))
+    End Sub
+
+    ''' <summary>
+    ''' A received camt XML file already on several lines keeps its bytes (an enveloped signature
+    ''' stays valid); one received on a single line is rewritten one element a line.
+    ''' </summary>
+    <Fact>
+    Public Sub Btd_XmlSurPlusieursLignesGardeSesOctetsEtSurUneLigneEstDecoupe()
+        Dim n As Integer = B.Partage()
+        B.Service("camt.053.001.02", "BTD", "EOP", "camt.053")
+        Dim boite As String = Path.Combine(B.Banque, "outbox", "EOP_FR_camt.053")
+        Directory.CreateDirectory(boite)
+        Dim elements As String() = {"<?xml version=""1.0"" encoding=""UTF-8""?>", "<Document xmlns=""urn:iso:std:iso:20022:tech:xsd:camt.053.001.02"">", "<BkToCstmrStmt>", "<Nm>Société</Nm>", "</BkToCstmrStmt>", "</Document>"}
+        Dim plusieurs As String = elements(0) & vbCrLf & elements(1) & vbCrLf & vbTab & elements(2) & vbCrLf & vbTab & vbTab & elements(3) & vbCrLf & vbTab & elements(4) & vbCrLf & elements(5) & vbCrLf
+        For Each essai In {Tuple.Create(81, plusieurs), Tuple.Create(82, String.Concat(elements))}
+            File.WriteAllText(Path.Combine(boite, "camt" & essai.Item1 & ".xml"), essai.Item2)
+            Dim fichier As String = B.Operation(essai.Item1, n, "R", "camt" & essai.Item1 & ".xml", "camt.053.001.02")
+
+            Assert.Contains(Ok, B.Lancer("""/ope+" & fichier & """ /service"))
+
+            If essai.Item1 = 81 Then Assert.Equal(Text.Encoding.UTF8.GetBytes(plusieurs), File.ReadAllBytes(fichier))
+            Assert.Equal(elements.Skip(1), File.ReadAllLines(fichier).Skip(1).Select(Function(l) l.Trim()))
+        Next
+    End Sub
+
 End Class

@@ -74,13 +74,11 @@ Public Class FtpTransportTests
     End Sub
 
     ''' <summary>
-    ''' A SwiftNet server over SFTP from the program's start, in a run folder laid out by
-    ''' runfolder/layout.sh: /ope+ sends the package (file, .par, .bic) into /duCLIENT, /ido+ of the
-    ''' reception fetches what waits in /versCLIENT and unpacks it into TempSwifnet.
+    ''' A run folder laid out by runfolder/layout.sh in that folder, with SwiftNet server 7 (that port,
+    ''' login and password, mode), its operation 7 sending REMISES\pain.xml and its operation 8
+    ''' receiving into AFB under that name. Gives the base SE_ETEW.
     ''' </summary>
-    <Fact>
-    Public Sub SwiftNet_Envoi_Et_Reception_Depuis_Le_Demarrage()
-        Dim Run As String = Path.Combine(Path.GetTempPath(), "swift-" & Guid.NewGuid().ToString("N"))
+    Private Shared Function DossierSwiftNet(ByVal Run As String, ByVal Port As Integer, ByVal Login As String, ByVal Mode As String, ByVal Recu As String) As String
         Dim Racine As New DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory)
         While Not File.Exists(Path.Combine(Racine.FullName, "002_WindowsApplication1", "runfolder", "layout.sh"))
             Racine = Racine.Parent
@@ -90,20 +88,31 @@ Public Class FtpTransportTests
         File.WriteAllText(Remise, "<Document>virement</Document>")
         Dim Base As String = Path.Combine(Run, "Donnees", "SE_ETEW.accdb")
         BaseDeTest.Executer(Base, "INSERT INTO SERVEUR (ID_SERVEUR, NOM_SERVEUR, TYPE_SERVEUR) VALUES (?, ?, ?)", 7, "SWIFT", "SWIFTNet")
-        For Each Ligne As Object() In {New Object() {7, "ENVOI", Remise, "A", "pain.001.001.03"}, New Object() {8, "RECEPTION", Path.Combine(Run, "AFB", "recu.xml"), "R", "camt.053.001.02"}}
+        For Each Ligne As Object() In {New Object() {7, "ENVOI", Remise, "A", "pain.001.001.03"}, New Object() {8, "RECEPTION", Path.Combine(Run, "AFB", Recu), "R", "camt.053.001.02"}}
             BaseDeTest.Executer(Base, "INSERT INTO OPERATION (ID_OPERATION, ID_SERVEUR, NOM_OPERATION, NOM_FICHIER, TYPE_SERVEUR, SENS_TRANSFERT, PLAGE_HORAIRE, SEQUENCE) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
                                 Ligne(0), 7, Ligne(1), Ligne(2), "SWIFTNet", Ligne(3), "non", "0")
             BaseDeTest.Executer(Base, "INSERT INTO OPE_SWIFT VALUES (?, ?, ?, ?, ?, ?, ?, NULL)", Ligne(0), Ligne(4), "cn=banque", "swift.corp.fa", "SwCompression=None", "cn=client", "BANKFRPPXXX")
         Next
-        BaseDeTest.Executer(Base, "INSERT INTO SERV_SWIFT VALUES (?, ?, ?, ?, ?, ?)", 7, "localhost", "2222", "swifttest", "swifttest", "SFTP")
-        Dim Depot As String = Path.Combine(DossierServeurs, "swift", "duCLIENT")
-        For Each Ancien As String In Directory.GetFiles(Depot)
-            File.Delete(Ancien)
-        Next
+        BaseDeTest.Executer(Base, "INSERT INTO SERV_SWIFT VALUES (?, ?, ?, ?, ?, ?)", 7, "localhost", Port.ToString(), Login, Login, Mode)
+        Return Base
+    End Function
 
-        Lancer("mono", "WindowsApplication1.exe /ope+" & Remise & " /profils+_DEFAULT_ /auto+ /service", Run)
-        Dim Paquet As String = Directory.GetFiles(Depot, "pain_xml-*.zip").Single()
-        Using Archive As New IO.Compression.ZipArchive(File.OpenRead(Paquet))
+    ''' <summary>A SwiftNet package at that path as a bank puts it: releve.xml and the .par that names it.</summary>
+    Private Shared Sub Paquet(ByVal Chemin As String, ByVal Contenu As Byte())
+        File.Delete(Chemin)
+        Using Archive As New IO.Compression.ZipArchive(File.Create(Chemin), IO.Compression.ZipArchiveMode.Create)
+            Using Flux As Stream = Archive.CreateEntry("releve.xml").Open()
+                Flux.Write(Contenu, 0, Contenu.Length)
+            End Using
+            Using Ecrivain As New StreamWriter(Archive.CreateEntry("releve.xml.par").Open())
+                Ecrivain.Write("<Parameters xmlns=""urn:swift:sag:xsd:fta.param.1.0""><RequestDetails><LogicalName>releve.xml</LogicalName><FileInfo>SwCompression=None</FileInfo></RequestDetails></Parameters>")
+            End Using
+        End Using
+    End Sub
+
+    ''' <summary>The package that the program sent: the file, its .bic and its .par.</summary>
+    Private Shared Sub VerifierPaquetEnvoye(ByVal Chemin As String)
+        Using Archive As New IO.Compression.ZipArchive(File.OpenRead(Chemin))
             Assert.Equal({"pain.xml", "pain.xml.bic", "pain.xml.par"}, Archive.Entries.Select(Function(E) E.Name).OrderBy(Function(N) N).ToArray())
             Using Lecteur As New StreamReader(Archive.GetEntry("pain.xml").Open())
                 Assert.Equal("<Document>virement</Document>", Lecteur.ReadToEnd())
@@ -112,23 +121,64 @@ Public Class FtpTransportTests
                 Assert.Equal("BANKFRPPXXX", Lecteur.ReadToEnd())
             End Using
         End Using
+    End Sub
 
-        Dim Attente As String = Path.Combine(DossierServeurs, "swift", "versCLIENT", "releve.zip")
-        File.Delete(Attente)
-        Using Archive As New IO.Compression.ZipArchive(File.Create(Attente), IO.Compression.ZipArchiveMode.Create)
-            Using Ecrivain As New StreamWriter(Archive.CreateEntry("releve.xml").Open())
-                Ecrivain.Write("<Document>releve</Document>")
-            End Using
-            Using Ecrivain As New StreamWriter(Archive.CreateEntry("releve.xml.par").Open())
-                Ecrivain.Write("<Parameters xmlns=""urn:swift:sag:xsd:fta.param.1.0""><RequestDetails><LogicalName>releve.xml</LogicalName><FileInfo>SwCompression=None</FileInfo></RequestDetails></Parameters>")
-            End Using
-        End Using
+    Private Shared Function Journal(ByVal Run As String) As String
+        Return String.Concat(Directory.GetFiles(Path.Combine(Run, "LogCommunication")).Select(Function(F) File.ReadAllText(F)))
+    End Function
+
+    ''' <summary>
+    ''' A SwiftNet server over SFTP from the program's start, in a run folder laid out by
+    ''' runfolder/layout.sh: /ope+ sends the package (file, .par, .bic) into /duCLIENT, /ido+ of the
+    ''' reception fetches what waits in /versCLIENT and unpacks it into TempSwifnet.
+    ''' </summary>
+    <Fact>
+    Public Sub SwiftNet_Envoi_Et_Reception_Depuis_Le_Demarrage()
+        Dim Run As String = Path.Combine(Path.GetTempPath(), "swift-" & Guid.NewGuid().ToString("N"))
+        DossierSwiftNet(Run, 2222, "swifttest", "SFTP", "recu.xml")
+        Dim Depot As String = Path.Combine(DossierServeurs, "swift", "duCLIENT")
+        For Each Ancien As String In Directory.GetFiles(Depot)
+            File.Delete(Ancien)
+        Next
+
+        Lancer("mono", "WindowsApplication1.exe /ope+" & Path.Combine(Run, "REMISES", "pain.xml") & " /profils+_DEFAULT_ /auto+ /service", Run)
+        VerifierPaquetEnvoye(Directory.GetFiles(Depot, "pain_xml-*.zip").Single())
+
+        Paquet(Path.Combine(DossierServeurs, "swift", "versCLIENT", "releve.zip"), Text.Encoding.UTF8.GetBytes("<Document>releve</Document>"))
         Lancer("mono", "WindowsApplication1.exe /ido+8 /profils+_DEFAULT_ /auto+ /service", Run)
         Assert.Equal({"releve.xml"}, Directory.GetFiles(Path.Combine(Run, "TempSwifnet")).Select(Function(F) Path.GetFileName(F)).ToArray())
         Assert.Equal("<Document>releve</Document>", File.ReadAllText(Path.Combine(Run, "TempSwifnet", "releve.xml")))
-        Dim Journal As String = String.Concat(Directory.GetFiles(Path.Combine(Run, "LogCommunication")).Select(Function(F) File.ReadAllText(F)))
-        Assert.Contains("pain.xml envoyé avec succès", Journal)
-        Assert.Contains("recu.xml reçu avec succès", Journal)
+        Assert.Contains("pain.xml envoyé avec succès", Journal(Run))
+        Assert.Contains("recu.xml reçu avec succès", Journal(Run))
+        Directory.Delete(Run, True)
+    End Sub
+
+    ''' <summary>
+    ''' A SwiftNet server over FTPS (explicit TLS) from the program's start, in a run folder whose path
+    ''' holds a dot, as a user folder such as jean.dupont does: /ope+ puts the package under the
+    ''' operation's file name; /ido+ of the reception fetches the package named as its file into AFB
+    ''' and unpacks it there, byte for byte. A receiving mode this branch does not take is named.
+    ''' </summary>
+    <Fact>
+    Public Sub SwiftNet_Ftps_Depuis_Un_Dossier_Dont_Le_Chemin_A_Un_Point()
+        Dim Run As String = Path.Combine(Path.GetTempPath(), "jean.dupont-" & Guid.NewGuid().ToString("N"))
+        Dim Base As String = DossierSwiftNet(Run, 2122, "ftptest", "FTPS", "swift-releve.zip")
+        Dim Depose As String = Path.Combine(DossierServeurs, "ftp", "pain.xml")
+        File.Delete(Depose)
+
+        Lancer("mono", "WindowsApplication1.exe /ope+" & Path.Combine(Run, "REMISES", "pain.xml") & " /profils+_DEFAULT_ /auto+ /service", Run)
+        VerifierPaquetEnvoye(Depose)
+
+        Dim Releve As Byte() = Text.Encoding.GetEncoding(1252).GetBytes("<Document>relevé" & vbCrLf & vbTab & "</Document>" & vbCrLf)
+        Paquet(Path.Combine(DossierServeurs, "ftp", "swift-releve.zip"), Releve)
+        Lancer("mono", "WindowsApplication1.exe /ido+8 /profils+_DEFAULT_ /auto+ /service", Run)
+        Assert.Equal({"releve.xml"}, Directory.GetFiles(Path.Combine(Run, "AFB")).Select(Function(F) Path.GetFileName(F)).ToArray())
+        Assert.Equal(Releve, File.ReadAllBytes(Path.Combine(Run, "AFB", "releve.xml")))
+        Assert.Contains("swift-releve.zip reçu avec succès", Journal(Run))
+
+        BaseDeTest.Executer(Base, "UPDATE SERV_SWIFT SET MODE_CONNEXION = ?", "FTPS_IMPLICITTLS")
+        Lancer("mono", "WindowsApplication1.exe /ido+8 /profils+_DEFAULT_ /auto+ /service", Run)
+        Assert.Contains("Mode de transfert non reconnu (FTPS_IMPLICITTLS)", Journal(Run))
         Directory.Delete(Run, True)
     End Sub
 End Class
