@@ -666,8 +666,6 @@ Module Bank
         If r.Code <> "000000" Then Journal(tx, data.Length, r.Code, r.Detail) : Return
         Select Case tx.OrderType
             Case "FUL", "BTU"
-                ' No file format has an empty file: the order is refused, as a bank does.
-                If data.Length = 0 Then r.Code = "090004" : Journal(tx, 0, r.Code, "empty order data") : Return
                 Dim f As String = Keep(Path.Combine(DataDir, "inbox", Safe(tx.Folder)), tx.Partner & "_" & tx.User & "_" & tx.OrderId, data)
                 Journal(tx, data.Length, r.Code, "kept as " & f)
             Case "SPR"

@@ -372,15 +372,17 @@ Public Class Ebics24Tests
     End Sub
 
     <Fact>
-    Public Sub E09_Ful_FichierVide_LaBanqueRefuseLOrdreVide()
+    Public Sub E09_Ful_FichierVide_LaBanqueGardeLeFichierVide()
         Dim contenu As Byte() = File.ReadAllBytes(B.Remise)
+        Dim avant As Integer = B.Recues().Length
         File.WriteAllBytes(B.Remise, New Byte() {})
         Try
             Assert.True(B.Lancer({"/ope+" & B.Remise, "/auto+", "/autoclose+"}))
         Finally
             File.WriteAllBytes(B.Remise, contenu)
         End Try
-        Assert.Contains("EBICS_INVALID_ORDER_DATA_FORMAT", B.CompteRendu())
+        Assert.Equal(avant + 1, B.Recues().Length)
+        Assert.Contains(B.Recues(), Function(f) New FileInfo(f).Length = 0)
     End Sub
 
     <Fact>

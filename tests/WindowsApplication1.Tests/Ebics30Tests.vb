@@ -127,13 +127,9 @@ Public Class BanqueEbics30
         File.Delete(compteRendu)
         Dim info As New ProcessStartInfo("mono", "WindowsApplication1.exe " & switches) With {.UseShellExecute = False, .WorkingDirectory = Dossier, .RedirectStandardOutput = True, .RedirectStandardError = True}
         info.EnvironmentVariables("MONO_IOMAP") = "all"
-        Dim sortie As New Text.StringBuilder()
+        Dim sortie As New Collections.Concurrent.ConcurrentQueue(Of String)()
         Using programme As New Process With {.StartInfo = info}
-            Dim lecture As DataReceivedEventHandler = Sub(s, e)
-                                                          SyncLock sortie
-                                                              sortie.AppendLine(e.Data)
-                                                          End SyncLock
-                                                      End Sub
+            Dim lecture As DataReceivedEventHandler = Sub(s, e) sortie.Enqueue(e.Data)
             AddHandler programme.OutputDataReceived, lecture
             AddHandler programme.ErrorDataReceived, lecture
             programme.Start()
@@ -152,12 +148,12 @@ Public Class BanqueEbics30
                             fenetre = sortieOutil.Result.Split(ControlChars.Lf)(0).Trim()
                         End Using
                     End While
-                    Assert.True(fenetre <> "", "no message box " & boite & vbLf & sortie.ToString())
+                    Assert.True(fenetre <> "", "no message box " & boite & vbLf & String.Join(vbLf, sortie))
                     Executer("xdotool", "windowfocus", fenetre)
                     Thread.Sleep(300)
                     Executer("xdotool", "key", "Return")
                 End If
-                Assert.True(programme.WaitForExit(120000), "the program did not end" & vbLf & sortie.ToString())
+                Assert.True(programme.WaitForExit(120000), "the program did not end" & vbLf & String.Join(vbLf, sortie))
             Finally
                 If Not programme.HasExited Then programme.Kill()
                 programme.WaitForExit(10000)
