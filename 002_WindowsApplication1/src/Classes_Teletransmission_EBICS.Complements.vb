@@ -57,6 +57,14 @@ Partial Module Classes_Teletransmission_EBICS
     Public Sub Liste_Certificat_PKCS11_CAPI(ByVal PathCreationFichier As String, ByVal FormDetection As FormDetectionCertificat)
         Dim Lignes As New List(Of String)
 
+        ' A message on the form, waited out before the detection goes on.
+        Dim Signaler = Sub(Message As String, Icone As MessageBoxIcon)
+                           FormDetection.ShowModalMsgBoxDialog(New ClsModalMsgBox(TurboDLL.General.Traduire("Détection des certificats"), Message, MessageBoxButtons.OK, Icone))
+                           While FormDetection.gBlnAttenteForm
+                               Threading.Thread.Sleep(100)
+                           End While
+                       End Sub
+
         Dim Erreur As String = ""
         For Each Cert As CertPKCS11 In PKCS11Helper.GetListeAllCertificats(Erreur)
             Lignes.Add("PKCS11;CN=" & Cert.CommonName & ";SN=" & Cert.NumeroSerie & ";Provider=" & Cert.CheminDLL & ";PEM=" & Cert.RawData)
@@ -65,10 +73,7 @@ Partial Module Classes_Teletransmission_EBICS
             Erreur = "Aucun certificat matériel connu n'a été trouvé. " & vbCrLf & "Veuillez contacter le service technique de votre banque."
         End If
         If Erreur <> "" Then
-            FormDetection.ShowModalMsgBoxDialog(New ClsModalMsgBox(TurboDLL.General.Traduire("Détection des certificats"), Erreur, MessageBoxButtons.OK, MessageBoxIcon.Warning))
-            While FormDetection.gBlnAttenteForm
-                Threading.Thread.Sleep(100)
-            End While
+            Signaler(Erreur, MessageBoxIcon.Warning)
         End If
 
         Dim Magasin As New X509Store(StoreName.My, StoreLocation.CurrentUser)
@@ -82,10 +87,7 @@ Partial Module Classes_Teletransmission_EBICS
         Try
             File.WriteAllLines(Path.Combine(PathCreationFichier, "ListeCertificats.txt"), Lignes)
         Catch ex As Exception
-            FormDetection.ShowModalMsgBoxDialog(New ClsModalMsgBox(TurboDLL.General.Traduire("Détection des certificats"), ex.Message, MessageBoxButtons.OK, MessageBoxIcon.Error))
-            While FormDetection.gBlnAttenteForm
-                Threading.Thread.Sleep(100)
-            End While
+            Signaler(ex.Message, MessageBoxIcon.Error)
         End Try
     End Sub
 

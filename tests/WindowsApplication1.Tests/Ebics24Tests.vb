@@ -165,26 +165,28 @@ Public Class BanqueEbics24
     ''' there for the second try.
     ''' </summary>
     Public Sub RemplirGeneration(ByVal fenetre As String)
+        Dim remplir = Sub(premier As String)
+                          Xdo("mousemove --window " & fenetre & " 302 66 click 1")
+                          Xdo("type " & premier)
+                          Xdo("mousemove --window " & fenetre & " 302 105 click 1")
+                          Xdo("type secret1")
+                          Xdo("mousemove --window " & fenetre & " 164 184 click 1")
+                      End Sub
+        remplir("secret2")
+        ' The warning is answered, then waited out.
         Dim avertissement As String = ""
-        For Each premier As String In {"secret2", "secret1"}
-            If premier = "secret1" Then MotsDePasseRedemandes = avertissement <> "" AndAlso Xdo("search --onlyvisible --name ""ration des certificats$""").Split(CChar(vbLf)).Contains(fenetre)
-            For Each clic As String In {"302 66", "302 105", "164 184"}
-                Xdo("mousemove --window " & fenetre & " " & clic & " click 1")
-                If clic <> "164 184" Then Xdo("type " & If(clic = "302 66", premier, "secret1"))
-            Next
-            ' The warning is answered, then waited out.
-            For i As Integer = 1 To 50
-                If premier = "secret1" Then Exit For
-                Dim trouve As String = Xdo("search --onlyvisible --name ""certificats de transport""").Trim()
-                If trouve = "" AndAlso avertissement <> "" Then Exit For
-                If trouve <> "" AndAlso avertissement = "" Then
-                    avertissement = trouve
-                    Xdo("windowfocus --sync " & trouve)
-                    Xdo("key Return")
-                End If
-                Threading.Thread.Sleep(200)
-            Next
+        For i As Integer = 1 To 50
+            Dim trouve As String = Xdo("search --onlyvisible --name ""certificats de transport""").Trim()
+            If trouve = "" AndAlso avertissement <> "" Then Exit For
+            If trouve <> "" AndAlso avertissement = "" Then
+                avertissement = trouve
+                Xdo("windowfocus --sync " & trouve)
+                Xdo("key Return")
+            End If
+            Threading.Thread.Sleep(200)
         Next
+        MotsDePasseRedemandes = avertissement <> "" AndAlso Xdo("search --onlyvisible --name ""ration des certificats$""").Split(CChar(vbLf)).Contains(fenetre)
+        remplir("secret1")
     End Sub
 
     ''' <summary>
