@@ -125,7 +125,7 @@ Public Class HVDResponseOrderDataType
   End Set
  End Property
 
- <System.Xml.Serialization.XmlElementAttribute(ElementName:="BankSignature", IsNullable:=False, Form:=System.Xml.Schema.XmlSchemaForm.Qualified, DataType:="SignatureType", Namespace:="http://www.ebics.org/H003")> _
+ <System.Xml.Serialization.XmlElementAttribute(ElementName:="BankSignature", IsNullable:=False, Form:=System.Xml.Schema.XmlSchemaForm.Qualified, Namespace:="http://www.ebics.org/H003")> _
  <System.ComponentModel.EditorBrowsableAttribute(ComponentModel.EditorBrowsableState.Advanced)> _
  Public Obj_BankSignature As String
  <System.Xml.Serialization.XmlIgnoreAttribute()> _
