@@ -32,6 +32,6 @@ Public Class CertPKCS11
         Return CommonName & " : " & IssuerName & ", numéro de série : " & NumeroSerie & " expire le " & ExpirationDate.ToString("dd/MM/yyyy")
     End Function
     Public Overrides Function GetHashCode() As Integer
-        Return MyBase.GetHashCode()
+        Return If(RawData Is Nothing, 0, RawData.GetHashCode())
     End Function
 End Class
