@@ -105,7 +105,7 @@ Public Class ebicsRequest
     Public Sub Serialize(ByVal strfichierXMLCible As String)
         '-----------------------------------------------------------------------
         Dim serialiser As XmlSerializer
-        Dim SW As StreamWriter
+        Dim SW As StreamWriter = Nothing
         Dim xmlNS As XmlSerializerNamespaces
         '-----------------------------------------------------------------------
 
@@ -124,6 +124,7 @@ Public Class ebicsRequest
         Catch ex As Exception
             ' Deserialize uses the same code, so only the message text tells a write failure from
             ' a read failure.
+            If Not SW Is Nothing Then SW.Close()
             GestionExceptionEBICS(61099, "Erreur generation ebics_request (phase serialize)." & vbNewLine & ex.Message)
             Exit Sub
         End Try
