@@ -277,7 +277,7 @@ Partial Public Module Classes_Teletransmission_EBICS
             GestionExceptionEBICS(MyErrorCode, szXMLAnswer)
         End If
 
-        ' HIA has no Return statement, so it always yields 0 whatever this code is.
+        ' MyErrorCode is overwritten here, and this is the value HIA returns at the end.
         MyErrorCode = isValidResponse(szXMLAnswer, MyCLSTeletransmissionEBICS, RequeteNonSecurisee)
 
         'GESTION ERREUR POUR LETTRES OU TOUTE AUTRE ERREUR 
@@ -321,6 +321,7 @@ Partial Public Module Classes_Teletransmission_EBICS
             boolRet = General.ExecuterRequete(Req, "")
         End If
 
+        Return MyErrorCode
     End Function
     ''' <summary>
     ''' Téléversement d'un fichier format EBICS. Utilisée pour tous les protocoles autres que TS
