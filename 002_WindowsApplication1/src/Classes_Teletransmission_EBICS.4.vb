@@ -38,17 +38,17 @@ Partial Public Module Classes_Teletransmission_EBICS
                 '' -------------------------------------------------------------
 
                 MyHCSRequestOrderData.AuthenticationPubKeyInfo.X509Data = MyCLSTeletransmissionEBICS.ClientNew.X509Auth
-                ' HCS takes the key versions from Client, while HCA and PUB take them from
-                ' ClientNew. The certificates always come from ClientNew.
-                MyHCSRequestOrderData.AuthenticationPubKeyInfo.AuthenticationVersion = MyCLSTeletransmissionEBICS.Client.AlgoAuthentification
+                ' HCS takes the key versions from ClientNew, as HCA and PUB do. The certificates
+                ' always come from ClientNew.
+                MyHCSRequestOrderData.AuthenticationPubKeyInfo.AuthenticationVersion = MyCLSTeletransmissionEBICS.ClientNew.AlgoAuthentification
                 MyHCSRequestOrderData.AuthenticationPubKeyInfo.PubKeyValue.RSAKeyValue = X509DataToRSAKey(MyCLSTeletransmissionEBICS.ClientNew.X509Auth.Obj_X509Certificate)
 
                 MyHCSRequestOrderData.EncryptionPubKeyInfo.X509Data = MyCLSTeletransmissionEBICS.ClientNew.X509Encr
-                MyHCSRequestOrderData.EncryptionPubKeyInfo.EncryptionVersion = MyCLSTeletransmissionEBICS.Client.AlgoEncryption
+                MyHCSRequestOrderData.EncryptionPubKeyInfo.EncryptionVersion = MyCLSTeletransmissionEBICS.ClientNew.AlgoEncryption
                 MyHCSRequestOrderData.EncryptionPubKeyInfo.PubKeyValue.RSAKeyValue = X509DataToRSAKey(MyCLSTeletransmissionEBICS.ClientNew.X509Encr.Obj_X509Certificate)
 
                 MyHCSRequestOrderData.SignaturePubKeyInfo.X509Data = MyCLSTeletransmissionEBICS.ClientNew.X509Sign
-                MyHCSRequestOrderData.SignaturePubKeyInfo.SignatureVersion = MyCLSTeletransmissionEBICS.Client.AlgoSignature
+                MyHCSRequestOrderData.SignaturePubKeyInfo.SignatureVersion = MyCLSTeletransmissionEBICS.ClientNew.AlgoSignature
                 MyHCSRequestOrderData.SignaturePubKeyInfo.PubKeyValue.RSAKeyValue = X509DataToRSAKey(MyCLSTeletransmissionEBICS.ClientNew.X509Sign.Obj_X509Certificate)
 
                 MyHCSRequestOrderData.PartnerID = MyCLSTeletransmissionEBICS.Client.PartnerId
@@ -61,10 +61,14 @@ Partial Public Module Classes_Teletransmission_EBICS
                     ' A copy of the HCS order is written next to the executable. PartnerId and
                     ' UserId are joined with no separator, and each run replaces the file.
                     Dim sPath As String = Application.StartupPath & "\ebics_HCS_request_" & MyCLSTeletransmissionEBICS.Client.PartnerId & MyCLSTeletransmissionEBICS.Client.UserId & ".xml"
-                    System.IO.File.WriteAllText(sPath, strData)
+                    Try
+                        System.IO.File.WriteAllText(sPath, strData)
+                    Catch exWrite As Exception
+                        Console.Write("HCS_REQUEST_DUMP" & exWrite.Message)
+                    End Try
                 Catch _Exception As Exception
                     Console.Write("ERROR_CREATE_HCSREQUEST" + _Exception.Message)
-                    Return "ERROR_CREATE_HCSREQUEST"
+                    Throw
                 End Try
 
             Case OrderTType.HCA
@@ -90,7 +94,7 @@ Partial Public Module Classes_Teletransmission_EBICS
                     strData = SerializeObjectToXML(MyHCARequestOrderData, GetType(HCARequestOrderData))
                 Catch _Exception As Exception
                     Console.Write("ERROR_CREATE_HCSREQUEST" + _Exception.Message)
-                    Return "ERROR_CREATE_HCSREQUEST"
+                    Throw
                 End Try
 
             Case OrderTType.PUB
@@ -113,7 +117,7 @@ Partial Public Module Classes_Teletransmission_EBICS
                     strData = SerializeObjectToXML(MySignaturePubKeyOrderData, GetType(SignaturePubKeyOrderData))
                 Catch _Exception As Exception
                     Console.Write("ERROR_CREATE_PUBREQUEST" + _Exception.Message)
-                    Return "ERROR_CREATE_PUBREQUEST"
+                    Throw
                 End Try
 
         End Select
@@ -333,10 +337,10 @@ Partial Public Module Classes_Teletransmission_EBICS
                                       "CERT_SIGN_CONFIG = '" & Replace(MyCLSTeletransmissionEBICS.ClientNew.Config_Cert_Sign, "'", "''") & "', " & _
                                       "CERT_SIGN_X509 = '" & ToBase64(MyCLSTeletransmissionEBICS.ClientNew.X509Sign.X509Certificate) & "', " & _
                                       "CERT_SIGN_HASH = '" & Replace(Generate_Hash_For_X509_Certificate(MyCLSTeletransmissionEBICS.ClientNew.X509Sign.X509Certificate), "'", "''") & "', " & _
-                                      "CERT_AUTH_X509 = '" & ToBase64(Global_CLSTeletransmissionEBICS.ClientNew.X509Auth.X509Certificate) & "', " & _
-                                      "CERT_ENCR_X509 = '" & ToBase64(Global_CLSTeletransmissionEBICS.ClientNew.X509Encr.X509Certificate) & "', " & _
-                                      "CERT_AUTH_HASH = '" & Replace(Generate_Hash_For_X509_Certificate(Global_CLSTeletransmissionEBICS.ClientNew.X509Auth.X509Certificate), "'", "''") & "', " & _
-                                      "CERT_ENCR_HASH = '" & Replace(Generate_Hash_For_X509_Certificate(Global_CLSTeletransmissionEBICS.ClientNew.X509Encr.X509Certificate), "'", "''") & "' " & _
+                                      "CERT_AUTH_X509 = '" & ToBase64(MyCLSTeletransmissionEBICS.ClientNew.X509Auth.X509Certificate) & "', " & _
+                                      "CERT_ENCR_X509 = '" & ToBase64(MyCLSTeletransmissionEBICS.ClientNew.X509Encr.X509Certificate) & "', " & _
+                                      "CERT_AUTH_HASH = '" & Replace(Generate_Hash_For_X509_Certificate(MyCLSTeletransmissionEBICS.ClientNew.X509Auth.X509Certificate), "'", "''") & "', " & _
+                                      "CERT_ENCR_HASH = '" & Replace(Generate_Hash_For_X509_Certificate(MyCLSTeletransmissionEBICS.ClientNew.X509Encr.X509Certificate), "'", "''") & "' " & _
                                       "WHERE USERID ='" & Replace(MyCLSTeletransmissionEBICS.Client.UserId, "'", "''") & "' " & _
                                       "AND PARTNERID ='" & Replace(MyCLSTeletransmissionEBICS.Client.PartnerId, "'", "''") & "' " & _
                                       "AND ID_SERVEUR IN (SELECT ID_SERVEUR FROM " & _
@@ -556,7 +560,7 @@ Partial Public Module Classes_Teletransmission_EBICS
             End Using
 
             ' Obtenir la réponse
-            request.GetResponse()
+            request.GetResponse().Close()
             If request.ServicePoint.Certificate Is Nothing Then
                 Return False
             Else
