@@ -89,6 +89,8 @@ Partial Module Classes_Teletransmission_EBICS
 
         Catch ex As Exception
             Throw New System.Exception("Erreur Serialize Object To File XML." + vbCrLf + ex.Message)
+        Finally
+            If myWriter IsNot Nothing Then myWriter.Close()
         End Try
 
     End Sub
@@ -563,10 +565,15 @@ ByRef MyCLSEBICS As CLSTeletransmissionEBICS, ByRef Myrequest As ebicsHEVRequest
     Public Function PKCS7toX509(ByVal PathFichierPKCS7 As String) As X509Data
         Try
             Dim strpkcs7 As StreamReader = New StreamReader(PathFichierPKCS7)
+            Dim strContenuPKCS7 As String
+            Try
+                strContenuPKCS7 = strpkcs7.ReadToEnd
+            Finally
+                strpkcs7.Close()
+            End Try
             ' The file must hold bare Base64; whitespace and line breaks are ignored, but PEM
             ' header lines make the decode fail.
-            Dim X509certif() As Byte = FromBase64(strpkcs7.ReadToEnd)
-            strpkcs7.Close()
+            Dim X509certif() As Byte = FromBase64(strContenuPKCS7)
             Dim X509Aut As New X509Data
             Dim X509Certificate2 As New System.Security.Cryptography.X509Certificates.X509Certificate2(X509certif)
             X509Aut.X509Certificate = X509Certificate2.GetRawCertData
