@@ -452,6 +452,9 @@ Partial Module Classes_Teletransmission_EBICS
         ' The digest is read from GblClsZALDALIX.Hash, so this call must come before SignedInfo is
         ' built. No other ZaldaLix call may run in between.
         cr = GblClsZALDALIX.Canonize_Then_Hash(Strrequest, "//*[@authenticate='true']")
+        If cr <> 0 Then
+            GestionExceptionEBICS(cr, GblClsZALDALIX.LastError)
+        End If
 
         'Les éléments à signer sont tout ce qui est marqué Authenticate='true'
 
@@ -510,6 +513,9 @@ Partial Module Classes_Teletransmission_EBICS
         Strrequest = SerializeObjectToXML(Myrequest, TypeRequest)
 
         cr = GblClsZALDALIX.Canonize_Then_Hash(Strrequest, "//*[@authenticate='true']")
+        If cr <> 0 Then
+            GestionExceptionEBICS(cr, GblClsZALDALIX.LastError)
+        End If
 
         'Les éléments à signer sont tout ce qui est marqué Authenticate='true'
 
@@ -563,6 +569,9 @@ Partial Module Classes_Teletransmission_EBICS
         Strrequest = SerializeObjectToXML(Myrequest, TypeRequest)
 
         cr = GblClsZALDALIX.Canonize_Then_Hash(Strrequest, "//*[@authenticate='true']")
+        If cr <> 0 Then
+            GestionExceptionEBICS(cr, GblClsZALDALIX.LastError)
+        End If
 
         'Les éléments à signer sont tout ce qui est marqué Authenticate='true'
 
@@ -753,13 +762,13 @@ Partial Module Classes_Teletransmission_EBICS
         ' this runs. Int rounds down, where CInt would round to the nearest. Example: 2,500,000
         ' characters with a size of 1,048,576 gives 2 full segments, plus a final segment of
         ' 2,500,000 Mod 1,048,576 = 402,848.
-        Dim nombre_de_tranches_1Mo As Integer = Int(base64compression.Length / MAX_SEGMENT_SIZE)
+        Dim nombre_de_tranches_1Mo As Integer = Int((base64compression.Length - 1) / MAX_SEGMENT_SIZE)
         For i = 0 To nombre_de_tranches_1Mo
             Dim Taille_tranche As Long
             ' The last pass takes only the remainder. Every earlier pass takes exactly
             ' MAX_SEGMENT_SIZE.
             If i = nombre_de_tranches_1Mo Then
-                Taille_tranche = base64compression.Length Mod MAX_SEGMENT_SIZE
+                Taille_tranche = ((base64compression.Length - 1) Mod MAX_SEGMENT_SIZE) + 1
             Else
                 Taille_tranche = MAX_SEGMENT_SIZE
 
@@ -821,11 +830,11 @@ Partial Module Classes_Teletransmission_EBICS
         Dim s As New MemoryStream(base64compression, False)
         s.Seek(0, SeekOrigin.Begin)
 
-        Dim nombre_de_tranches_1Mo As Integer = Int(base64compression.Length / MAX_SEGMENT_SIZE)
+        Dim nombre_de_tranches_1Mo As Integer = Int((base64compression.Length - 1) / MAX_SEGMENT_SIZE)
         For i = 0 To nombre_de_tranches_1Mo
             Dim Taille_tranche As Long
             If i = nombre_de_tranches_1Mo Then
-                Taille_tranche = base64compression.Length Mod MAX_SEGMENT_SIZE
+                Taille_tranche = ((base64compression.Length - 1) Mod MAX_SEGMENT_SIZE) + 1
             Else
                 Taille_tranche = MAX_SEGMENT_SIZE
 
