@@ -199,7 +199,7 @@ Partial Public Module Classes_Teletransmission_EBICS
 
                         Next
                         If CertPKCS11_CurrentCertificate Is Nothing Then
-                            Throw New Exception($"Le certificat {CLSPAram_Sign.Certificate.Substring(50)}... est introuvable")
+                            Throw New Exception($"Le certificat {Microsoft.VisualBasic.Left(CLSPAram_Sign.Certificate, 50)}... est introuvable")
                         End If
 
                         Dim forceSupprCerts As Boolean = False
@@ -240,7 +240,7 @@ Partial Public Module Classes_Teletransmission_EBICS
                         Dim PathCertificat_Auth As String = Split(myclsEBICS.Config_Cert_Auth, ";")(1)
                         If System.IO.File.Exists(PathCertificat_Auth) Then
                             Try
-                                If blnCheckPasswordCertificates(PathCertificat_Auth, Password_Form) = False Then
+                                If blnCheckPasswordCertificates(myclsEBICS.Config_Cert_Auth, Password_Form) = False Then
                                     ClsZALDALIX.LastError = "Le mot de passe du certificat d'authentification (" & PathCertificat_Auth & ") n'est pas cohérent avec le mot de passe du certificat matériel. Veuillez indiquer un autre certificat d'authentification."
                                     GestionExceptionEBICS(10000, ClsZALDALIX.LastError)
                                 End If
@@ -264,7 +264,7 @@ Partial Public Module Classes_Teletransmission_EBICS
                         Dim PathCertificat_Encr As String = Split(myclsEBICS.Config_Cert_encr, ";")(1)
                         If System.IO.File.Exists(PathCertificat_Encr) Then
                             Try
-                                If blnCheckPasswordCertificates(PathCertificat_Encr, Password_Form) = False Then
+                                If blnCheckPasswordCertificates(myclsEBICS.Config_Cert_encr, Password_Form) = False Then
                                     ClsZALDALIX.LastError = "Le mot de passe du certificat de chiffrement (" & PathCertificat_Encr & ") n'est pas cohérent avec le mot de passe du certificat matériel. Veuillez indiquer un autre certificat d'authentification."
                                     GestionExceptionEBICS(10000, ClsZALDALIX.LastError)
                                 End If
@@ -528,7 +528,7 @@ Partial Public Module Classes_Teletransmission_EBICS
             digestHix.TransformFinalBlock(bytes, 0, 0)
 
         Catch ex As Exception
-
+            Throw
         Finally
             If fileStream IsNot Nothing Then fileStream.Close()
         End Try
