@@ -87,7 +87,7 @@ Partial Public Module Classes_Teletransmission_EBICS
                 If blnControleNON_OK = False AndAlso SansEffetDeBord = False Then
                     gstrCauseArret = "Erreurs de contrôle et interruption " & If(EstAutomatique, " automatique", " interruption par utilisateur")
 
-                    If Threading.Thread.CurrentPrincipal Is Threading.Thread.CurrentThread Then
+                    If Not FrmDialogCommunication.InvokeRequired Then
                         FrmDialogCommunication.Close()
                     Else
                         FrmDialogCommunication.CloseModal()
@@ -529,7 +529,10 @@ Partial Public Module Classes_Teletransmission_EBICS
 
                     ' This reopens a session on the restored old certificates. It only opens one
                     ' if the closed session reports p = 0 or is Nothing.
-                    Initialize_Global_CLSEASEIT(Operation)
+                    Dim crReouverture As Integer = Initialize_Global_CLSEASEIT(Operation)
+                    If crReouverture <> 0 Then
+                        GestionExceptionEBICS(crReouverture, GblClsZALDALIX.LastError)
+                    End If
 
             End Select
 
