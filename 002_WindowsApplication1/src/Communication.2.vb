@@ -134,7 +134,7 @@ Partial Module Communication
                                 ' FUL follows the same rule as FDL, using the outgoing flag
                                 ' PROFIL_T_ALLER.
                                 Case OrderTType.FUL
-                                    If BaseDeDonnees.glstBddSql IsNot Nothing AndAlso BaseDeDonnees.glstBddSql.Contains(BaseDeDonnees.SQLGetDbNameFromModule(ModuleSociete.BDD)) Then
+                                    If BaseDeDonnees.glstBddSql IsNot Nothing AndAlso BaseDeDonnees.glstBddSql.Contains(BaseDeDonnees.SQLGetDbNameFromModule(ModuleTransmission.BDD)) Then
                                         DB = "SELECT SERV_EBICS.* FROM SERV_EBICS, SERVEUR WHERE SERV_EBICS.PROFIL_T_ALLER = 1 AND SERV_EBICS.ID_SERVEUR = SERVEUR.ID_SERVEUR AND SERVEUR.NOM_SERVEUR = '" & Replace(.Nom_Serveur, "'", "''") & "';"
                                     Else
                                         DB = "SELECT SERV_EBICS.* FROM SERV_EBICS, SERVEUR WHERE SERV_EBICS.PROFIL_T_ALLER = True AND SERV_EBICS.ID_SERVEUR = SERVEUR.ID_SERVEUR AND SERVEUR.NOM_SERVEUR = '" & Replace(.Nom_Serveur, "'", "''") & "';"
