@@ -284,8 +284,8 @@ Partial Public Module Communication
 
 
             ' Emits fixed-length lines without CR/LF. A trailing fragment shorter than Longueur is
-            ' never written; e.g. 200 characters with Longueur 80 give two lines, and the last 40
-            ' are dropped.
+            ' written as a last, shorter line; e.g. 200 characters with Longueur 80 give two lines
+            ' of 80 and one of 40.
             If (Longueur = Len(ligne)) Then
 
                 PrintLine(DescCible, ligne)
@@ -295,6 +295,11 @@ Partial Public Module Communication
 
             indice = indice + 1
         End While
+
+        If Len(ligne) > 0 Then
+            PrintLine(DescCible, ligne)
+            LienDepart = LienDepart + 1
+        End If
 
         FileClose(DescCible)
 
