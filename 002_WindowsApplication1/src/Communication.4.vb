@@ -331,7 +331,12 @@ GestError:
         Cpt = FreeFile()
         FileOpen(Cpt, Fichier, OpenMode.Input)
 
-        Ligne = LineInput(Cpt)
+        Try
+            Ligne = LineInput(Cpt)
+        Catch
+            FileClose(Cpt)
+            Throw
+        End Try
 
         ' Recognised first lines start with 03, 01, 04, 09, EOCA, H or UNB. The comparison is
         ' case-sensitive.
@@ -577,8 +582,11 @@ GestError:
 
                 Nbr = FreeFile()
                 FileOpen(Nbr, Operation.Fichier, OpenMode.Input)
-                Ligne = LineInput(Nbr)
-                FileClose(Nbr)
+                Try
+                    Ligne = LineInput(Nbr)
+                Finally
+                    FileClose(Nbr)
+                End Try
 
                 ' Only the first line is checked, case-insensitively, for "<?xml". A card starting
                 ' with any letter other than A returns False, as does any exception.
