@@ -64,8 +64,11 @@ Partial Public Module Communication
                 ' each detail routine reopens it by name. An empty file makes LineInput raise,
                 ' which ends in the Catch below.
                 FileOpen(Fichier, Nom_Fichier, OpenMode.Input)
-                Ligne = LineInput(Fichier)
-                FileClose(Fichier)
+                Try
+                    Ligne = LineInput(Fichier)
+                Finally
+                    FileClose(Fichier)
+                End Try
 
                 ' Only headers starting with 03, 01, 04, 09 or EOCA are analysed. Any other header
                 ' is reported as an unknown structure.
@@ -250,7 +253,8 @@ Confirmation_par_autre:
                 Exit For
             End If
         Next L
-        Resp = ShellExecute(Ma_feuille.Handle.ToInt32, "Open", Dest, CType(0, String), Dir, 1)
+        Resp = ShellExecute(Ma_feuille.Handle.ToInt32, "Open", Dest, "", Dir, 1)
+        If Resp = 2 Or Resp = 3 Then Err.Raise(53)
         Exit Sub
 
 Erreur_Confirmation:
@@ -279,6 +283,7 @@ Erreur_Confirmation:
 
         Fichier = FreeFile()
         FileOpen(Fichier, Nom_fichier, OpenMode.Input)
+        Try
 
         Nombre_Lcr = 0
         Montant_Lcr = 0
@@ -367,7 +372,9 @@ Erreur_Confirmation:
         Ecrit_Journal("", False)
         Ecrit_Journal("----------------------------------------------------", False)
 
-        FileClose(Fichier)
+        Finally
+            FileClose(Fichier)
+        End Try
 
     End Sub
 
