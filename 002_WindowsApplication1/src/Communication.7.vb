@@ -22,6 +22,7 @@ Partial Public Module Communication
         Dim ligne As String
 
         FileOpen(fichier, Nom_fichier, OpenMode.Input)
+        Try
 
         Dim i_NombreRemise As Integer = 0
         Dim i_montantTotalCalcule As Long = 0
@@ -118,7 +119,9 @@ Partial Public Module Communication
         Ecrit_CR("")
         Ecrit_CR("----------------------------------------------------")
 
-        FileClose(fichier)
+        Finally
+            FileClose(fichier)
+        End Try
     End Sub
 
     ''' <summary>
@@ -130,6 +133,7 @@ Partial Public Module Communication
         Dim ligne As String
 
         FileOpen(fichier, Nom_fichier, OpenMode.Input)
+        Try
 
         Dim i_NombreRemise As Integer = 0
         Dim d_montantTotalCalcule As Double = 0
@@ -207,7 +211,9 @@ Partial Public Module Communication
         Ecrit_CR("")
         Ecrit_CR("----------------------------------------------------")
 
-        FileClose(fichier)
+        Finally
+            FileClose(fichier)
+        End Try
     End Sub
 
     Public Sub AjoutDetailRemiseEdifact(ByVal Nom_fichier As String)
