@@ -45,7 +45,7 @@ Partial Public Module Communication
         ' Nothing means the file could not be read or parsed. Nothing has been written to the
         ' journal or the report at this point.
         If IsNothing(DocumentOrigine) = True Then
-            Throw New Exception(temp)
+            Throw New Exception(Message_erreur)
         End If
 
         Dim pmtinfc As TurboDLL.SDD_Simple.PaymentInstructionInformation4
@@ -477,6 +477,7 @@ Partial Public Module Communication
         Dim Fic_Entree As Integer = FreeFile()
         Dim Ligne As String
         FileOpen(Fic_Entree, Nom_fichier, OpenMode.Input)
+        Try
 
         Dim l_num_remise As Integer = 0
         Dim Str_Date As Long = 0
@@ -484,8 +485,8 @@ Partial Public Module Communication
         Dim str_monnaie As String = ""
         Dim nb_avoir As Integer = 0
         Dim nb_fac As Integer = 0
-        Dim mt_fac As Integer = 0
-        Dim mt_avoir As Integer = 0
+        Dim mt_fac As Long = 0
+        Dim mt_avoir As Long = 0
         Dim Temp_str As String
 
         While EOF(Fic_Entree) = False
@@ -632,8 +633,10 @@ Partial Public Module Communication
         Ecrit_CR(Temp_str)
         Temp_str = ("----------------------------------------------------")
         Ecrit_CR(Temp_str)
-        ' The file is closed only after every line has been read.
+        Finally
+        ' The file is closed after every line has been read, or when an error stops the reading.
         FileClose(Fic_Entree)
+        End Try
 
     End Sub
 #End Region
