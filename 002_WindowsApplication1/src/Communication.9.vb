@@ -486,6 +486,7 @@ Partial Public Module Communication
     ''' </summary>
     Public Function GeneralFormaterRIB(ByVal strRIB As String) As String
         Dim RIBAideSaisie As String = ""
+        Dim strRIBOrigine As String = strRIB
         Try
             Dim CB As String
             Dim CG As String
@@ -502,7 +503,7 @@ Partial Public Module Communication
             RIBAideSaisie = CB & " " & CG & " " & NC & " " & CLE
 
         Catch ex As Exception
-            RIBAideSaisie = strRIB
+            RIBAideSaisie = strRIBOrigine
         End Try
         Return RIBAideSaisie
     End Function
@@ -582,8 +583,8 @@ Partial Public Module Communication
                 ' The first attempt reads "." as ",". The second reads "," as "." and runs only
                 ' when the first result equals valeurParDefaut. Both parse with the current
                 ' culture.
-                Decimal.TryParse(objObject.ToString.Replace(".", ","), result)
-                If result = valeurParDefaut Then Decimal.TryParse(objObject.ToString.Replace(",", "."), result)
+                If Not Decimal.TryParse(objObject.ToString.Replace(".", ","), result) Then result = valeurParDefaut
+                If result = valeurParDefaut AndAlso Not Decimal.TryParse(objObject.ToString.Replace(",", "."), result) Then result = valeurParDefaut
                 Return result
             End If
         End If
