@@ -119,13 +119,14 @@ Public Module Compress
     Public Function DecompressionBigFile(ByVal PathBuffer As String, ByVal destinationFile As String) As Integer
         Dim compressedStream As ZLibCompressedStream
         Dim fs As FileStream = Nothing
+        Dim ms As FileStream = Nothing
         Try
             Xceed.Compression.Formats.Licenser.LicenseKey = "YOUR-XCEED-FORMATS-LICENSE-KEY"
             Xceed.Compression.Licenser.LicenseKey = "YOUR-XCEED-COMPRESSION-LICENSE-KEY"
 
             ' FileMode.Open makes a missing PathBuffer throw, which is caught and returned as
             ' 99999.
-            Dim ms As New FileStream(PathBuffer, FileMode.Open)
+            ms = New FileStream(PathBuffer, FileMode.Open)
             fs = New FileStream(destinationFile, FileMode.CreateNew, FileAccess.ReadWrite)
             compressedStream = New ZLibCompressedStream(ms)
             Dim block(32768) As Byte
@@ -146,6 +147,9 @@ Public Module Compress
         Finally
             If (Not fs Is Nothing) Then
                 fs.Close()
+            End If
+            If (Not ms Is Nothing) Then
+                ms.Close()
             End If
         End Try
     End Function
