@@ -38,6 +38,7 @@ Module Connexion
 
         strConnexion = "Provider=Microsoft.ACE.OLEDB.12.0;Jet OLEDB:Database Password=" & TurboDLL.General.getBddPass & ";data source=" & System.IO.Path.Combine(GstrCheminAccesBases, strConnexionConnexion & GstrExtentionNouvelleBases) & ";persist security info=false" ' CORRECTIF bug base connexion
 
+        If TurboDLL.BaseDeDonnees.objConnCONNEXION IsNot Nothing Then TurboDLL.BaseDeDonnees.objConnCONNEXION.Close()
         TurboDLL.BaseDeDonnees.objConnCONNEXION = New System.Data.OleDb.OleDbConnection(strConnexion)
         ' Open is outside any Try, so a failure here goes straight to the caller, before the timer
         ' starts or any lock row is read.
@@ -54,6 +55,10 @@ Module Connexion
 
 
         tableConnex = RecupererDonneesBaseConnexion(strReq)
+        If tableConnex Is Nothing Then
+            FermetureProgramme(0)
+            Exit Sub
+        End If
         taille = tableConnex.Rows.Count()
 
         If taille <> 0 Then
