@@ -671,7 +671,7 @@ Public Class ActiveOrHistoricCurrencyAndAmount
      System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)> _
     Public __Ccy As String
 
-    <System.Xml.Serialization.XmlTextAttribute(DataType:="Decimal"), _
+    <System.Xml.Serialization.XmlTextAttribute(DataType:="decimal"), _
      System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)> _
     Public __Value As Decimal
 
