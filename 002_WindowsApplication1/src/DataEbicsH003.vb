@@ -63,7 +63,7 @@ Public Class SPKISexpCollection
     End Function
 
     Public Function Add() As Byte()
-        Return Me.Add(DirectCast(New Object, Byte()))
+        Return Me.Add(New Byte() {})
     End Function
 
     Public Sub Insert(ByVal index As Integer, ByVal obj As Byte())
