@@ -10,8 +10,7 @@ Imports System.Xml.Serialization
 Public Class Description
     
     <System.Xml.Serialization.XmlAttributeAttribute("Type", _
-        Form:=System.Xml.Schema.XmlSchemaForm.Unqualified, _
-        Namespace:="http://www.ebics.org/H003"), _
+        Form:=System.Xml.Schema.XmlSchemaForm.Unqualified), _
      System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
     Public Obj_Type As Type
     
