@@ -197,15 +197,6 @@ Namespace EBICS_H005_ebicsRequest
         ''' Child elements are written in the order the serializer discovers these properties.
         ''' Moving a property can change the element sequence checked against the schema.
         ''' </summary>
-        Public Property DataTransfer() As DataTransferRequestType
-            Get
-                Return Me.dataTransferField
-            End Get
-            Set
-                Me.dataTransferField = value
-            End Set
-        End Property
-        
         <System.Xml.Serialization.XmlElementAttribute([Namespace]:="http://www.w3.org/2000/09/xmldsig#")>  _
         Public Property X509Data() As X509DataType
             Get
@@ -227,6 +218,15 @@ Namespace EBICS_H005_ebicsRequest
             End Get
             Set
                 Me.itemsField = value
+            End Set
+        End Property
+        
+        Public Property DataTransfer() As DataTransferRequestType
+            Get
+                Return Me.dataTransferField
+            End Get
+            Set
+                Me.dataTransferField = value
             End Set
         End Property
         
