@@ -86,8 +86,8 @@ Module Ebics
         Try
             ebics_request_transfer = New ebics_request_simplifie.ebicsRequest() With
             {
-                .Revision = "Revision",
-                .Version = "1"
+                .Version = "H002",
+                .Revision = "1"
             }
             With ebics_request_transfer
                 'Génération de l'en tête
@@ -1256,11 +1256,9 @@ Module Ebics
                     sw = New StreamWriter(r.GetRequestStream())
                     sw.Write(PostData)
                 Catch ex As Exception
-                    ' A failure while writing the request body is returned as plain text instead
-                    ' of being thrown. Callers then fail to deserialize it and report a
-                    ' deserialization error.
-                    strReponseReadStreamFinal = "Erreur Internet : " & ex.Message
-                    Return strReponseReadStreamFinal
+                    ' A failure while writing the request body is thrown, like an error met
+                    ' while reading the response.
+                    Throw New System.Exception("Erreur Internet : " & ex.Message, ex)
                 Finally
                     If Not sw Is Nothing Then sw.Close()
                 End Try
