@@ -36,10 +36,7 @@ Public Module Ebics3Helper
                 With struOrderData.AuthenticationPubKeyInfo
                     .X509Data = New EBICS_H005_ebicsRequest.X509DataType()
                     .X509Data.X509Certificate = MyCLSTeletransmissionEBICS.ClientNew.X509Auth.Obj_X509Certificate
-                    ' The certificate comes from ClientNew while the version string comes from
-                    ' Client. A different algorithm version set on ClientNew is therefore not
-                    ' sent for HCS and HCA.
-                    .AuthenticationVersion = MyCLSTeletransmissionEBICS.Client.AlgoAuthentification
+                    .AuthenticationVersion = MyCLSTeletransmissionEBICS.ClientNew.AlgoAuthentification
                 End With
 
                 'Certificat de chiffrement
@@ -47,7 +44,7 @@ Public Module Ebics3Helper
                 With struOrderData.EncryptionPubKeyInfo
                     .X509Data = New EBICS_H005_ebicsRequest.X509DataType()
                     .X509Data.X509Certificate = MyCLSTeletransmissionEBICS.ClientNew.X509Encr.Obj_X509Certificate
-                    .EncryptionVersion = MyCLSTeletransmissionEBICS.Client.AlgoEncryption
+                    .EncryptionVersion = MyCLSTeletransmissionEBICS.ClientNew.AlgoEncryption
                 End With
 
                 'Certificat de signature
@@ -55,7 +52,7 @@ Public Module Ebics3Helper
                 With struOrderData.SignaturePubKeyInfo
                     .X509Data = New EBICS_H005_ebicsRequest.X509DataType()
                     .X509Data.X509Certificate = MyCLSTeletransmissionEBICS.ClientNew.X509Sign.Obj_X509Certificate
-                    .SignatureVersion = MyCLSTeletransmissionEBICS.Client.AlgoSignature
+                    .SignatureVersion = MyCLSTeletransmissionEBICS.ClientNew.AlgoSignature
                 End With
 
                 'PartnerId et UserId
@@ -64,17 +61,21 @@ Public Module Ebics3Helper
 
                 'On sérialise la structure en XML
                 Try
-                    ' On a serialisation error, the method logs and returns before any network
+                    ' On a serialisation error, the method logs and throws before any network
                     ' exchange.
                     strOrderDataXML = SerializeObjectToXML(struOrderData, GetType(EBICS_H005_ebicsRequest.HCSRequestOrderDataType))
 
                     'Test
                     Dim StrPath As String = Application.StartupPath & "\ebics_HCS_request_" & MyCLSTeletransmissionEBICS.Client.PartnerId & MyCLSTeletransmissionEBICS.Client.UserId & ".xml"
-                    System.IO.File.WriteAllText(StrPath, strOrderDataXML)
+                    Try
+                        System.IO.File.WriteAllText(StrPath, strOrderDataXML)
+                    Catch exWrite As Exception
+                        Console.Write("HCS_REQUEST_DUMP" & exWrite.Message)
+                    End Try
 
                 Catch ex As Exception
                     Console.Write("ERROR_CREATE_HCSREQUEST" & ex.Message)
-                    Return "ERROR_CREATE_HCSREQUEST"
+                    Throw
                 End Try
 
 
@@ -87,7 +88,7 @@ Public Module Ebics3Helper
                 With struOrderData.AuthenticationPubKeyInfo
                     .X509Data = New EBICS_H005_ebicsRequest.X509DataType()
                     .X509Data.X509Certificate = MyCLSTeletransmissionEBICS.ClientNew.X509Auth.Obj_X509Certificate
-                    .AuthenticationVersion = MyCLSTeletransmissionEBICS.Client.AlgoAuthentification
+                    .AuthenticationVersion = MyCLSTeletransmissionEBICS.ClientNew.AlgoAuthentification
                 End With
 
                 'Certificat de chiffrement
@@ -95,7 +96,7 @@ Public Module Ebics3Helper
                 With struOrderData.EncryptionPubKeyInfo
                     .X509Data = New EBICS_H005_ebicsRequest.X509DataType()
                     .X509Data.X509Certificate = MyCLSTeletransmissionEBICS.ClientNew.X509Encr.Obj_X509Certificate
-                    .EncryptionVersion = MyCLSTeletransmissionEBICS.Client.AlgoEncryption
+                    .EncryptionVersion = MyCLSTeletransmissionEBICS.ClientNew.AlgoEncryption
                 End With
 
                 'PartnerId et UserId
@@ -107,7 +108,7 @@ Public Module Ebics3Helper
                     strOrderDataXML = SerializeObjectToXML(struOrderData, GetType(EBICS_H005_ebicsRequest.HCARequestOrderDataType))
                 Catch ex As Exception
                     Console.Write("ERROR_CREATE_HCSREQUEST" & ex.Message)
-                    Return "ERROR_CREATE_HCSREQUEST"
+                    Throw
                 End Try
 
             Case OrderTType.PUB
@@ -120,7 +121,6 @@ Public Module Ebics3Helper
                 With struOrderData.SignaturePubKeyInfo
                     .X509Data = New EBICS_H005_ebicsRequest.X509DataType()
                     .X509Data.X509Certificate = MyCLSTeletransmissionEBICS.ClientNew.X509Sign.Obj_X509Certificate
-                    ' Unlike HCS and HCA, PUB takes its SignatureVersion from ClientNew.
                     .SignatureVersion = MyCLSTeletransmissionEBICS.ClientNew.AlgoSignature
                 End With
 
@@ -133,7 +133,7 @@ Public Module Ebics3Helper
                     strOrderDataXML = SerializeObjectToXML(struOrderData, GetType(EBICS_H005_ebicsRequest.SignaturePubKeyOrderDataType))
                 Catch ex As Exception
                     Console.Write("ERROR_CREATE_PUBREQUEST" & ex.Message)
-                    Return "ERROR_CREATE_PUBREQUEST"
+                    Throw
                 End Try
 
         End Select
@@ -2083,7 +2083,7 @@ Public Module Ebics3Helper
                 sw.Write(strHevRequest)
             End Using
 
-            request.GetResponse()
+            request.GetResponse().Close()
 
             ' No TLS certificate, for example over plain HTTP, means no automatic renewal.
             If request.ServicePoint.Certificate Is Nothing Then
