@@ -37,7 +37,7 @@ Public Module Edifact
             chaineLigne = objLecteurFichierEdifact.ReadLine
 
             ' On sépare la ligne en tableau de message Edifact
-            Dim arrStringMessage = chaineLigne.Split("'")
+            Dim arrStringMessage = SplitEdifact(chaineLigne, "'"c)
 
             ' on memorise les index de chaque debut de nouveau message Edifact
             Dim arrIndex As New List(Of Integer)
@@ -82,7 +82,7 @@ Public Module Edifact
                 For intCptMessageEdifact = intIndexDebut To intIndexFin
 
                     ' on lit le champ courant
-                    Dim arrChampEdifact = arrStringMessage(intCptMessageEdifact).Split("+")
+                    Dim arrChampEdifact = SplitEdifact(arrStringMessage(intCptMessageEdifact), "+"c)
 
                     ' Selon le type de champ on lance le traitement
                     Select Case arrChampEdifact(0)
@@ -283,13 +283,13 @@ Public Module Edifact
             chaineLigne = objLecteurFichierEdifact.ReadLine
 
             ' on sepqre tout le contenu avec le separateur de champs en une liste de ligne
-            Dim arrStringMessage = chaineLigne.Split("'")
+            Dim arrStringMessage = SplitEdifact(chaineLigne, "'"c)
 
             ' 1 - Traitement du champ UNB seulement
             '     ----------------------------------
             If arrStringMessage(0).StartsWith("UNB") Then
                 ' on crée la ligne dans la table d'entete avec les données du champs UNB
-                Dim arrChamp = arrStringMessage(0).Split("+")
+                Dim arrChamp = SplitEdifact(arrStringMessage(0), "+"c)
                 Dim dtLigneEntete As DataRow
                 dtLigneEntete = dtEntete.NewRow
                 ' gestion des 4 donnees de champs UNB-S002
@@ -362,7 +362,7 @@ Public Module Edifact
                 For intCptMessageEdifact = intIndexDebut To intIndexFin
 
                     ' on lit le champ courant
-                    Dim arrChampEdifact = arrStringMessage(intCptMessageEdifact).Split("+")
+                    Dim arrChampEdifact = SplitEdifact(arrStringMessage(intCptMessageEdifact), "+"c)
 
                     ' Selon le type de champ on lance le traitement
                     Select Case arrChampEdifact(0)
@@ -440,6 +440,32 @@ Public Module Edifact
 
     End Sub
 
+
+    ' Découpe sur le séparateur sauf s'il est précédé du caractère de libération "?". Celui-ci
+    ' reste dans les segments, pour le découpage de leurs éléments, et quitte les éléments.
+    Private Function SplitEdifact(ByVal strTexte As String, ByVal chrSeparateur As Char) As String()
+        Dim lstParties As New List(Of String)
+        Dim sbPartie As New System.Text.StringBuilder
+        Dim i As Integer = 0
+        While i < strTexte.Length
+            Dim c As Char = strTexte(i)
+            If c = "?"c AndAlso i + 1 < strTexte.Length Then
+                If chrSeparateur <> "+"c Then sbPartie.Append(c)
+                sbPartie.Append(strTexte(i + 1))
+                i += 2
+                Continue While
+            End If
+            If c = chrSeparateur Then
+                lstParties.Add(sbPartie.ToString())
+                sbPartie.Length = 0
+            Else
+                sbPartie.Append(c)
+            End If
+            i += 1
+        End While
+        lstParties.Add(sbPartie.ToString())
+        Return lstParties.ToArray()
+    End Function
 
     Private Function PredicateEqualsUNH(ByVal s As String) As Boolean
         Return (s = "UNH")
