@@ -164,7 +164,7 @@ Public Class FormDialogCommunication
         End If
 
         Communication_terminee = False
-        Nb_essai_autorise = CInt(LireFichierINI(IniFile, "GENERAL", "Nbre_essais", ""))
+        Nb_essai_autorise = CInt(Val(LireFichierINI(IniFile, "GENERAL", "Nbre_essais", "")))
 
         ' A retry needs both conditions: attempts are under the INI limit, and RELANCE still has
         ' non-OK rows for this IDEXE, ignoring names starting with "Operation EBICS". And
@@ -184,6 +184,7 @@ Public Class FormDialogCommunication
             ' RunWorkerAsync throws while the worker is still busy, so the restart waits until
             ' IsBusy turns False.
             While bgwCommunication.IsBusy
+                Application.DoEvents()
                 Thread.Sleep(100)
             End While
             bgwCommunication.RunWorkerAsync()
