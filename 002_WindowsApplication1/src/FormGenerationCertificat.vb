@@ -86,15 +86,16 @@ Public Class FormGenerationCertificat
                 Exit Sub
             End If
 
+            If BackgroundWorker1.IsBusy Then Exit Sub
             BackgroundWorker1.RunWorkerAsync()
 
             MarqueeProgressBarControl1.Visible = True
             Windows.Forms.Application.DoEvents()
             LblGenerationCertificat.Visible = True
 
-            ' Blocks this handler until DoWork sets the flag. DoEvents keeps the marquee animating
+            ' Blocks this handler until DoWork sets the flag or the worker stops. DoEvents keeps the marquee animating
             ' and the form responsive, and cr is read only after the flag is set.
-            While Not blnGenerationTermine
+            While Not blnGenerationTermine AndAlso BackgroundWorker1.IsBusy
                 Windows.Forms.Application.DoEvents()
                 System.Threading.Thread.Sleep(100)
             End While
@@ -102,7 +103,7 @@ Public Class FormGenerationCertificat
             MarqueeProgressBarControl1.Visible = False
 
             ' A nonzero return code from ZaldaLix_Generate_Certificate means generation failed.
-            If cr <> 0 Then
+            If cr <> 0 OrElse Not blnGenerationTermine Then
                 DevExpress.XtraEditors.XtraMessageBox.Show(Traduire("La generation des certificats a échoué"), "Télétransmission")
                 DialogResult = DialogResult.Abort
             Else
@@ -129,6 +130,10 @@ Public Class FormGenerationCertificat
                 Dim b64_cert_encr As String = Classes_Teletransmission_EBICS.ToBase64(MyX509Encr.RawData)
 
                 Dim Hash_Value_encr As String = Classes_Teletransmission_EBICS.Generate_Hash_For_X509_Certificate(MyX509Encr.RawData)
+
+                MyX509Sign.Reset()
+                MyX509Auth.Reset()
+                MyX509Encr.Reset()
 
                 ' Maj BDD
 
@@ -162,6 +167,8 @@ Public Class FormGenerationCertificat
             End If
         Catch ex As Exception
             Dim description As String = "Problème lors de la création des certificats" & vbCrLf & ex.Message
+            ' Set first: GestionExceptionEBICS records the error and throws.
+            DialogResult = DialogResult.Abort
             Classes_Teletransmission_EBICS.GestionExceptionEBICS(99999, description)
         End Try
     End Sub
