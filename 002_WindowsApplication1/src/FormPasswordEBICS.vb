@@ -76,7 +76,7 @@ Public Class FormPasswordEBICS
         ChkMemoPassword.Properties.Caption = TurboDLL.General.Traduire("Mémoriser le mot de passe")
         LblWarningCertificat.Text = TurboDLL.General.Traduire("Nouveaux certificats")
         BtnRenewNow.Text = TurboDLL.General.Traduire("Renouveler les certificats")
-        Me.Text = TurboDLL.General.Traduire("Mot de passe requis")
+        If myCLSEBICS Is Nothing OrElse Not myCLSEBICS.UseRenew Then Me.Text = TurboDLL.General.Traduire("Mot de passe requis")
         LblProfil.Text = Profil
         Try
             If Not MyCertificate Is Nothing Then
@@ -129,15 +129,15 @@ Public Class FormPasswordEBICS
 
                 ' DateDiff with DateInterval.Month counts calendar-month boundaries, not elapsed
                 ' time. For example, from 31 January to 1 February it gives 1, and for an expiry
-                ' later in the current month it gives 0. A 0 skips both the orange and the red
-                ' branch and leaves the label black.
-                If DateDiff(DateInterval.Month, Now(), MyCertificateTemp.NotAfter) <= General.GintWarning_Expiration AndAlso DateDiff(DateInterval.Month, Now(), MyCertificateTemp.NotAfter) > 0 Then
+                ' later in the current month it gives 0. Expiry itself is therefore checked
+                ' against the actual date.
+                If DateDiff(DateInterval.Month, Now(), MyCertificateTemp.NotAfter) <= General.GintWarning_Expiration AndAlso MyCertificateTemp.NotAfter >= Now() Then
                     Lblx509Validity.ForeColor = Color.DarkOrange
                     If myCLSEBICS.OrderType <> OrderTType.HCS Then
                         BtnRenewNow.Visible = True
                     End If
                     Lblx509Validity.ToolTip = TurboDLL.General.Traduire("Votre certificat expire bientôt, pensez à renouveler votre certificat")
-                ElseIf DateDiff(DateInterval.Month, Now(), MyCertificateTemp.NotAfter) < 0 Then
+                ElseIf MyCertificateTemp.NotAfter < Now() Then
                     Lblx509Validity.ForeColor = Color.DarkRed
                     Lblx509Validity.ToolTip = TurboDLL.General.Traduire("Votre certificat a expiré")
                 Else
