@@ -28,7 +28,6 @@ Public Class FormProgrammationScenario
     Private Sub FormProgrammationScenario_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Label1.Text = Traduire("Souhaitez-vous lancer le scénario maintenant ou à l'heure programmée") & " (" & HeureProgrammation & ") ?"
 
-        Label1.Text = Traduire("Souhaitez-vous lancer le scénario maintenant ou à l'heure programmée") & " "
         BtnMaintenant.Text = Traduire("Maintenant")
         BrnProgrammation.Text = Traduire("A l'heure programmée")
         Me.Text = Traduire("Programmation Scenario")
