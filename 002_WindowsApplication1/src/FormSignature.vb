@@ -400,6 +400,7 @@ Public Class FormSignature
 
         ' A non-zero cr here is the code the worker recorded when generation failed.
         If (Global_CLSTeletransmissionEBICS IsNot Nothing) AndAlso (Global_CLSTeletransmissionEBICS.cr <> 0) Then
+            MyCLSZaldaLix.Close()
             Return Global_CLSTeletransmissionEBICS.cr
         Else
             LblMessage.Text = ""
@@ -710,7 +711,17 @@ Public Class FormSignature
             End Try
         End If
 
-        Dim mySign As Integer = MyCLSZaldaLix.ZaldaLix_Generate_Signature(myNom_Fichier)
+        Dim mySign As Integer
+        Try
+            mySign = MyCLSZaldaLix.ZaldaLix_Generate_Signature(myNom_Fichier)
+        Catch ex As Exception
+            ' A thrown error is recorded like a returned code, so the waiting loop still ends.
+            mySign = System.Runtime.InteropServices.Marshal.GetHRForException(ex)
+            If Global_CLSTeletransmissionEBICS Is Nothing Then
+                Global_CLSTeletransmissionEBICS = New CLSTeletransmissionEBICS
+            End If
+            Global_CLSTeletransmissionEBICS.Liste_Erreurs = ex.Message
+        End Try
         If mySign <> 0 Then
             If Global_CLSTeletransmissionEBICS Is Nothing Then
                 Global_CLSTeletransmissionEBICS = New CLSTeletransmissionEBICS
