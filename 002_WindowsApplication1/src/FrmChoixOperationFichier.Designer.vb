@@ -104,7 +104,7 @@ Partial Class FrmChoixOperationFichier
         '
         Me.Appearance.BackColor = System.Drawing.Color.White
         Me.Appearance.Options.UseBackColor = True
-        Me.CancelButton = Me.BtnValider
+        Me.CancelButton = Me.BtnAnnuler
         Me.ClientSize = New System.Drawing.Size(644, 430)
         Me.Controls.Add(Me.BtnAnnuler)
         Me.Controls.Add(Me.GroupBox1)
