@@ -165,6 +165,10 @@ Public Class FrmModificationCertificat
                 ' the signature password.
                 Dim Cert_Auth() As String = Split(myCLSEBICS.Config_Cert_Auth, ";")
                 Dim Retour As Boolean = Crypto.PKCS12_Change_Password(Cert_Auth(1), TxtPasswordAuthentification.Text, TxtPasswordSignature.Text)
+                If Not Retour Then
+                    MsgBox(Traduire("La synchronisation du certificat d'authentification ne peut être effectuée."), MsgBoxStyle.Critical, Me.Text)
+                    Exit Sub
+                End If
             End If
         End If
 
@@ -179,6 +183,10 @@ Public Class FrmModificationCertificat
             Else
                 Dim Cert_encr() As String = Split(myCLSEBICS.Config_Cert_encr, ";")
                 Dim Retour As Boolean = Crypto.PKCS12_Change_Password(Cert_encr(1), TxtPasswordChiffrement.Text, TxtPasswordSignature.Text)
+                If Not Retour Then
+                    MsgBox(Traduire("La synchronisation du certificat de chiffrement ne peut être effectuée."), MsgBoxStyle.Critical, Me.Text)
+                    Exit Sub
+                End If
             End If
         End If
 
