@@ -133,7 +133,7 @@ Public Class FrmResultat
 
         ' Confirmation is offered only for successful 'A' transfers whose DATA_COMPL does not end
         ' with the marker.
-        If RecupererDonneesBase("SELECT * FROM RELANCE WHERE OK = 'OK' AND SENS_TRANSFERT = 'A' AND DATA_COMPL NOT LIKE '%OZHNN' AND IDEXE=" & gintIDEXE & ";", ListeModule.ModuleTransmission.ValeurModule, True, Nothing, -1, Nothing, Nothing).Rows.Count = 0 Then
+        If RecupererDonneesBase("SELECT * FROM RELANCE WHERE OK = 'OK' AND SENS_TRANSFERT = 'A' AND (DATA_COMPL IS NULL OR DATA_COMPL NOT LIKE '%OZHNN') AND IDEXE=" & gintIDEXE & ";", ListeModule.ModuleTransmission.ValeurModule, True, Nothing, -1, Nothing, Nothing).Rows.Count = 0 Then
             BtnConfirmation.Visible = False
         Else
             BtnConfirmation.Visible = True
