@@ -66,7 +66,7 @@ Public Sub New(ByRef _Operation As DataRow)
             RowOperation = DataTableSelectionOperation.NewRow
 
             ' Only "A" (send) and "R" (receive) fill Coche and Infos; any other direction leaves
-            ' them unset.
+            ' the row unticked and Infos unset.
             Select Case Operation("SENS_TRANSFERT").ToString.ToUpper
                 Case "A"
                     ' A file is ticked only if its processed name, built with the sequence,
@@ -101,6 +101,8 @@ Public Sub New(ByRef _Operation As DataRow)
                     Else
                         RowOperation("Coche") = True
                     End If
+                Case Else
+                    RowOperation("Coche") = False
             End Select
             RowOperation("Nom du Fichier") = _Fichier
             DataTableSelectionOperation.Rows.Add(RowOperation)
