@@ -88,6 +88,7 @@ Public Class FrmSelectionFichierMOPE
         For Each Ligne As DataRow In DataTableSelectionOperation.Rows
             Ligne("Coche") = CheckEditToutSelectionnerDeselectionner.Checked
         Next
+        Me.BtnContinuer.Enabled = CheckEditToutSelectionnerDeselectionner.Checked
     End Sub
 
     Private Sub ceAfficherDetail_CheckedChanged(sender As Object, e As EventArgs) Handles ceAfficherDetail.CheckedChanged
@@ -103,6 +104,7 @@ Public Class FrmSelectionFichierMOPE
         ' Refilling resets every tick to True, so toggling the detail view discards the user's
         ' choices.
         DataTableSelectionOperation.Rows.Clear()
+        Me.BtnContinuer.Enabled = True
 
         For Each Fichier As Communication.Fichier In ListeFichiers
             Dim R As DataRow = DataTableSelectionOperation.NewRow
