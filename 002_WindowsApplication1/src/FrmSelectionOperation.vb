@@ -107,10 +107,11 @@ Public Class FrmSelectionOperation
                     ' The file name is used as a search pattern in its own folder. Only the first
                     ' match that is not .BAK or .SIG decides the row, then the loop stops. With no
                     ' match, the row stays unticked as absent.
+                    If IO.Directory.Exists(IO.Path.GetDirectoryName(strFichierFinal)) Then
                     For Each fichier In IO.Directory.GetFiles(IO.Path.GetDirectoryName(strFichierFinal), IO.Path.GetFileName(strFichierFinal))
-                        ' The comparison is case-sensitive, so only upper-case extensions are
-                        ' skipped.
-                        If (IO.Path.GetExtension(fichier) <> ".BAK") AndAlso (IO.Path.GetExtension(fichier) <> ".SIG") Then
+                        ' The comparison ignores case, so .BAK and .SIG are skipped in any
+                        ' case.
+                        If (IO.Path.GetExtension(fichier).ToUpper <> ".BAK") AndAlso (IO.Path.GetExtension(fichier).ToUpper <> ".SIG") Then
                             If IsFichierDejaEnEnvoi(fichier, gintIDEXE) Then
                                 NewLigne(0) = False
                                 NewLigne(4) = Traduire("Fichier déjà en cours de traitement")
@@ -136,6 +137,7 @@ Public Class FrmSelectionOperation
                             Exit For
                         End If
                     Next
+                    End If
 
                 Case "R"
                     'Recherche si l'extrait existe déjà
@@ -150,6 +152,8 @@ Public Class FrmSelectionOperation
                             NewLigne(0) = True
                         End If
                     End If
+                Case Else
+                    NewLigne(0) = False
             End Select
             NewLigne(1) = DataTableListeOperation.Rows(0).Item("Nom_Serveur")
             NewLigne(2) = DataTableListeOperation.Rows(0).Item("Nom_Operation")
@@ -217,6 +221,7 @@ Public Class FrmSelectionOperation
         End If
         ' Writes the value to the row at once so the MouseUp scan sees the new state.
         GridView1.SetFocusedRowCellValue("Coche", e.NewValue)
+        RepositoryItemCheckEdit1_MouseUp(sender, Nothing)
     End Sub
 
     ''' <summary>
@@ -241,6 +246,7 @@ Public Class FrmSelectionOperation
         For Each NewLigne As DataRow In DataTableSelectionOperation.Rows
             NewLigne("Coche") = CheckEditToutSelectionnerDeselectionner.Checked
         Next
+        BtnContinuer.Enabled = CheckEditToutSelectionnerDeselectionner.Checked
     End Sub
 
 End Class
