@@ -40,7 +40,7 @@ Module Ftps
         Catch ex As Exception
             FTPS_Main = "Erreur : " & ex.Message
         Finally
-            FTPS.Close()
+            If FTPS IsNot Nothing Then FTPS.Close()
         End Try
     End Function
 
