@@ -105,6 +105,7 @@ Module General
                 ' the current profile's data folder.
                 sConnection = "Provider=Microsoft.ACE.OLEDB.12.0;Jet OLEDB:Database Password=" & TurboDLL.General.getBddPass() & ";data source=" & _
                 IO.Path.Combine(GstrCheminAccesBases, strNomFichier & GstrExtentionNouvelleBases) & ";persist security info=false"
+                If objConnTRANS IsNot Nothing Then objConnTRANS.Close()
                 objConnTRANS = New OleDb.OleDbConnection(sConnection)
                 objConnTRANS.Open()
                 'Ajout 30/01/2018
@@ -164,6 +165,7 @@ Module General
                            IO.Path.Combine(GstrCheminAccesBases, strNomFichier & GstrExtentionNouvelleBases) & ";persist security info=false"
 
 
+                    If objConnSOC IsNot Nothing Then objConnSOC.Close()
                     objConnSOC = New OleDb.OleDbConnection(sConnection)
                     objConnSOC.Open()
                     Return True
@@ -204,6 +206,7 @@ Module General
                     sConnection = "Provider=Microsoft.ACE.OLEDB.12.0;Jet OLEDB:Database Password=" & TurboDLL.General.getBddPass() & ";data source=" & _
                            IO.Path.Combine(GstrCheminAccesBases, strNomFichier & GstrExtentionNouvelleBases) & ";persist security info=false"
 
+                    If objConnLOG IsNot Nothing Then objConnLOG.Close()
                     objConnLOG = New OleDb.OleDbConnection(sConnection)
                     objConnLOG.Open()
                     Return True
@@ -472,7 +475,8 @@ Module General
         Dim intResutat As Integer = 0
         Dim CMDExecution As OleDb.OleDbCommand
         ' The batch always runs on the Trans connection, which must already be open for
-        ' BeginTransaction. The result is the sum of rows affected by each statement.
+        ' BeginTransaction. The result is the sum of rows affected by each statement, or -1 when
+        ' the batch fails.
         CMDExecution = objConnTRANS.CreateCommand
         Dim OBJTrans As OleDb.OleDbTransaction = objConnTRANS.BeginTransaction()
         'Assign transaction object for a pending local transaction
@@ -489,6 +493,8 @@ Module General
                 OBJTrans.Commit()
 
             Catch ex As Exception
+                intResutat = -1
+                Ecrit_Log_Exception("Erreur lors de l'exécution de la transaction : " & ex.Message)
                 Try
                     OBJTrans.Rollback()
                 Catch ex2 As OleDbException
@@ -1443,8 +1449,8 @@ Module General
         Inserer = Left(Chaine, Debut - 1) & Variable & Right(Chaine, Len(Chaine) - (Debut + Len(Variable) - 1))
     End Function
     ''' <summary>
-    ''' The reader and page number live on the instance across PrintPage calls. NumeroPage is not
-    ''' reset, so reusing one instance continues the numbering.
+    ''' The reader and page number live on the instance across PrintPage calls. Both are reset at
+    ''' the start of each print run, so a print after a preview starts again from the first line.
     ''' </summary>
     Public Class Impression
         Private streamToPrint As IO.StreamReader
@@ -1461,6 +1467,7 @@ Module General
                     Dim pd As New System.Drawing.Printing.PrintDocument()
 
                     ' Print the document. 
+                    AddHandler pd.BeginPrint, AddressOf pd_BeginPrint
                     AddHandler pd.PrintPage, AddressOf pd_PrintPage
                     If dialog Then
                         Dim PrintDialog1 As New PrintDialog
@@ -1489,6 +1496,12 @@ Module General
             End Try
 
 
+        End Sub
+
+        Private Sub pd_BeginPrint(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs)
+            streamToPrint.BaseStream.Seek(0, IO.SeekOrigin.Begin)
+            streamToPrint.DiscardBufferedData()
+            NumeroPage = 1
         End Sub
 
         Private Sub pd_PrintPage(ByVal sender As Object, ByVal ev As System.Drawing.Printing.PrintPageEventArgs)
