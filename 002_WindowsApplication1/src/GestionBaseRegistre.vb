@@ -10,7 +10,7 @@ Module GestionBaseRegistre
     Public Function LireValue(ByVal strChemin As String, ByVal strValue As String) As String
         ' OpenSubKey returns Nothing for a missing key. This call sits before the Try, so an
         ' exception raised while opening reaches the caller.
-        Dim objRegistryKey As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey(strChemin, True)
+        Dim objRegistryKey As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey(strChemin, False)
 
         Try
             If Not (objRegistryKey Is Nothing) Then
@@ -37,8 +37,8 @@ Module GestionBaseRegistre
         Dim tabSubKeyNames As String
 
 
-        objRegistryKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey(strChemin, True)
         Try
+            objRegistryKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey(strChemin, False)
             If Not (objRegistryKey Is Nothing) Then
 
 
