@@ -688,11 +688,11 @@ End Class
         Catch ex As Exception
 
             Call TurboDLL.GestionLogs.Ecrit_Log_Exception("Une erreur est intervenue lors de la lecture du fichier de configuration de la Suite Entreprise  : " & ControlChars.NewLine _
-                    & ControlChars.Tab & GConfigXMLSe.FichierConfig _
+                    & ControlChars.Tab & strfichierXMLSource _
                     & ControlChars.NewLine & "Détails : " & ex.Message)
 
             DevExpress.XtraEditors.XtraMessageBox.Show(GDefautLookAndFeel, "Une erreur est intervenue lors de la lecture du fichier de configuration de la Suite Entreprise  : " _
-                                & ControlChars.NewLine & ControlChars.Tab & GConfigXMLSe.FichierConfig _
+                                & ControlChars.NewLine & ControlChars.Tab & strfichierXMLSource _
                                 & ControlChars.NewLine & "Détails : " & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Return False
 
