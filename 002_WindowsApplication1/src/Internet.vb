@@ -624,8 +624,8 @@ Fin_Pie:
     Function OpenUrl(ByVal strURL As String) As String
         Dim IsOk As Boolean = False
         Dim request As HttpWebRequest
-        Dim response As HttpWebResponse
-        Dim fluxReponse As Stream
+        Dim response As HttpWebResponse = Nothing
+        Dim fluxReponse As Stream = Nothing
 
         Dim buffer(999) As Byte
         Dim reponse_web As String = ""
@@ -637,7 +637,7 @@ Fin_Pie:
         Try
             request = WebRequest.Create(strURL)
             response = request.GetResponse()
-            fluxReponse = request.GetResponse().GetResponseStream()
+            fluxReponse = response.GetResponseStream()
             Do
                 If Interruption_Utilisateur Then
                     Return "ABORT_USER"
@@ -679,6 +679,9 @@ Fin_Pie:
             msg = "Open URL Exception : " & ex.Message
             Ecrit_Log(msg)
             Return Formatage_Reponse_Web("Erreur Internet : Connexion impossible vers le serveur. " & vbCrLf & vbCrLf & "Message d'erreur : " & vbCrLf & ex.Message)
+        Finally
+            If fluxReponse IsNot Nothing Then fluxReponse.Close()
+            If response IsNot Nothing Then response.Close()
         End Try
 
         Return Formatage_Reponse_Web(reponse_web)
@@ -697,8 +700,8 @@ Fin_Pie:
         If Dir(Filename) <> "" Then Kill(Filename)
 
         Dim request As HttpWebRequest
-        Dim response As HttpWebResponse
-        Dim fluxReponse As Stream
+        Dim response As HttpWebResponse = Nothing
+        Dim fluxReponse As Stream = Nothing
 
         Dim File1 As New System.IO.FileStream(Filename, FileMode.Create)
         Dim Buffer(999) As Byte
@@ -766,6 +769,10 @@ Fin_Pie:
             msg = "Download URL Exception : " & ex.Message
             Ecrit_Log(msg)
             Return False
+        Finally
+            If fluxReponse IsNot Nothing Then fluxReponse.Close()
+            If response IsNot Nothing Then response.Close()
+            File1.Close()
         End Try
 
         Return IsOk
