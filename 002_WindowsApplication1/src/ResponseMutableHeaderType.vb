@@ -97,7 +97,7 @@ End Class
  System.Xml.Serialization.XmlTypeAttribute(TypeName:="ResponseMutableHeaderTypeSegmentNumber", [Namespace]:="http://www.ebics.org/H003")>  _
 Public Class ResponseMutableHeaderTypeSegmentNumber
     
-    <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced), System.Xml.Serialization.XmlAttributeAttribute(AttributeName:="lastSegment", Form:=System.Xml.Schema.XmlSchemaForm.Unqualified, DataType:="boolean", [Namespace]:="http://www.ebics.org/H003")>  _
+    <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced), System.Xml.Serialization.XmlAttributeAttribute(AttributeName:="lastSegment", Form:=System.Xml.Schema.XmlSchemaForm.Unqualified, DataType:="boolean")>  _
     Public Obj_lastSegment As Boolean
     
     ''' <summary>
