@@ -18,11 +18,11 @@ Public Class RetrievalMethodType
     ''' written XML.
     ''' </summary>
     <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced), _
-     System.Xml.Serialization.XmlAttributeAttribute(AttributeName:="URI", Form:=System.Xml.Schema.XmlSchemaForm.Unqualified, DataType:="anyURI", [Namespace]:="http://www.w3.org/2000/09/xmldsig#")> _
+     System.Xml.Serialization.XmlAttributeAttribute(AttributeName:="URI", Form:=System.Xml.Schema.XmlSchemaForm.Unqualified, DataType:="anyURI")> _
     Public Obj_URI As String
 
     <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced), _
-     System.Xml.Serialization.XmlAttributeAttribute(AttributeName:="Type", Form:=System.Xml.Schema.XmlSchemaForm.Unqualified, DataType:="anyURI", [Namespace]:="http://www.w3.org/2000/09/xmldsig#")> _
+     System.Xml.Serialization.XmlAttributeAttribute(AttributeName:="Type", Form:=System.Xml.Schema.XmlSchemaForm.Unqualified, DataType:="anyURI")> _
     Public Obj_Type As String
 
     ''' <summary>
