@@ -722,7 +722,7 @@ Public Class MinZero
      System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
     Public __unitSpecified As Boolean
     
-    <System.Xml.Serialization.XmlTextAttribute(DataType:="Decimal"),  _
+    <System.Xml.Serialization.XmlTextAttribute(DataType:="decimal"),  _
      System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
     Public __Value As Decimal
     
