@@ -232,7 +232,7 @@ Public Class Tests
 
             With ebicsUnsecuredRequestFact.body
                 Dim cert As New X509Data()
-                cert.X509Certificate = System.IO.File.ReadAllBytes("C:\Suite Entreprise v2\DONNEES\Keys\_DEFAULT_.AUTH.p12")
+                cert.X509Certificate = New System.Security.Cryptography.X509Certificates.X509Certificate2("C:\Suite Entreprise v2\DONNEES\Keys\_DEFAULT_.AUTH.p12").Export(System.Security.Cryptography.X509Certificates.X509ContentType.Cert)
 
                 Dim OrderDataXml_Fact As New HIARequestOrderData()
                 OrderDataXml_Fact.AuthenticationPubKeyInfo.X509Data = cert
@@ -242,7 +242,7 @@ Public Class Tests
                 OrderDataXml_Fact.AuthenticationPubKeyInfo.AuthenticationVersion = "X002"
 
                 Dim cert2 As New X509Data()
-                cert2.X509Certificate = System.IO.File.ReadAllBytes("C:\Suite Entreprise v2\DONNEES\Keys\_DEFAULT_.ENCR.p12")
+                cert2.X509Certificate = New System.Security.Cryptography.X509Certificates.X509Certificate2("C:\Suite Entreprise v2\DONNEES\Keys\_DEFAULT_.ENCR.p12").Export(System.Security.Cryptography.X509Certificates.X509ContentType.Cert)
                 OrderDataXml_Fact.EncryptionPubKeyInfo.X509Data = cert2
                 OrderDataXml_Fact.EncryptionPubKeyInfo.PubKeyValue.RSAKeyValue = Classes_Teletransmission_EBICS.X509DataToRSAKey(cert2.X509Certificate)
                 OrderDataXml_Fact.EncryptionPubKeyInfo.EncryptionVersion = "E002"
