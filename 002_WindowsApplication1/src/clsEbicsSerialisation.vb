@@ -106,10 +106,13 @@ Public Class ebicsUnsecuredRequest
             ' order mark at the start of the file.
             myWriter = New System.IO.StreamWriter(strfichierXMLCible, False, System.Text.Encoding.UTF8)
 
-            mySerializer.Serialize(myWriter, Me)
-            ' The writer buffers its output, and Close flushes it to disk. Without this call the
-            ' file can be left empty or cut short.
-            myWriter.Close()
+            Try
+                mySerializer.Serialize(myWriter, Me)
+            Finally
+                ' The writer buffers its output, and Close flushes it to disk. Without this call the
+                ' file can be left empty or cut short.
+                myWriter.Close()
+            End Try
         Catch exp As Exception
             DevExpress.XtraEditors.XtraMessageBox.Show(exp.Message, "Télétransmission")
         End Try
