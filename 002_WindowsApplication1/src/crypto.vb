@@ -27,8 +27,10 @@ Module Crypto
             Loop
             Return False
         Finally
-            If File_stream_PKCS12_new IsNot Nothing Then
+            If File_stream_PKCS12 IsNot Nothing Then
                 File_stream_PKCS12.Close()
+            End If
+            If File_stream_PKCS12_new IsNot Nothing Then
                 File_stream_PKCS12_new.Close()
             End If
         End Try
