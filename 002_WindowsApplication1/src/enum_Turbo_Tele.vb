@@ -116,7 +116,7 @@ Public Enum CurrencyCode
     <System.Xml.Serialization.XmlEnum(Name:="CZK")> _
     CZK
 
-    <System.Xml.Serialization.XmlEnum(Name:="DJV")> _
+    <System.Xml.Serialization.XmlEnum(Name:="DJF")> _
     DJV
 
     <System.Xml.Serialization.XmlEnum(Name:="DKK")> _
