@@ -468,11 +468,11 @@ Public Class PGPDataType
 	<XmlAnyElement()> _
 	Public Any As System.Xml.XmlElement()
 	
-	<XmlElement(ElementName:="PGPKeyPacket", IsNullable:=False, Form:=XmlSchemaForm.Qualified, DataType:="base64Binary", Namespace:="http://www.w3.org/2000/09/xmldsig#")> _
+	<XmlIgnore()> _
 	<EditorBrowsable(EditorBrowsableState.Advanced)> _
 	Public Obj_PGPKeyPacket2 As Byte()
 	
-	<XmlAnyElement()> _
+	<XmlIgnore()> _
 	Public Any2 As System.Xml.XmlElement()
 	
 	<XmlIgnore()> _
