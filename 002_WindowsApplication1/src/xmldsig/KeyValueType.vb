@@ -71,12 +71,15 @@ Namespace xmldsig
 		End Property
 
 		''' <summary>
-		''' Both getters create their children here, so afterwards the output carries both a
-		''' DSAKeyValue and an RSAKeyValue element.
+		''' Only the key values already present are made compliant; no new child element is created.
 		''' </summary>
 		Public Sub MakeSchemaCompliant()
-			Me.DSAKeyValue.MakeSchemaCompliant()
-			Me.RSAKeyValue.MakeSchemaCompliant()
+			If Obj_DSAKeyValue IsNot Nothing Then
+				Obj_DSAKeyValue.MakeSchemaCompliant()
+			End If
+			If Obj_RSAKeyValue IsNot Nothing Then
+				Obj_RSAKeyValue.MakeSchemaCompliant()
+			End If
 		End Sub
 	End Class
 End Namespace
