@@ -292,6 +292,21 @@ Public Class Ebics30Tests
         Assert.Single(Directory.GetFiles(Path.Combine(B.Banque, "inbox", "SCT_FR_pain.001.05"), "*PART5_USER5*"))
     End Sub
 
+    ''' <summary>A copy of the HCS order that can't be written next to the program (a folder stands in its place) doesn't stop the renewal.</summary>
+    <Fact>
+    Public Sub Hcs_AboutitQuandLaCopieDeLOrdreNePeutEtreEcrite()
+        Dim n As Integer = B.Pret(8)
+        Assert.Equal(0, New ClsZALDALIX().ZaldaLix_Generate_Certificate("_DEFAULT_", B.Cle(n, "sign2"), B.Cle(n, "encr2"), B.Cle(n, "auth2"), BanqueEbics30.MotDePasse))
+        B.Inserer("Donnees/SE_ETEW.accdb", "UPDATE SERV_EBICS_PROFIL SET CERT_AUTH_CONFIG_NEW = ?, CERT_ENCR_CONFIG_NEW = ?, CERT_SIGN_CONFIG_NEW = ? WHERE ID_SERVEUR = ?",
+                  "PKCS12;" & B.Cle(n, "auth2"), "PKCS12;" & B.Cle(n, "encr2"), "PKCS12;" & B.Cle(n, "sign2"), n)
+        Directory.CreateDirectory(Path.Combine(B.Dossier, "ebics_HCS_request_PART" & n & "USER" & n & ".xml"))
+
+        B.Ebi("BANQUE30-" & n, "HCS", "^Confirmation de renouvellement des certificats$")
+
+        Assert.Equal("PKCS12;" & B.Cle(n, "sign2"), B.Profil(n, "CERT_SIGN_CONFIG"))
+        Assert.Contains("A005=" & B.Profil(n, "CERT_SIGN_X509") & vbLf, B.Abonnement(n))
+    End Sub
+
     <Fact>
     Public Sub Hca_RemplaceLesClesDAuthentificationEtDeChiffrementPuisHpdSAuthentifieAvec()
         Dim n As Integer = B.Pret(7)
