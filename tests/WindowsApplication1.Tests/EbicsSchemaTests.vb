@@ -124,4 +124,20 @@ Public Class EbicsSchemaTests
         Assert.False(Valide(Sans(xml, "DigestValue"), "ebics_request_H005.xsd"))
         Assert.False(Valide(Sans(xml, "static"), "ebics_request_H005.xsd"))
     End Sub
+
+    <Fact>
+    Public Sub OrderDataAsLongAsOneSegmentIsSentAsOneSegment()
+        ' The bank's encryption key: the subscriber's own encryption certificate stands for it.
+        Transmission.Serveur = New Classes_Teletransmission_EBICS.CLSEBICSBank With {
+            .X509Encr = New X509Data With {.X509Certificate = New Security.Cryptography.X509Certificates.X509Certificate2(Path.Combine(Dossier, "encr.p12"), "secret").RawData}}
+        Classes_Teletransmission_EBICS.Global_CLSTeletransmissionEBICS = Transmission
+        Dim ordre As Byte() = Text.Encoding.UTF8.GetBytes("<OrderData>virement</OrderData>")
+        Dim longueur As Integer = Classes_Teletransmission_EBICS.Generate_OrderData(ordre, Transmission).TabSegments(0).Length
+        Classes_Teletransmission_EBICS.MAX_SEGMENT_SIZE = longueur
+        Try
+            Assert.Equal(longueur, Assert.Single(Classes_Teletransmission_EBICS.Generate_OrderData(ordre, Transmission).TabSegments).Length)
+        Finally
+            Classes_Teletransmission_EBICS.MAX_SEGMENT_SIZE = 1024 * 1024
+        End Try
+    End Sub
 End Class
