@@ -359,7 +359,7 @@ LecturePasswordOK:
                     End If
                 Next
 
-                If CertPKCS11Stocke Is Nothing Then Throw New Exception($"Le certificat {Params_Sign.Certificate.Substring(50)}... est introuvable")
+                If CertPKCS11Stocke Is Nothing Then Throw New Exception($"Le certificat {Microsoft.VisualBasic.Left(Params_Sign.Certificate, 50)}... est introuvable")
 
                 Dim boolWrongPin As Boolean = False
                 Dim isPinCorrect As Boolean = PKCS11Helper.isCodePinCorrect(CertPKCS11Stocke.CheminDLL, pPassword, CertPKCS11Stocke.RawData, boolWrongPin)
