@@ -345,8 +345,9 @@ Namespace Global.TurboDLL
         Private Sub LireEdifact(ByVal strTexte As String)
             Dim objRemise As Remise = Nothing
             Dim objOperation As OperationRemise = Nothing
-            For Each strSegment As String In strTexte.Replace(ControlChars.Cr, "").Replace(ControlChars.Lf, "").Split("'"c)
-                Dim tabElements() As String = strSegment.Trim().Split("+"c)
+            ' Un séparateur précédé du caractère de libération "?" ne sépare pas ; le "?" est retiré des éléments.
+            For Each strSegment As String In RegularExpressions.Regex.Split(strTexte.Replace(ControlChars.Cr, "").Replace(ControlChars.Lf, ""), "(?<=(?<!\?)(?:\?\?)*)'")
+                Dim tabElements() As String = RegularExpressions.Regex.Split(strSegment.Trim(), "(?<=(?<!\?)(?:\?\?)*)\+").Select(Function(s) RegularExpressions.Regex.Replace(s, "\?(.)", "$1")).ToArray()
                 Dim fctComposant = Function(intElement As Integer, intComposant As Integer) As String
                                        If intElement >= tabElements.Length Then Return ""
                                        Dim tab() As String = tabElements(intElement).Split(":"c)
