@@ -212,4 +212,15 @@ Public Class TurboDLLTests
         Assert.NotNull(New CompteBancaire With {.Numero_Compte = "30006000011234567890188"}.ControleCoherenceBbanIban)
     End Sub
 
+    ''' <summary>An EDIFACT transfer whose name holds an apostrophe behind the release character "?".</summary>
+    <Fact>
+    Public Sub ContenuEdifact_LitEnEntierUnNomAvecApostropheLiberee()
+        Dim fichier As String = Path.Combine(mDossier, "REMISES", "paymul.txt")
+        File.WriteAllText(fichier, "UNB+UNOC:3+EMETTEUR:14+BANQUE:14+240305:1000+REF1'UNH+1+PAYMUL:D:96A:UN'NAD+OY+++L?'ATELIER DU PONT'" &
+            "LIN+1'RFF+AEK:REMISE1'FII+OR+30004000011234567890189'SEQ++1'MOA+9:30.50:EUR'UNT+7+1'UNZ+1+REF1'")
+        Dim contenu As CLSContenuFichier = ContenuFichier.ExtractionDetailRemiseEdifact(fichier, False)
+        Assert.Equal("L'ATELIER DU PONT", contenu.Societe_Nom)
+        Assert.Equal("REMISE1", Assert.Single(contenu.RemiseCollection).Reference_Remise)
+    End Sub
+
 End Class
