@@ -328,7 +328,7 @@ Public Class ScenarioTests
             e.Ini("Nbre_essais", "1")
             e.Ini("Delai_entre_essais", "3")
             Dim script As String = Path.Combine(e.Dossier, "confirmation.sh")
-            File.WriteAllText(script, "#!/bin/sh" & vbLf & "echo confirme > """ & script & ".txt""" & vbLf)
+            File.WriteAllText(script, "#!/bin/sh" & vbLf & "echo confirme $# > """ & script & ".txt""" & vbLf)
             ExecutionScenario.Outil("chmod", "+x """ & script & """")
             e.Ini("Confirmation_autre", script)
 
@@ -358,7 +358,8 @@ Public Class ScenarioTests
             e.Cliquer(programme, "Quitter$")
             e.Fin(programme)
             Assert.Equal("Envoi C", File.ReadAllText(e.Distant("c.txt")))
-            Assert.Equal("confirme", File.ReadAllText(script & ".txt").Trim())
+            ' The other application gets no argument.
+            Assert.Equal("confirme 0", File.ReadAllText(script & ".txt").Trim())
         End Using
     End Sub
 
