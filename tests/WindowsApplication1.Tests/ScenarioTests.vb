@@ -364,6 +364,15 @@ Public Class ScenarioTests
     End Sub
 
     <Fact>
+    Public Sub Nombre_D_Essais_Vide_Dans_L_Ini_Termine_La_Communication_Sans_Relance()
+        Using e As New ExecutionScenario
+            e.Ini("Nbre_essais", "")
+            e.Executer("/ido+1", "/auto+", "/autoclose+")
+            Assert.Equal("Envoi A", File.ReadAllText(e.Distant("a.txt")))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Controles_Avant_Envoi_Plage_Horaire_Releve_Existant_Et_Fichier_Deja_En_Envoi()
         Using e As New ExecutionScenario
             ' A window of one minute, twelve hours from now.
