@@ -237,6 +237,7 @@ Public Class ScenarioTests
         Using e As New ExecutionScenario
             e.Sql("UPDATE SCENARIO SET PROGRAM='OUI', HEURE_LANCE='06:30' WHERE ID_SCENARIO=1;")
             Dim programme As Process = e.Lancer("/sce+Deux envois", "/profils+_DEFAULT_")
+            e.Fenetre(programme, "Souhaitez-vous lancer le scénario maintenant ou à l'heure programmée .06:30. .$")
             e.Cliquer(programme, "A l'heure programmée$")
             e.Fin(programme)
             Dim ligne As String = Path.Combine(e.Dossier, "SchedulerScenario_v2.txt")
