@@ -81,8 +81,8 @@ Public Class HardwareCertificateTests
     End Sub
 
     ''' <summary>Types the PIN into FormPasswordEBICS, whose password box has the focus.</summary>
-    Private Sub Pin(ByVal code As String)
-        Executer("xdotool", "windowfocus --sync " & Fenetre("^Mot de passe requis$") & " type " & code)
+    Private Sub Pin(ByVal code As String, Optional ByVal titre As String = "^Mot de passe requis$")
+        Executer("xdotool", "windowfocus --sync " & Fenetre(titre) & " type " & code)
         Executer("xdotool", "key Return")
     End Sub
 
@@ -199,7 +199,7 @@ Public Class HardwareCertificateTests
         Dim commandes As String = Path.Combine(mDossier, "renouvellement.txt")
         File.WriteAllText(commandes, Ordre("HCS") & vbCrLf)
         Demarrer("/renewcerthard+ ""certificate=Token Tests;file=" & commandes & """")
-        Pin("1234")
+        Pin("1234", "^Mot de passe requis pour les nouveaux certificats$")
         Valider("^Confirmation de renouvellement des certificats$")
         Fin()
         Assert.False(File.Exists(commandes))
