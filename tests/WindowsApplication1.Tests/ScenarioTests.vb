@@ -203,6 +203,17 @@ Public Class ScenarioTests
     End Sub
 
     <Fact>
+    Public Sub Scenario_En_Service_Passe_L_Operation_Dont_Le_Dossier_Manque()
+        Using e As New ExecutionScenario
+            e.Ecrire("INSERT INTO OPERATION VALUES (3, 1, 'Envoi C', ?, 'FTP', 'A', 'non', NULL, NULL, '0')", Path.Combine(e.Dossier, "ABSENT", "c.txt"))
+            e.Sql("INSERT INTO OPE_FTP VALUES (3, '', 0); INSERT INTO SCE_OPE VALUES (1, 3);")
+            e.Executer("/sce+Deux envois", "/service")
+            Assert.Equal("Envoi B", File.ReadAllText(e.Distant("b.txt")))
+            Assert.Equal("0", e.Sequence(3))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Scenario_Inconnu_Est_Journalise_En_Service_Et_Scenario_Vide_Annonce()
         Using e As New ExecutionScenario
             e.Executer("/sce+Inconnu", "/service")
