@@ -298,6 +298,19 @@ Public Class ScenarioTests
     End Sub
 
     <Fact>
+    Public Sub Echap_Sur_Le_Choix_De_L_Operation_D_Un_Fichier_N_Envoie_Rien()
+        Using e As New ExecutionScenario
+            e.Operation(5, 1, "Envoi D1", "d.txt", "A")
+            e.Operation(6, 1, "Envoi D2", "d.txt", "A")
+            Dim programme As Process = e.Lancer("/ope+" & e.Local("d.txt"), "/profils+_DEFAULT_", "/autoclose+")
+            e.Touche(programme, "Sélectionnez une opération$", "Escape")
+            e.Fin(programme)
+            Assert.False(File.Exists(e.Distant("d.txt")))
+            Assert.Equal("0", e.Sql("SELECT COUNT(*) FROM RELANCE"))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub MOPE_Sans_Liste_Envoie_Le_Scenario_Tout_Envoyer()
         Using e As New ExecutionScenario
             Dim programme As Process = e.Lancer("/MOPE+", "/auto+", "/autoclose+")
