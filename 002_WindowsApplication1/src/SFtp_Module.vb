@@ -42,7 +42,7 @@ Module SFtp_Module
         Catch ex As Exception
             SFTP_Main = "Erreur : " & ex.Message
         Finally
-            SFTPClass.Close()
+            If SFTPClass IsNot Nothing Then SFTPClass.Close()
         End Try
     End Function
 End Module
