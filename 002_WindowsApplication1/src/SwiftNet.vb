@@ -214,7 +214,7 @@ Friend Module SWIFT_Net
         Catch ex As Exception
             SWIFTNet_FTPS = "Erreur : " & ex.Message
         Finally
-            FTPS.Close()
+            If FTPS IsNot Nothing Then FTPS.Close()
         End Try
     End Function
     Function SWIFTNet_SFTP(ByRef operation As TOperation) As String
@@ -257,7 +257,7 @@ Friend Module SWIFT_Net
         Catch ex As Exception
             SWIFTNet_SFTP = "Erreur : " & ex.Message
         Finally
-            SFTPClass.Close()
+            If SFTPClass IsNot Nothing Then SFTPClass.Close()
         End Try
     End Function
 
