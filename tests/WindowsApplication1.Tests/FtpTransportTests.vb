@@ -64,6 +64,12 @@ Public Class FtpTransportTests
         Assert.StartsWith("Erreur : ", Executer(Mode, Port, "ftptest", Dossier, "aucun-*.txt", TSens.Download))
     End Sub
 
+    ''' <summary>A port out of range makes the SFTP client refuse to be built: the operation ends with the error.</summary>
+    <Fact>
+    Public Sub Port_Hors_Limites_Rend_Une_Erreur_En_SFTP()
+        Assert.StartsWith("Erreur : ", Executer("SFTP", 99999, "ftptest", Path.Combine(Path.GetTempPath(), "ftp-test-port.bin"), "test-port.bin", TSens.Upload))
+    End Sub
+
     ''' <summary>Runs the program or tool in the folder; one that has not ended within two minutes is killed.</summary>
     Private Shared Sub Lancer(ByVal Programme As String, ByVal Arguments As String, ByVal Dossier As String)
         Dim Info As New Diagnostics.ProcessStartInfo(Programme, Arguments) With {.UseShellExecute = False, .WorkingDirectory = Dossier}
