@@ -59,9 +59,9 @@ Partial Module Classes_Teletransmission_EBICS 'module dans des namespaces pour �
 
                         ' A non-zero result is reported, but execution then continues and reads
                         ' the key file below.
-                        Dim intedbic As Integer = HPB(EBICS)
-                        If intedbic <> 0 Then
-                            GestionExceptionEBICS(intedbic, "Erreur lors de la récupération des certificats du serveur bancaire. " + crToString(intedbic))
+                        Dim crHPB As Integer = HPB(EBICS)
+                        If crHPB <> 0 Then
+                            GestionExceptionEBICS(crHPB, "Erreur lors de la récupération des certificats du serveur bancaire. " + crToString(crHPB))
                         End If
 
                         Dim StrCheminFichier As String

@@ -179,8 +179,7 @@ Partial Module Classes_Teletransmission_EBICS
 		Dim NbretryClient As Integer = 0
 		For i As Integer = 1 To MyClsTeletransmissionEBICS.NumSegmentsTotal
 EnvoiSegment:
-			Dim neteaseme As String = TurboDLL.General.Traduire("Envoi du segment") & " " & i & "/" & MyClsTeletransmissionEBICS.NumSegmentsTotal
-			MyNotification(0, 10002, 0, neteaseme)
+			MyNotification(0, 10002, 0, TurboDLL.General.Traduire("Envoi du segment") & " " & i & "/" & MyClsTeletransmissionEBICS.NumSegmentsTotal)
 			Dim MyEbicsRequest As New ebicsRequest
 			With MyEbicsRequest.body
 				.DataTransfer.OrderData.Value = MyClsTeletransmissionEBICS.TabSegments(i - 1)
@@ -356,8 +355,7 @@ EnvoiSegment:
 		' Segment 1 already arrived in the FDL_INI response, so fetching starts at 2.
 		Dim i As Integer = 2
 		Do Until i > MyClsTeletransmissionEBICS.NumSegmentsTotal
-			Dim neteasemesecond As String = TurboDLL.General.Traduire("Réception du segment") & " " & i & "/" & MyClsTeletransmissionEBICS.NumSegmentsTotal
-			MyNotification(1, 10002, 0, neteasemesecond)
+			MyNotification(1, 10002, 0, TurboDLL.General.Traduire("Réception du segment") & " " & i & "/" & MyClsTeletransmissionEBICS.NumSegmentsTotal)
 			Dim MyEbicsRequest As New ebicsRequest
 			With MyEbicsRequest.header
 				.authenticate = True

@@ -638,13 +638,13 @@ Partial Module Classes_Teletransmission_EBICS
                 MyCpt = General.ExecuterRequete(mysqlstr)
             End If
 
-            Dim mendesc As String = "Ce serveur n'est compatible aucune des deux versions 2.4 et 3.0 du protocole EBICS"
+            Dim MessageCompatibilite As String = "Ce serveur n'est compatible aucune des deux versions 2.4 et 3.0 du protocole EBICS"
 
-            Communication.MyNotification(0, 10002, 0, mendesc)
+            Communication.MyNotification(0, 10002, 0, MessageCompatibilite)
 
             ' The database status and the user notification are written before
             ' GestionExceptionEBICS, so they are recorded whatever that call does.
-            GestionExceptionEBICS(10000, mendesc)
+            GestionExceptionEBICS(10000, MessageCompatibilite)
         Else
             ' In this branch isCompatible24 is already True, so this test always succeeds.
             If isCompatible24 = True_Boolean Then
@@ -666,15 +666,15 @@ Partial Module Classes_Teletransmission_EBICS
                     MyCpt = General.ExecuterRequete(mysqlstr)
                 End If
 
-                Dim mendesc As String = String.Empty
+                Dim MessageCompatibilite As String = String.Empty
 
                 If isCompatible30 Then
-                    mendesc = "Serveur compatible avec la version 3.0 du protocole EBICS"
+                    MessageCompatibilite = "Serveur compatible avec la version 3.0 du protocole EBICS"
                 Else
-                    mendesc = "Serveur compatible avec la version 2.4 du protocole EBICS"
+                    MessageCompatibilite = "Serveur compatible avec la version 2.4 du protocole EBICS"
                 End If
 
-                Communication.MyNotification(0, 10002, 0, mendesc)
+                Communication.MyNotification(0, 10002, 0, MessageCompatibilite)
             End If
         End If
 
