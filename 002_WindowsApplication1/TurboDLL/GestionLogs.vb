@@ -73,7 +73,7 @@ Namespace Global.TurboDLL
                     lstParametres.Add(New SqlParameter("@" & tabNoms(i), If(tabValeurs(i), DBNull.Value)))
                 Next
                 If BaseDeDonnees.ExecuterRequete("INSERT INTO LOG (" & String.Join(", ", tabNoms) & ") VALUES (@" & String.Join(", @", tabNoms) & ")",
-                                                 "1200", False, objTransaction, False, -1, lstParametres) = -1 Then
+                                                 Global.WindowsApplication1.General.ListeBDD.LOG, False, objTransaction, False, -1, lstParametres) = -1 Then
                     Ecrit_Log_Exception("InsertLog " & strModule & " : échec de l'écriture en base - " & strTexte)
                 End If
             End Sub
