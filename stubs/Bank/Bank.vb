@@ -150,9 +150,9 @@ Module Bank
     ' A subscriber's key as sent: the certificate in base64, else the RSA key value as XML.
     Function KeyOf(info As XmlNode) As String
         If info Is Nothing Then Return ""
-        Dim cert As String = T(info, "/X509Certificate")
+        Dim cert As String = TextAt(info, "/X509Certificate")
         If cert <> "" Then Return cert
-        Return "<RSAKeyValue><Modulus>" & T(info, "/Modulus") & "</Modulus><Exponent>" & T(info, "/Exponent") & "</Exponent></RSAKeyValue>"
+        Return "<RSAKeyValue><Modulus>" & TextAt(info, "/Modulus") & "</Modulus><Exponent>" & TextAt(info, "/Exponent") & "</Exponent></RSAKeyValue>"
     End Function
 
     Function Rsa(key As String) As RSACryptoServiceProvider
@@ -241,14 +241,14 @@ Module Bank
 #End Region
 
 #Region "XML"
-    ' "a/b/@c" as a namespace-blind XPath; T reads "/a" and "//a" among all descendants.
-    Function Q(p As String) As String
+    ' "a/b/@c" as a namespace-blind XPath; TextAt reads "/a" and "//a" among all descendants.
+    Function LocalNamePath(p As String) As String
         Return String.Join("/", p.Split("/"c).Select(Function(s) If(s = "" OrElse s.StartsWith("@") OrElse s = ".", s, "*[local-name()='" & s & "']")))
     End Function
 
-    Function T(n As XmlNode, p As String) As String
+    Function TextAt(n As XmlNode, p As String) As String
         If p.StartsWith("/") AndAlso Not p.StartsWith("//") Then p = "/" & p
-        Dim x As XmlNode = If(n Is Nothing, Nothing, n.SelectSingleNode(If(p.StartsWith("/"), "." & Q(p), Q(p))))
+        Dim x As XmlNode = If(n Is Nothing, Nothing, n.SelectSingleNode(If(p.StartsWith("/"), "." & LocalNamePath(p), LocalNamePath(p))))
         Return If(x Is Nothing, "", x.InnerText.Trim())
     End Function
 
@@ -267,7 +267,7 @@ Module Bank
         Return root
     End Function
 
-    Function E(parent As XmlElement, name As String, Optional text As String = Nothing, Optional attributes As String = "") As XmlElement
+    Function AddElement(parent As XmlElement, name As String, Optional text As String = Nothing, Optional attributes As String = "") As XmlElement
         Dim doc As XmlDocument = parent.OwnerDocument
         Dim el As XmlElement = If(name.StartsWith("ds:"), doc.CreateElement("ds", name.Substring(3), DS), doc.CreateElement(name, doc.DocumentElement.NamespaceURI))
         If text IsNot Nothing Then el.InnerText = text
@@ -296,11 +296,11 @@ Module Bank
     ' X002 check of a request: the digest of the authenticated elements, then the signature of SignedInfo.
     Function Authentic(xml As String, doc As XmlDocument, s As Dictionary(Of String, String)) As Boolean
         Try
-            Dim sig As XmlNode = doc.DocumentElement.SelectSingleNode(Q("AuthSignature"))
+            Dim sig As XmlNode = doc.DocumentElement.SelectSingleNode(LocalNamePath("AuthSignature"))
             If sig Is Nothing OrElse Not s.ContainsKey("X002") Then Return False
-            If T(sig, "/DigestValue") <> Convert.ToBase64String(Sha256(Canon(xml, False))) Then Return False
+            If TextAt(sig, "/DigestValue") <> Convert.ToBase64String(Sha256(Canon(xml, False))) Then Return False
             Dim signedInfo As Byte() = Canon(xml, True)
-            Return Rsa(s("X002")).VerifyData(signedInfo, CryptoConfig.MapNameToOID("SHA256"), Convert.FromBase64String(T(sig, "SignatureValue")))
+            Return Rsa(s("X002")).VerifyData(signedInfo, CryptoConfig.MapNameToOID("SHA256"), Convert.FromBase64String(TextAt(sig, "SignatureValue")))
         Catch ex As Exception
             Log("X002 check: " & ex.Message)
             Return False
@@ -309,14 +309,14 @@ Module Bank
 
     ' The bank's X002 signature of a response: the skeleton first, the values once the document is whole.
     Function AuthSignature(root As XmlElement) As XmlElement()
-        Dim a As XmlElement = E(root, "AuthSignature")
-        Dim si As XmlElement = E(a, "ds:SignedInfo")
-        E(si, "ds:CanonicalizationMethod", Nothing, "Algorithm=" & C14N)
-        E(si, "ds:SignatureMethod", Nothing, "Algorithm=http://www.w3.org/2001/04/xmldsig-more#rsa-sha256")
-        Dim ref As XmlElement = E(si, "ds:Reference", Nothing, "URI=#xpointer(//*[@authenticate='true'])")
-        E(E(ref, "ds:Transforms"), "ds:Transform", Nothing, "Algorithm=" & C14N)
-        E(ref, "ds:DigestMethod", Nothing, "Algorithm=" & SHA256URI)
-        Return {E(ref, "ds:DigestValue", ""), E(a, "ds:SignatureValue", "")}
+        Dim a As XmlElement = AddElement(root, "AuthSignature")
+        Dim si As XmlElement = AddElement(a, "ds:SignedInfo")
+        AddElement(si, "ds:CanonicalizationMethod", Nothing, "Algorithm=" & C14N)
+        AddElement(si, "ds:SignatureMethod", Nothing, "Algorithm=http://www.w3.org/2001/04/xmldsig-more#rsa-sha256")
+        Dim ref As XmlElement = AddElement(si, "ds:Reference", Nothing, "URI=#xpointer(//*[@authenticate='true'])")
+        AddElement(AddElement(ref, "ds:Transforms"), "ds:Transform", Nothing, "Algorithm=" & C14N)
+        AddElement(ref, "ds:DigestMethod", Nothing, "Algorithm=" & SHA256URI)
+        Return {AddElement(ref, "ds:DigestValue", ""), AddElement(a, "ds:SignatureValue", "")}
     End Function
 
     Function Signed(root As XmlElement, sig As XmlElement()) As String
@@ -432,30 +432,30 @@ Module Bank
     Sub Codes(header As XmlElement, body As XmlElement, r As Reply)
         Dim business As Boolean = InBody(r.Code)
         Dim text As String = "[" & If(Names.ContainsKey(r.Code), Names(r.Code), "EBICS_ERROR") & "] " & If(r.Detail = "", "OK", r.Detail)
-        E(header, "ReturnCode", If(business, "000000", r.Code))
-        E(header, "ReportText", If(business, "[EBICS_OK] OK", Left(text, 256)))
-        E(body, "ReturnCode", If(business, r.Code, "000000"), "authenticate=true")
+        AddElement(header, "ReturnCode", If(business, "000000", r.Code))
+        AddElement(header, "ReportText", If(business, "[EBICS_OK] OK", Left(text, 256)))
+        AddElement(body, "ReturnCode", If(business, r.Code, "000000"), "authenticate=true")
     End Sub
 
     Sub DataTransfer(body As XmlElement, r As Reply)
         If r.Data Is Nothing Then Return
-        Dim dt As XmlElement = E(body, "DataTransfer")
+        Dim dt As XmlElement = AddElement(body, "DataTransfer")
         If r.Key IsNot Nothing Then
-            Dim di As XmlElement = E(dt, "DataEncryptionInfo", Nothing, "authenticate=true")
-            E(di, "EncryptionPubKeyDigest", Convert.ToBase64String(r.KeyDigest), "Version=E002;Algorithm=" & SHA256URI)
-            E(di, "TransactionKey", Convert.ToBase64String(r.Key))
+            Dim di As XmlElement = AddElement(dt, "DataEncryptionInfo", Nothing, "authenticate=true")
+            AddElement(di, "EncryptionPubKeyDigest", Convert.ToBase64String(r.KeyDigest), "Version=E002;Algorithm=" & SHA256URI)
+            AddElement(di, "TransactionKey", Convert.ToBase64String(r.Key))
         End If
-        E(dt, "OrderData", r.Data)
+        AddElement(dt, "OrderData", r.Data)
     End Sub
 
     Function KeyMgmtResponse(ns As String, r As Reply) As String
         Dim root As XmlElement = NewDoc("ebicsKeyManagementResponse", ns)
         root.SetAttribute("Version", If(ns = H005, "H005", "H003"))
         root.SetAttribute("Revision", "1")
-        Dim h As XmlElement = E(root, "header", Nothing, "authenticate=true")
-        E(h, "static")
-        Dim m As XmlElement = E(h, "mutable")
-        Dim b As XmlElement = E(root, "body")
+        Dim h As XmlElement = AddElement(root, "header", Nothing, "authenticate=true")
+        AddElement(h, "static")
+        Dim m As XmlElement = AddElement(h, "mutable")
+        Dim b As XmlElement = AddElement(root, "body")
         DataTransfer(b, r)
         Codes(m, b, r)
         Return root.OwnerDocument.OuterXml
@@ -465,16 +465,16 @@ Module Bank
         Dim root As XmlElement = NewDoc("ebicsResponse", ns)
         root.SetAttribute("Version", If(ns = H005, "H005", "H003"))
         root.SetAttribute("Revision", "1")
-        Dim h As XmlElement = E(root, "header", Nothing, "authenticate=true")
-        Dim st As XmlElement = E(h, "static")
-        If r.TxId <> "" Then E(st, "TransactionID", r.TxId)
-        If r.NumSeg > 0 AndAlso r.Phase = "Initialisation" Then E(st, "NumSegments", r.NumSeg.ToString())
-        Dim m As XmlElement = E(h, "mutable")
-        E(m, "TransactionPhase", r.Phase)
-        If r.SegNo > 0 Then E(m, "SegmentNumber", r.SegNo.ToString(), "lastSegment=" & r.Last.ToString().ToLower())
-        If ns = H005 AndAlso r.OrderId <> "" Then E(m, "OrderID", r.OrderId)
+        Dim h As XmlElement = AddElement(root, "header", Nothing, "authenticate=true")
+        Dim st As XmlElement = AddElement(h, "static")
+        If r.TxId <> "" Then AddElement(st, "TransactionID", r.TxId)
+        If r.NumSeg > 0 AndAlso r.Phase = "Initialisation" Then AddElement(st, "NumSegments", r.NumSeg.ToString())
+        Dim m As XmlElement = AddElement(h, "mutable")
+        AddElement(m, "TransactionPhase", r.Phase)
+        If r.SegNo > 0 Then AddElement(m, "SegmentNumber", r.SegNo.ToString(), "lastSegment=" & r.Last.ToString().ToLower())
+        If ns = H005 AndAlso r.OrderId <> "" Then AddElement(m, "OrderID", r.OrderId)
         Dim sig As XmlElement() = AuthSignature(root)
-        Dim b As XmlElement = E(root, "body")
+        Dim b As XmlElement = AddElement(root, "body")
         DataTransfer(b, r)
         Codes(m, b, r)
         Return Signed(root, sig)
@@ -491,9 +491,9 @@ Module Bank
         If ns = H000 Then Return Hev()
         If ns = H002 Then Return Simplified(root)
         If ns <> H003 AndAlso ns <> H005 Then Return EbicsResponse(H003, New Reply With {.Code = "091010", .Detail = "Unknown namespace " & ns})
-        Dim st As XmlNode = root.SelectSingleNode(Q("header/static"))
-        Dim host As String = T(st, "HostID"), partner As String = T(st, "PartnerID"), user As String = T(st, "UserID")
-        Dim ot As String = T(st, "OrderDetails/OrderType") & T(st, "OrderDetails/AdminOrderType")
+        Dim st As XmlNode = root.SelectSingleNode(LocalNamePath("header/static"))
+        Dim host As String = TextAt(st, "HostID"), partner As String = TextAt(st, "PartnerID"), user As String = TextAt(st, "UserID")
+        Dim ot As String = TextAt(st, "OrderDetails/OrderType") & TextAt(st, "OrderDetails/AdminOrderType")
         Dim s As Dictionary(Of String, String) = LoadSub(host, partner, user)
         Dim r As New Reply()
         Try
@@ -521,11 +521,11 @@ Module Bank
 
     Function Hev() As String
         Dim root As XmlElement = NewDoc("ebicsHEVResponse", H000)
-        Dim sr As XmlElement = E(root, "SystemReturnCode")
-        E(sr, "ReturnCode", "000000")
-        E(sr, "ReportText", "[EBICS_OK] OK")
+        Dim sr As XmlElement = AddElement(root, "SystemReturnCode")
+        AddElement(sr, "ReturnCode", "000000")
+        AddElement(sr, "ReportText", "[EBICS_OK] OK")
         For Each v As String In Setting("versions").Split({","c}, StringSplitOptions.RemoveEmptyEntries)
-            E(root, "VersionNumber", v.Split(":"c)(1).Trim(), "ProtocolVersion=" & v.Split(":"c)(0).Trim())
+            AddElement(root, "VersionNumber", v.Split(":"c)(1).Trim(), "ProtocolVersion=" & v.Split(":"c)(0).Trim())
         Next
         Return root.OwnerDocument.OuterXml
     End Function
@@ -534,19 +534,19 @@ Module Bank
     Sub KeyLetters(root As XmlElement, host As String, partner As String, user As String, ot As String, s As Dictionary(Of String, String), r As Reply)
         If Not InList("host_ids", host) Then r.Code = "091011" : r.Detail = "Unknown host " & host : Return
         If Not InList("subscribers", partner & "/" & user) Then r.Code = "091003" : r.Detail = "Subscriber unknown" : Return
-        Dim od As XmlDocument = LoadDoc(Inflate(Convert.FromBase64String(T(root, "body/DataTransfer/OrderData"))))
+        Dim od As XmlDocument = LoadDoc(Inflate(Convert.FromBase64String(TextAt(root, "body/DataTransfer/OrderData"))))
         If s.ContainsKey("STATE") AndAlso s("STATE") = "SUSPENDED" Then s.Clear()
         Select Case ot
             Case "INI"
                 If s.ContainsKey("INI") Then r.Code = "091002" : r.Detail = "INI already done" : Return
-                If Not {"A005", "A006"}.Contains(T(od, "//SignatureVersion")) Then r.Code = "091201" : Return
-                s("A005") = KeyOf(od.SelectSingleNode(Q("//SignaturePubKeyInfo")))
+                If Not {"A005", "A006"}.Contains(TextAt(od, "//SignatureVersion")) Then r.Code = "091201" : Return
+                s("A005") = KeyOf(od.SelectSingleNode(LocalNamePath("//SignaturePubKeyInfo")))
             Case "HIA"
                 If s.ContainsKey("HIA") Then r.Code = "091002" : r.Detail = "HIA already done" : Return
-                If T(od, "//AuthenticationVersion") <> "X002" Then r.Code = "091202" : Return
-                If T(od, "//EncryptionVersion") <> "E002" Then r.Code = "091203" : Return
-                s("X002") = KeyOf(od.SelectSingleNode(Q("//AuthenticationPubKeyInfo")))
-                s("E002") = KeyOf(od.SelectSingleNode(Q("//EncryptionPubKeyInfo")))
+                If TextAt(od, "//AuthenticationVersion") <> "X002" Then r.Code = "091202" : Return
+                If TextAt(od, "//EncryptionVersion") <> "E002" Then r.Code = "091203" : Return
+                s("X002") = KeyOf(od.SelectSingleNode(LocalNamePath("//AuthenticationPubKeyInfo")))
+                s("E002") = KeyOf(od.SelectSingleNode(LocalNamePath("//EncryptionPubKeyInfo")))
             Case Else
                 r.Code = "091005" : Return
         End Select
@@ -559,42 +559,42 @@ Module Bank
     Function BankKeys(ns As String, host As String) As String
         Dim root As XmlElement = NewDoc("HPBResponseOrderData", ns)
         For Each k In {Tuple.Create("Authentication", AuthKey, AuthCert, "X002"), Tuple.Create("Encryption", EncKey, EncCert, "E002")}
-            Dim info As XmlElement = E(root, k.Item1 & "PubKeyInfo")
-            E(E(info, "ds:X509Data"), "ds:X509Certificate", Convert.ToBase64String(k.Item3))
+            Dim info As XmlElement = AddElement(root, k.Item1 & "PubKeyInfo")
+            AddElement(AddElement(info, "ds:X509Data"), "ds:X509Certificate", Convert.ToBase64String(k.Item3))
             If ns = H003 Then
                 Dim p As RSAParameters = k.Item2.ExportParameters(False)
-                Dim kv As XmlElement = E(E(info, "PubKeyValue"), "ds:RSAKeyValue")
-                E(kv, "ds:Modulus", Convert.ToBase64String(p.Modulus))
-                E(kv, "ds:Exponent", Convert.ToBase64String(p.Exponent))
+                Dim kv As XmlElement = AddElement(AddElement(info, "PubKeyValue"), "ds:RSAKeyValue")
+                AddElement(kv, "ds:Modulus", Convert.ToBase64String(p.Modulus))
+                AddElement(kv, "ds:Exponent", Convert.ToBase64String(p.Exponent))
             End If
-            E(info, k.Item1 & "Version", k.Item4)
+            AddElement(info, k.Item1 & "Version", k.Item4)
         Next
-        E(root, "HostID", host)
+        AddElement(root, "HostID", host)
         Return root.OwnerDocument.OuterXml
     End Function
 
     Sub Request(body As String, doc As XmlDocument, root As XmlElement, ns As String, host As String, partner As String, user As String, ot As String, s As Dictionary(Of String, String), r As Reply)
-        r.Phase = T(root, "header/mutable/TransactionPhase")
+        r.Phase = TextAt(root, "header/mutable/TransactionPhase")
         Dim tx As Tx = Nothing
         If r.Phase <> "Initialisation" Then
-            r.TxId = T(root, "header/static/TransactionID")
+            r.TxId = TextAt(root, "header/static/TransactionID")
             If Not Transactions.TryGetValue(r.TxId, tx) Then r.Code = "091101" : r.Detail = "Unknown transaction " & r.TxId : r.TxId = "" : Return
             s = LoadSub(tx.Host, tx.Partner, tx.User)
             r.OrderId = tx.OrderId
             If Not Authentic(body, doc, s) Then r.Code = "061001" : r.Detail = "Authentication signature error" : Return
             If r.Phase = "Receipt" Then
-                r.Code = If(T(root, "body/TransferReceipt/ReceiptCode") = "0", "011000", "011001")
+                r.Code = If(TextAt(root, "body/TransferReceipt/ReceiptCode") = "0", "011000", "011001")
                 If r.Code = "011000" Then Delivered(tx.Files)
                 Transactions.Remove(tx.Id)
                 Journal(tx, 0, r.Code, "receipt")
                 Return
             End If
-            r.SegNo = CInt(T(root, "header/mutable/SegmentNumber"))
+            r.SegNo = CInt(TextAt(root, "header/mutable/SegmentNumber"))
             If tx.Upload Then
                 If r.SegNo > tx.NumSeg Then r.Code = "091104" : Return
                 If r.SegNo <> tx.Segments.Count + 1 Then r.Code = "061101" : r.Detail = "Expected segment " & (tx.Segments.Count + 1) : r.SegNo = tx.Segments.Count + 1 : Return
-                tx.Segments.Add(T(root, "body/DataTransfer/OrderData"))
-                r.Last = T(root, "header/mutable/SegmentNumber/@lastSegment") = "true" OrElse r.SegNo = tx.NumSeg
+                tx.Segments.Add(TextAt(root, "body/DataTransfer/OrderData"))
+                r.Last = TextAt(root, "header/mutable/SegmentNumber/@lastSegment") = "true" OrElse r.SegNo = tx.NumSeg
                 If r.Last Then
                     Transactions.Remove(tx.Id)
                     Received(tx, s, Decrypt(tx.Key, String.Concat(tx.Segments)), r)
@@ -608,29 +608,29 @@ Module Bank
         End If
         r.Code = SubState(host, s, r.Detail)
         If r.Code = "" AndAlso Not Authentic(body, doc, s) Then r.Code = "061001" : r.Detail = "Authentication signature error"
-        If r.Code = "" AndAlso Not Nonces.Add(T(root, "header/static/Nonce")) Then r.Code = "091103"
-        Dim digests As XmlNode = root.SelectSingleNode(Q("header/static/BankPubKeyDigests"))
-        If r.Code = "" AndAlso Not (DigestOk(T(digests, "Authentication"), AuthKey, AuthCert) AndAlso DigestOk(T(digests, "Encryption"), EncKey, EncCert)) Then r.Code = "091008" : r.Detail = "Bank keys changed, HPB needed"
+        If r.Code = "" AndAlso Not Nonces.Add(TextAt(root, "header/static/Nonce")) Then r.Code = "091103"
+        Dim digests As XmlNode = root.SelectSingleNode(LocalNamePath("header/static/BankPubKeyDigests"))
+        If r.Code = "" AndAlso Not (DigestOk(TextAt(digests, "Authentication"), AuthKey, AuthCert) AndAlso DigestOk(TextAt(digests, "Encryption"), EncKey, EncCert)) Then r.Code = "091008" : r.Detail = "Bank keys changed, HPB needed"
         If r.Code <> "" Then Return
         r.Code = "000000"
         tx = New Tx With {.Id = NewTxId(), .Host = host, .Partner = partner, .User = user, .OrderType = ot}
-        tx.OrderId = If(ns = H005, NextOrderId(), T(root, "header/static/OrderDetails/OrderID"))
-        Dim od As XmlNode = root.SelectSingleNode(Q("header/static/OrderDetails"))
+        tx.OrderId = If(ns = H005, NextOrderId(), TextAt(root, "header/static/OrderDetails/OrderID"))
+        Dim od As XmlNode = root.SelectSingleNode(LocalNamePath("header/static/OrderDetails"))
         Dim service As XmlNode = od.SelectSingleNode(".//*[local-name()='Service']")
         If service IsNot Nothing Then
-            tx.Folder = String.Join("_", {"ServiceName", "ServiceOption", "Scope", "MsgName", "Container"}.Select(Function(n) T(service, n)).Where(Function(v) v <> ""))
+            tx.Folder = String.Join("_", {"ServiceName", "ServiceOption", "Scope", "MsgName", "Container"}.Select(Function(n) TextAt(service, n)).Where(Function(v) v <> ""))
         Else
-            tx.Folder = T(od, "/FileFormat")
+            tx.Folder = TextAt(od, "/FileFormat")
         End If
         r.OrderId = tx.OrderId
         r.TxId = tx.Id
         Select Case ot
             Case "FUL", "BTU", "HCA", "HCS", "PUB", "SPR"
                 tx.Upload = True
-                If Not DigestOk(T(root, "body/DataTransfer/DataEncryptionInfo/EncryptionPubKeyDigest"), EncKey, EncCert) Then r.Code = "091008" : r.TxId = "" : Return
-                tx.Key = EncKey.Decrypt(Convert.FromBase64String(T(root, "body/DataTransfer/DataEncryptionInfo/TransactionKey")), False)
-                tx.SigXml = LoadDoc(Decrypt(tx.Key, T(root, "body/DataTransfer/SignatureData")))
-                tx.NumSeg = CInt("0" & T(root, "header/static/NumSegments"))
+                If Not DigestOk(TextAt(root, "body/DataTransfer/DataEncryptionInfo/EncryptionPubKeyDigest"), EncKey, EncCert) Then r.Code = "091008" : r.TxId = "" : Return
+                tx.Key = EncKey.Decrypt(Convert.FromBase64String(TextAt(root, "body/DataTransfer/DataEncryptionInfo/TransactionKey")), False)
+                tx.SigXml = LoadDoc(Decrypt(tx.Key, TextAt(root, "body/DataTransfer/SignatureData")))
+                tx.NumSeg = CInt("0" & TextAt(root, "header/static/NumSegments"))
                 If ot = "SPR" Then r.TxId = "" : Received(tx, s, Encoding.UTF8.GetBytes(" "), r) : Return
                 Transactions(tx.Id) = tx
             Case "FDL", "BTD", "HPD", "HTD", "HKD", "PTK", "HAC"
@@ -638,7 +638,7 @@ Module Bank
                 Dim range As XmlNode = od.SelectSingleNode(".//*[local-name()='DateRange']")
                 Select Case ot
                     Case "FDL", "BTD"
-                        tx.Files = Pick(tx.Folder, T(range, "Start"), T(range, "End"))
+                        tx.Files = Pick(tx.Folder, TextAt(range, "Start"), TextAt(range, "End"))
                         If tx.Files.Count > 0 Then data = tx.Files.SelectMany(Function(f) File.ReadAllBytes(f)).ToArray()
                     Case "HPD" : data = Encoding.UTF8.GetBytes(Hpd(ns, host))
                     Case "HTD", "HKD" : data = Encoding.UTF8.GetBytes(Htd(ns, ot, host, partner, user))
@@ -656,12 +656,12 @@ Module Bank
 
     ' The end of an upload: every signature is checked against its signer's A005 key, then the order is done.
     Sub Received(tx As Tx, s As Dictionary(Of String, String), data As Byte(), r As Reply)
-        Dim signatures As XmlNodeList = tx.SigXml.SelectNodes(Q("//OrderSignatureData"))
+        Dim signatures As XmlNodeList = tx.SigXml.SelectNodes(LocalNamePath("//OrderSignatureData"))
         If signatures.Count = 0 Then r.Code = "091301" : r.Detail = "No signature"
         For Each sig As XmlNode In signatures
-            Dim signer As Dictionary(Of String, String) = LoadSub(tx.Host, T(sig, "PartnerID"), T(sig, "UserID"))
-            If Not signer.ContainsKey("A005") Then r.Code = "091304" : r.Detail = "Signer " & T(sig, "PartnerID") & "/" & T(sig, "UserID") & " unknown" : Exit For
-            If Not A005Ok(signer("A005"), data, Convert.FromBase64String(T(sig, "SignatureValue"))) Then r.Code = "091301" : r.Detail = "A005 signature of " & T(sig, "UserID") & " does not match the order data" : Exit For
+            Dim signer As Dictionary(Of String, String) = LoadSub(tx.Host, TextAt(sig, "PartnerID"), TextAt(sig, "UserID"))
+            If Not signer.ContainsKey("A005") Then r.Code = "091304" : r.Detail = "Signer " & TextAt(sig, "PartnerID") & "/" & TextAt(sig, "UserID") & " unknown" : Exit For
+            If Not A005Ok(signer("A005"), data, Convert.FromBase64String(TextAt(sig, "SignatureValue"))) Then r.Code = "091301" : r.Detail = "A005 signature of " & TextAt(sig, "UserID") & " does not match the order data" : Exit For
         Next
         If r.Code <> "000000" Then Journal(tx, data.Length, r.Code, r.Detail) : Return
         Select Case tx.OrderType
@@ -675,7 +675,7 @@ Module Bank
             Case Else
                 Dim od As XmlDocument = LoadDoc(data)
                 For Each k In {Tuple.Create("A005", "SignaturePubKeyInfo"), Tuple.Create("X002", "AuthenticationPubKeyInfo"), Tuple.Create("E002", "EncryptionPubKeyInfo")}
-                    Dim info As XmlNode = od.SelectSingleNode(Q("//" & k.Item2))
+                    Dim info As XmlNode = od.SelectSingleNode(LocalNamePath("//" & k.Item2))
                     If info IsNot Nothing Then s(k.Item1) = KeyOf(info)
                 Next
                 SaveSub(tx.Host, tx.Partner, tx.User, s)
@@ -685,21 +685,21 @@ Module Bank
 
     Function Hpd(ns As String, host As String) As String
         Dim root As XmlElement = NewDoc("HPDResponseOrderData", ns)
-        Dim ap As XmlElement = E(root, "AccessParams")
-        E(ap, "URL", Url, "valid_from=" & Date.Today.ToString("yyyy-MM-ddTHH:mm:ss"))
-        E(ap, "Institute", Setting("bank_name"))
-        E(ap, "HostID", host)
-        Dim pp As XmlElement = E(root, "ProtocolParams")
-        Dim v As XmlElement = E(pp, "Version")
-        E(v, "Protocol", String.Join(" ", Setting("versions").Split(","c).Select(Function(x) x.Split(":"c)(0).Trim())))
-        E(v, "Authentication", "X002")
-        E(v, "Encryption", "E002")
-        E(v, "Signature", "A005")
-        E(pp, "Recovery", Nothing, "supported=true")
-        E(pp, "PreValidation", Nothing, "supported=false")
-        If ns = H003 Then E(pp, "X509Data", Nothing, "supported=true;persistent=false")
-        E(pp, "ClientDataDownload", Nothing, "supported=true")
-        E(pp, "DownloadableOrderData", Nothing, "supported=true")
+        Dim ap As XmlElement = AddElement(root, "AccessParams")
+        AddElement(ap, "URL", Url, "valid_from=" & Date.Today.ToString("yyyy-MM-ddTHH:mm:ss"))
+        AddElement(ap, "Institute", Setting("bank_name"))
+        AddElement(ap, "HostID", host)
+        Dim pp As XmlElement = AddElement(root, "ProtocolParams")
+        Dim v As XmlElement = AddElement(pp, "Version")
+        AddElement(v, "Protocol", String.Join(" ", Setting("versions").Split(","c).Select(Function(x) x.Split(":"c)(0).Trim())))
+        AddElement(v, "Authentication", "X002")
+        AddElement(v, "Encryption", "E002")
+        AddElement(v, "Signature", "A005")
+        AddElement(pp, "Recovery", Nothing, "supported=true")
+        AddElement(pp, "PreValidation", Nothing, "supported=false")
+        If ns = H003 Then AddElement(pp, "X509Data", Nothing, "supported=true;persistent=false")
+        AddElement(pp, "ClientDataDownload", Nothing, "supported=true")
+        AddElement(pp, "DownloadableOrderData", Nothing, "supported=true")
         Return root.OwnerDocument.OuterXml
     End Function
 
@@ -707,30 +707,30 @@ Module Bank
     ' and the file formats the partner has sent and may fetch.
     Function Htd(ns As String, ot As String, host As String, partner As String, user As String) As String
         Dim root As XmlElement = NewDoc(ot & "ResponseOrderData", ns)
-        Dim pi As XmlElement = E(root, "PartnerInfo")
-        E(E(pi, "AddressInfo"), "Name", Setting("partner_name"))
-        E(E(pi, "BankInfo"), "HostID", host)
-        Dim acc As XmlElement = E(pi, "AccountInfo", Nothing, "ID=ACC1;Currency=" & Setting("account_currency"))
-        E(acc, "AccountNumber", Setting("account_iban"), "international=true")
-        E(acc, "BankCode", Setting("account_bic"), "international=true")
-        E(acc, "AccountHolder", Setting("partner_name"))
+        Dim pi As XmlElement = AddElement(root, "PartnerInfo")
+        AddElement(AddElement(pi, "AddressInfo"), "Name", Setting("partner_name"))
+        AddElement(AddElement(pi, "BankInfo"), "HostID", host)
+        Dim acc As XmlElement = AddElement(pi, "AccountInfo", Nothing, "ID=ACC1;Currency=" & Setting("account_currency"))
+        AddElement(acc, "AccountNumber", Setting("account_iban"), "international=true")
+        AddElement(acc, "BankCode", Setting("account_bic"), "international=true")
+        AddElement(acc, "AccountHolder", Setting("partner_name"))
         Dim types As New List(Of String) From {"FUL", "FDL", "HPB", "HPD", "HTD", "HKD", "PTK", "HCA", "HCS", "PUB", "SPR"}
         For Each o As String In types
-            Dim oi As XmlElement = E(pi, "OrderInfo")
-            E(oi, "OrderType", o)
-            E(oi, "TransferType", If({"FUL", "HCA", "HCS", "PUB", "SPR"}.Contains(o), "Upload", "Download"))
+            Dim oi As XmlElement = AddElement(pi, "OrderInfo")
+            AddElement(oi, "OrderType", o)
+            AddElement(oi, "TransferType", If({"FUL", "HCA", "HCS", "PUB", "SPR"}.Contains(o), "Upload", "Download"))
             Dim formats As IEnumerable(Of String) = JournalLines(partner, "").Where(Function(c) c(4) = o AndAlso c(6) <> "").Select(Function(c) c(6)).Distinct()
-            E(oi, "Description", o & If(formats.Any(), " " & String.Join(" ", formats), ""))
+            AddElement(oi, "Description", o & If(formats.Any(), " " & String.Join(" ", formats), ""))
         Next
         Dim users As IEnumerable(Of String) = If(ot = "HTD", {user}, Directory.GetFiles(Path.GetDirectoryName(SubFile(host, partner, user)), "*.txt").Select(Function(f) Path.GetFileNameWithoutExtension(f)))
         For Each u As String In users
             Dim s As Dictionary(Of String, String) = LoadSub(host, partner, u)
-            Dim ui As XmlElement = E(root, "UserInfo")
-            E(ui, "UserID", u, "Status=" & If(s.ContainsKey("STATE"), "3", If(s.ContainsKey("INI") AndAlso s.ContainsKey("HIA"), "1", "2")))
-            E(ui, "Name", u)
-            Dim p As XmlElement = E(ui, "Permission")
-            E(p, "OrderTypes", String.Join(" ", types))
-            E(p, "AccountID", "ACC1")
+            Dim ui As XmlElement = AddElement(root, "UserInfo")
+            AddElement(ui, "UserID", u, "Status=" & If(s.ContainsKey("STATE"), "3", If(s.ContainsKey("INI") AndAlso s.ContainsKey("HIA"), "1", "2")))
+            AddElement(ui, "Name", u)
+            Dim p As XmlElement = AddElement(ui, "Permission")
+            AddElement(p, "OrderTypes", String.Join(" ", types))
+            AddElement(p, "AccountID", "ACC1")
         Next
         Return root.OwnerDocument.OuterXml
     End Function
@@ -745,21 +745,21 @@ Module Bank
         Dim orders As List(Of String()) = JournalLines(partner, "").Where(Function(c) {"FUL", "BTU"}.Contains(c(4))).ToList()
         If orders.Count = 0 Then Return Nothing
         Dim root As XmlElement = NewDoc("Document", "urn:iso:std:iso:20022:tech:xsd:pain.002.001.03")
-        Dim rpt As XmlElement = E(root, "CstmrPmtStsRpt")
-        Dim gh As XmlElement = E(rpt, "GrpHdr")
-        E(gh, "MsgId", "HAC" & Now.ToString("yyyyMMddHHmmssfff"))
-        E(gh, "CreDtTm", Now.ToString("yyyy-MM-ddTHH:mm:ss"))
-        E(E(gh, "InitgPty"), "Nm", Setting("bank_name"))
-        Dim og As XmlElement = E(rpt, "OrgnlGrpInfAndSts")
-        E(og, "OrgnlMsgId", "EBICS-BOX")
-        E(og, "OrgnlMsgNmId", "EBICS")
+        Dim rpt As XmlElement = AddElement(root, "CstmrPmtStsRpt")
+        Dim gh As XmlElement = AddElement(rpt, "GrpHdr")
+        AddElement(gh, "MsgId", "HAC" & Now.ToString("yyyyMMddHHmmssfff"))
+        AddElement(gh, "CreDtTm", Now.ToString("yyyy-MM-ddTHH:mm:ss"))
+        AddElement(AddElement(gh, "InitgPty"), "Nm", Setting("bank_name"))
+        Dim og As XmlElement = AddElement(rpt, "OrgnlGrpInfAndSts")
+        AddElement(og, "OrgnlMsgId", "EBICS-BOX")
+        AddElement(og, "OrgnlMsgNmId", "EBICS")
         For Each c As String() In orders
-            Dim pis As XmlElement = E(rpt, "OrgnlPmtInfAndSts")
-            E(pis, "OrgnlPmtInfId", c(5))
-            Dim sri As XmlElement = E(pis, "StsRsnInf")
-            E(E(sri, "Orgtr"), "Nm", c(2) & "/" & c(3))
-            E(E(sri, "Rsn"), "Cd", If(c(8) = "000000", "DS0A", "DS0B"))
-            E(sri, "AddtlInf", Left("OrderType=" & c(4) & " " & c(6) & " " & c(0) & " " & c(9), 105))
+            Dim pis As XmlElement = AddElement(rpt, "OrgnlPmtInfAndSts")
+            AddElement(pis, "OrgnlPmtInfId", c(5))
+            Dim sri As XmlElement = AddElement(pis, "StsRsnInf")
+            AddElement(AddElement(sri, "Orgtr"), "Nm", c(2) & "/" & c(3))
+            AddElement(AddElement(sri, "Rsn"), "Cd", If(c(8) = "000000", "DS0A", "DS0B"))
+            AddElement(sri, "AddtlInf", Left("OrderType=" & c(4) & " " & c(6) & " " & c(0) & " " & c(9), 105))
         Next
         Return Encoding.UTF8.GetBytes(root.OwnerDocument.OuterXml)
     End Function
@@ -778,15 +778,15 @@ Module Bank
 
     ' The simplified exchange: no keys; SCT sends, EXT fetches, each segment zlib-compressed on its own.
     Function Simplified(root As XmlElement) As String
-        Dim st As XmlNode = root.SelectSingleNode(Q("header/static"))
-        Dim r As New Reply With {.Phase = T(root, "header/mutable/TransactionPhase"), .TxId = T(st, "TransactionID")}
+        Dim st As XmlNode = root.SelectSingleNode(LocalNamePath("header/static"))
+        Dim r As New Reply With {.Phase = TextAt(root, "header/mutable/TransactionPhase"), .TxId = TextAt(st, "TransactionID")}
         Dim tx As Tx = Nothing
         If r.Phase = "Initialisation" Then
-            If T(st, "PartnerID") = "" OrElse Setting("refused_clients") <> "" AndAlso InList("refused_clients", T(st, "PartnerID")) Then
+            If TextAt(st, "PartnerID") = "" OrElse Setting("refused_clients") <> "" AndAlso InList("refused_clients", TextAt(st, "PartnerID")) Then
                 r.Code = "091002" : r.Detail = "NOK0002"
             Else
-                tx = New Tx With {.Id = NewTxId(), .Host = T(st, "OrderDetails/CodeBanque"), .Partner = T(st, "PartnerID"), .User = T(st, "UserID"), .OrderType = T(st, "OrderDetails/OrderType"), .OrderId = ""}
-                tx.Card = Latin1.GetString(Convert.FromBase64String(T(st, "OrderDetails/CarteParametre")))
+                tx = New Tx With {.Id = NewTxId(), .Host = TextAt(st, "OrderDetails/CodeBanque"), .Partner = TextAt(st, "PartnerID"), .User = TextAt(st, "UserID"), .OrderType = TextAt(st, "OrderDetails/OrderType"), .OrderId = ""}
+                tx.Card = Latin1.GetString(Convert.FromBase64String(TextAt(st, "OrderDetails/CarteParametre")))
                 tx.Upload = tx.OrderType = "SCT"
                 tx.Folder = CardName(tx.Card)
                 Transactions(tx.Id) = tx
@@ -795,20 +795,20 @@ Module Bank
         ElseIf Not Transactions.TryGetValue(r.TxId, tx) Then
             r.Code = "091101" : r.Detail = "NOK8999"
         ElseIf r.Phase = "Transfer" Then
-            r.SegNo = CInt(T(root, "header/mutable/SegmentNumber"))
+            r.SegNo = CInt(TextAt(root, "header/mutable/SegmentNumber"))
             If r.SegNo <> tx.Segments.Count + 1 Then
                 r.Code = "061101" : r.SegNo = tx.Segments.Count
             Else
-                Dim part As Byte() = Inflate(Convert.FromBase64String(T(root, "body/DataTransfer/OrderData")))
+                Dim part As Byte() = Inflate(Convert.FromBase64String(TextAt(root, "body/DataTransfer/OrderData")))
                 tx.Buffer.Write(part, 0, part.Length)
                 tx.Segments.Add("")
-                r.Last = T(root, "header/mutable/SegmentNumber/@lastSegment") = "true"
+                r.Last = TextAt(root, "header/mutable/SegmentNumber/@lastSegment") = "true"
                 If r.Last Then
                     Transactions.Remove(tx.Id)
                     Journal(tx, tx.Buffer.Length, "000000", "kept as " & Keep(Path.Combine(DataDir, "etebac", "in"), tx.Folder, tx.Buffer.ToArray()))
                 End If
             End If
-        ElseIf T(root, "body/TransferReceipt/ReceiptCode") = "" Then
+        ElseIf TextAt(root, "body/TransferReceipt/ReceiptCode") = "" Then
             tx.Files = Waiting()
             If tx.Files.Count = 0 Then
                 r.Code = "090005" : r.Detail = "AUCUN FICHIER DISPONIBLE"
@@ -826,16 +826,16 @@ Module Bank
         Dim resp As XmlElement = NewDoc("ebicsResponse", H002)
         resp.SetAttribute("Version", "H002")
         resp.SetAttribute("Revision", "1")
-        Dim h As XmlElement = E(resp, "header", Nothing, "authenticate=true")
-        If r.TxId <> "" Then E(E(h, "static"), "TransactionID", r.TxId) Else E(h, "static")
-        Dim m As XmlElement = E(h, "mutable")
-        E(m, "TransactionPhase", r.Phase)
-        If r.SegNo > 0 OrElse r.Code = "061101" Then E(m, "SegmentNumber", r.SegNo.ToString(), "lastSegment=" & r.Last.ToString().ToLower())
-        E(m, "ReturnCode", r.Code)
-        E(m, "ReportText", If(r.Code.StartsWith("0") AndAlso r.Code < "06", "[EBICS_OK] ", "[EBICS_ERROR]") & r.Detail)
-        Dim b As XmlElement = E(resp, "body")
+        Dim h As XmlElement = AddElement(resp, "header", Nothing, "authenticate=true")
+        If r.TxId <> "" Then AddElement(AddElement(h, "static"), "TransactionID", r.TxId) Else AddElement(h, "static")
+        Dim m As XmlElement = AddElement(h, "mutable")
+        AddElement(m, "TransactionPhase", r.Phase)
+        If r.SegNo > 0 OrElse r.Code = "061101" Then AddElement(m, "SegmentNumber", r.SegNo.ToString(), "lastSegment=" & r.Last.ToString().ToLower())
+        AddElement(m, "ReturnCode", r.Code)
+        AddElement(m, "ReportText", If(r.Code.StartsWith("0") AndAlso r.Code < "06", "[EBICS_OK] ", "[EBICS_ERROR]") & r.Detail)
+        Dim b As XmlElement = AddElement(resp, "body")
         DataTransfer(b, r)
-        E(b, "ReturnCode", r.Code, "authenticate=true")
+        AddElement(b, "ReturnCode", r.Code, "authenticate=true")
         Return resp.OwnerDocument.OuterXml
     End Function
 
