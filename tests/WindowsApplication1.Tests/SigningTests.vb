@@ -169,9 +169,9 @@ Public Class SigningTests
             Arreter(programme)
         End Try
         VerifierSignature(fichier, mDossier.Certificat)
-        ' The signing is logged (code SignatureDeFichier) with the whole .sig file as its value.
-        Dim journal As Data.DataRow = TurboDLL.BaseDeDonnees.RecupererDonneesDataRow("SELECT VALEUR FROM LOG WHERE ELEMENT = @ELEMENT AND CODE_ACTION = @CODE_ACTION", "1200", Nothing, False, -1,
-                                                                                 New List(Of SqlParameter) From {New SqlParameter("@ELEMENT", fichier), New SqlParameter("@CODE_ACTION", 3)})
+        ' The signing is logged with the whole .sig file as its value.
+        Dim journal As Data.DataRow = TurboDLL.BaseDeDonnees.RecupererDonneesDataRow("SELECT VALEUR FROM LOG WHERE ELEMENT = @ELEMENT AND CODE_ACTION = @CODE_ACTION", General.ListeBDD.LOG, Nothing, False, -1,
+                                                                                 New List(Of SqlParameter) From {New SqlParameter("@ELEMENT", fichier), New SqlParameter("@CODE_ACTION", CInt(TurboDLL.GestionLogs.CodeActionLog.SignatureDeFichier))})
         Assert.Equal(Convert.ToBase64String(File.ReadAllBytes(fichier & ".sig")), journal("VALEUR"))
     End Sub
 

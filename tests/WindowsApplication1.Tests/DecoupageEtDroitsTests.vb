@@ -1,7 +1,7 @@
 Imports System.Text
 Imports WindowsApplication1
 
-Public Class OwnClassesTests
+Public Class DecoupageCfonbTests
 
     ''' <summary>A download of the given format, to be written in a new temporary file.</summary>
     Private Shared Function Telechargement(ByVal FileFormat As String) As Classes_Teletransmission_EBICS.CLSTeletransmissionEBICS
@@ -44,7 +44,7 @@ Public Class OwnClassesTests
 
 End Class
 
-Public Class OwnClassesDroitsTests
+Public Class DroitsProfilTests
     Implements IClassFixture(Of DossierExecution)
 
     Public Sub New(ByVal dossier As DossierExecution)
