@@ -275,8 +275,6 @@ Public Class Tests
 
             #End Region
 
-            Dim gskjgf As String = String.Empty
-            Dim skgfhskf As String = String.Empty
 
             #End Region
         Catch ex As Exception
