@@ -220,12 +220,12 @@ Partial Public Module Classes_Teletransmission_EBICS
         obj_ebicsRequest.AuthSignature = Generate_AuthSignature(obj_ebicsRequest, GetType(ebicsRequest), MyCLSTeletransmissionEBICS)
 
         '' Convertion de l'objet _ebicsRequest en strXML
-        Dim strdata_2 As String = SerializeObjectToXML(obj_ebicsRequest, GetType(ebicsRequest))
+        Dim strRequeteXML As String = SerializeObjectToXML(obj_ebicsRequest, GetType(ebicsRequest))
         Dim strResult As String = ""
 
         ' The send status is overwritten by isValidResponse, so the returned value reflects only
         ' the response check.
-        _status = Verificate_And_Send(strdata_2, MyCLSTeletransmissionEBICS, strResult, Nothing)
+        _status = Verificate_And_Send(strRequeteXML, MyCLSTeletransmissionEBICS, strResult, Nothing)
         If _status <> 0 Then
             GestionExceptionEBICS(_status, strResult)
         End If
@@ -270,16 +270,16 @@ Partial Public Module Classes_Teletransmission_EBICS
         '' Construction de la requete
         '' ------------------------------
 
-        Dim obj_ebicsRequest_4 As New ebicsRequest
+        Dim obj_ebicsRequest As New ebicsRequest
 
-        With obj_ebicsRequest_4.body
+        With obj_ebicsRequest.body
 
             '' étape 6 : Génération de la valeur "OrderData"
             ''----------------------------------------------
             .DataTransfer.OrderData.Value = MyCLSTeletransmissionEBICS.TabSegments(0)
 
         End With
-        With obj_ebicsRequest_4.header
+        With obj_ebicsRequest.header
 
             .authenticate = True
 
@@ -304,20 +304,20 @@ Partial Public Module Classes_Teletransmission_EBICS
 
         '' Génération de la signature de l'AuthSignature
         '' --------------------------------------------
-        obj_ebicsRequest_4.AuthSignature = Generate_AuthSignature(obj_ebicsRequest_4, GetType(ebicsRequest), MyCLSTeletransmissionEBICS)
+        obj_ebicsRequest.AuthSignature = Generate_AuthSignature(obj_ebicsRequest, GetType(ebicsRequest), MyCLSTeletransmissionEBICS)
 
         '' Convertion de l'objet _ebicsRequest en strXML
-        Dim strdata_2 As String = SerializeObjectToXML(obj_ebicsRequest_4, GetType(ebicsRequest))
+        Dim strRequeteXML As String = SerializeObjectToXML(obj_ebicsRequest, GetType(ebicsRequest))
 
         Dim strResult As String = ""
 
-        _status = Verificate_And_Send(strdata_2, MyCLSTeletransmissionEBICS, strResult, Nothing)
+        _status = Verificate_And_Send(strRequeteXML, MyCLSTeletransmissionEBICS, strResult, Nothing)
         If _status <> 0 Then
 
             GestionExceptionEBICS(_status, strResult)
 
         End If
-        _status = isValidResponse(strResult, MyCLSTeletransmissionEBICS, obj_ebicsRequest_4)
+        _status = isValidResponse(strResult, MyCLSTeletransmissionEBICS, obj_ebicsRequest)
         If _status <> 0 Then
 
             GestionExceptionEBICS(_status, "")

@@ -484,12 +484,12 @@ Partial Public Module Classes_Teletransmission_EBICS
 
                     GblClsZALDALIX.Close()
 
-                    Dim stockclspsw As New CLSEBICS
+                    Dim AnciensCertificats As New CLSEBICS
 
-                    stockclspsw.Config_Cert_Auth = Operation.ClsEBICS.Config_Cert_Auth
-                    stockclspsw.Config_Cert_encr = Operation.ClsEBICS.Config_Cert_encr
-                    stockclspsw.Config_Cert_Sign = Operation.ClsEBICS.Config_Cert_Sign
-                    stockclspsw.Cert_Sign_X509 = Operation.ClsEBICS.Cert_Sign_X509
+                    AnciensCertificats.Config_Cert_Auth = Operation.ClsEBICS.Config_Cert_Auth
+                    AnciensCertificats.Config_Cert_encr = Operation.ClsEBICS.Config_Cert_encr
+                    AnciensCertificats.Config_Cert_Sign = Operation.ClsEBICS.Config_Cert_Sign
+                    AnciensCertificats.Cert_Sign_X509 = Operation.ClsEBICS.Cert_Sign_X509
 
                     Operation.ClsEBICS.Config_Cert_Auth = Operation.ClsEBICS.Config_Cert_Auth_new
                     Operation.ClsEBICS.Config_Cert_encr = Operation.ClsEBICS.Config_Cert_encr_new
@@ -520,10 +520,10 @@ Partial Public Module Classes_Teletransmission_EBICS
                     ' restored.
                     GblClsZALDALIX.Close()
 
-                    Operation.ClsEBICS.Config_Cert_Auth = stockclspsw.Config_Cert_Auth
-                    Operation.ClsEBICS.Config_Cert_encr = stockclspsw.Config_Cert_encr
-                    Operation.ClsEBICS.Config_Cert_Sign = stockclspsw.Config_Cert_Sign
-                    Operation.ClsEBICS.Cert_Sign_X509 = stockclspsw.Cert_Sign_X509
+                    Operation.ClsEBICS.Config_Cert_Auth = AnciensCertificats.Config_Cert_Auth
+                    Operation.ClsEBICS.Config_Cert_encr = AnciensCertificats.Config_Cert_encr
+                    Operation.ClsEBICS.Config_Cert_Sign = AnciensCertificats.Config_Cert_Sign
+                    Operation.ClsEBICS.Cert_Sign_X509 = AnciensCertificats.Cert_Sign_X509
 
                     Operation.ClsEBICS.UseRenew = False
 

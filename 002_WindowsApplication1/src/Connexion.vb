@@ -180,15 +180,15 @@ Module Connexion
     ''' </summary>
     Private Function ConnexionRAZDemandeModification(ByVal intIdUtilisateur As Integer) As Integer
         Dim strReq As String
-        Dim intkret As Integer = 0
+        Dim intNbLignes As Integer = 0
         strReq = "UPDATE connexion SET idUtilModif=NULL, Heure=NULL WHERE idUtilisateur='" & intIdUtilisateur & "';"
         ' CORRECTIF bug base connexion - on vérifie si la base de connexion existe en Tturbo ou non pour mettre à jour via le moteur TurboDLL
         If TurboDLL.BaseDeDonnees.glstBddSql IsNot Nothing AndAlso TurboDLL.BaseDeDonnees.glstBddSql.Contains(TurboDLL.BaseDeDonnees.SQLGetDbNameFromModule(ListeBDD.CONNEXION)) Then
-            intkret = TurboDLL.BaseDeDonnees.ExecuterRequete(strReq, ListeBDD.CONNEXION, True, Nothing, True, -1, Nothing)
+            intNbLignes = TurboDLL.BaseDeDonnees.ExecuterRequete(strReq, ListeBDD.CONNEXION, True, Nothing, True, -1, Nothing)
         Else
-            intkret = ExecuterRequeteConnexion(strReq)
+            intNbLignes = ExecuterRequeteConnexion(strReq)
         End If
-        Return intkret
+        Return intNbLignes
     End Function
 
 End Module

@@ -94,22 +94,22 @@ Public Class FrmModificationCertificat
         Dim CA As String = ""
         Dim NomCertificat As String = ""
 
-        Dim ecrire As String() = Split(myX509certificates.Issuer, ",")
-        For Each ecrirewhile As String In ecrire
+        Dim PartiesEmetteur As String() = Split(myX509certificates.Issuer, ",")
+        For Each Partie As String In PartiesEmetteur
             ' InStr returns a position, so any nonzero result counts as found. When several parts
             ' match, the last one in Issuer wins.
-            If InStr(ecrirewhile.ToLower, "cn=") Or InStr(ecrirewhile.ToLower, "o=") Then
-                CA = ExtractCN(ecrirewhile)
+            If InStr(Partie.ToLower, "cn=") Or InStr(Partie.ToLower, "o=") Then
+                CA = ExtractCN(Partie)
             End If
         Next
 
 
-        Dim ecrire2 As String() = Split(myX509certificates.Subject, ",")
-        For Each ecrirewhile As String In ecrire2
+        Dim PartiesSujet As String() = Split(myX509certificates.Subject, ",")
+        For Each Partie As String In PartiesSujet
             ' This match is case-sensitive. Only the text between the first and second "=" is
             ' kept, and the last CN part wins.
-            If InStr(ecrirewhile, "CN=") Then
-                NomCertificat = Split(ecrirewhile, "=")(1)
+            If InStr(Partie, "CN=") Then
+                NomCertificat = Split(Partie, "=")(1)
             End If
         Next
 
