@@ -1,6 +1,6 @@
 Partial Module Acces_Donnees
     ''' <summary>
-    ''' The modules that Communication.2.vb names through "Imports Acces_Donnees.ListeModule".
+    ''' The modules that Communication.TableauOperations.vb names through "Imports Acces_Donnees.ListeModule".
     ''' </summary>
     Friend ReadOnly Property ModuleTransmission As clsModuleTransmission
         Get

@@ -1,5 +1,5 @@
 /* Stand-in for the Windows shell32 functions that Communication.vb declares (FindExecutableA,
- * ShellExecuteA, used by Confirmation in Communication.6.vb): a document or address is handed on
+ * ShellExecuteA, used by Confirmation in Communication.DetailRemise.vb): a document or address is handed on
  * to the desktop's opener, xdg-open, a program is started itself, and the answers are Windows'
  * (above 32 on success, 2 for a missing file, 31 when nothing can open it). '\' in paths is read
  * as '/'. Built into libshell32.so beside the program and mapped in its App.config. */
