@@ -611,7 +611,10 @@ Module Acces_Donnees
                                     If IDNB_rows = 0 Or IDNB_rows > 1 Then
                                         Dim message As String = TurboDLL.General.Traduire("Il existe plusieurs opérations qui envoient le fichier") & " " & FileName
                                         Dim Frm = New FrmChoixOperationFichier(DataTableFichier, message)
-                                        Frm.ShowDialog()
+                                        Dim rslt As DialogResult = Frm.ShowDialog()
+                                        If (rslt = Windows.Forms.DialogResult.Cancel) OrElse (rslt = Windows.Forms.DialogResult.Abort) OrElse (rslt = Windows.Forms.DialogResult.Ignore) Then
+                                            Exit Sub
+                                        End If
                                         Dim ID_Operation As Integer = CInt(Frm.Tag)
                                         ' This rewrites the stored SCE_OPE row. The operation
                                         ' chosen here therefore replaces the old one in the -1

@@ -311,6 +311,20 @@ Public Class ScenarioTests
     End Sub
 
     <Fact>
+    Public Sub Echap_Sur_Le_Choix_De_L_Operation_Du_Scenario_Tout_Envoyer_Le_Laisse_Inchange()
+        Using e As New ExecutionScenario
+            e.Operation(5, 1, "Envoi D1", "d.txt", "A")
+            e.Operation(6, 1, "Envoi D2", "d.txt", "A")
+            e.Sql("INSERT INTO SCE_OPE VALUES (-1, 6);")
+            Dim programme As Process = e.Lancer("/MOPE+", "/auto+", "/autoclose+")
+            e.Touche(programme, "Sélectionnez une opération$", "Escape")
+            e.Fin(programme)
+            Assert.Equal("6", e.Sql("SELECT ID_OPERATION FROM SCE_OPE WHERE ID_SCENARIO = -1"))
+            Assert.False(File.Exists(e.Distant("d.txt")))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub MOPE_Sans_Liste_Envoie_Le_Scenario_Tout_Envoyer()
         Using e As New ExecutionScenario
             Dim programme As Process = e.Lancer("/MOPE+", "/auto+", "/autoclose+")
