@@ -682,7 +682,12 @@ Module Acces_Donnees
                             End If
                         End If
                     Catch ex As Exception
-
+                        If General.GMode_Depuis_TSS Then
+                            TurboDLL.General.AddEntreeRapport(TurboDLL.General.Traduire("Initialisation de la Table Relance : ") & ex.Message, Nothing, False, True, False)
+                        Else
+                            XtraMessageBox.Show(TurboDLL.General.Traduire("Initialisation de la Table Relance : ") & ex.Message, "Télétransmission")
+                        End If
+                        General.FermetureProgramme(0)
                     End Try
 
                 Case "ebi"

@@ -298,6 +298,17 @@ Public Class ScenarioTests
     End Sub
 
     <Fact>
+    Public Sub Liste_MOPE_Illisible_Est_Signalee_Et_Arrete_Le_Lancement()
+        Using e As New ExecutionScenario
+            File.WriteAllText(Path.Combine(e.Dossier, "log", "Scenario_Fichier.XML"), "illisible")
+            Dim programme As Process = e.Lancer("/MOPE+", "/auto+", "/autoclose+")
+            e.Fenetre(programme, "Télétransmission$")
+            e.Cliquer(programme, "OK$")
+            e.Fin(programme)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Echap_Sur_Le_Choix_De_L_Operation_D_Un_Fichier_N_Envoie_Rien()
         Using e As New ExecutionScenario
             e.Operation(5, 1, "Envoi D1", "d.txt", "A")
