@@ -242,11 +242,18 @@ Public Class FrmSelectionOperation
 
     Private Sub CheckEditToutSelectionnerDeselectionner_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckEditToutSelectionnerDeselectionner.CheckedChanged
         ' This writes to the table directly, so the EditValueChanging check does not run for these
-        ' rows.
+        ' rows. Ticking all therefore leaves unticked the rows shown as absent or already in
+        ' process, and those insufficiently signed when that check would refuse them.
+        Dim bEnable As Boolean = False
         For Each NewLigne As DataRow In DataTableSelectionOperation.Rows
-            NewLigne("Coche") = CheckEditToutSelectionnerDeselectionner.Checked
+            Dim strInfos As String = NewLigne("Infos").ToString
+            If Not (CheckEditToutSelectionnerDeselectionner.Checked AndAlso (strInfos = "Fichier Absent" OrElse strInfos = Traduire("Fichier déjà en cours de traitement") _
+             OrElse (strInfos.ToLower = Traduire("Nombre de signatures insuffisant").ToLower AndAlso ParapheurValideur.Parapheur_fct_RecupParametrageEnvoiModeT() = 0))) Then
+                NewLigne("Coche") = CheckEditToutSelectionnerDeselectionner.Checked
+            End If
+            If NewLigne("Coche") = True Then bEnable = True
         Next
-        BtnContinuer.Enabled = CheckEditToutSelectionnerDeselectionner.Checked
+        BtnContinuer.Enabled = bEnable
     End Sub
 
 End Class

@@ -244,6 +244,21 @@ Public Class ScenarioTests
     End Sub
 
     <Fact>
+    Public Sub Tout_Selectionner_Laisse_Decochee_L_Operation_Dont_Le_Fichier_Manque()
+        Using e As New ExecutionScenario
+            File.Delete(e.Local("b.txt"))
+            Dim programme As Process = e.Lancer("/sce+Deux envois", "/profils+_DEFAULT_")
+            e.Cliquer(programme, "Tout sélectionner/déselectionner$")
+            e.Cliquer(programme, "Tout sélectionner/déselectionner$")
+            e.Cliquer(programme, "Valider$")
+            e.Fenetre(programme, "Résultat de la communication$")
+            e.Cliquer(programme, "Quitter$")
+            e.Fin(programme)
+            Assert.True(File.Exists(e.Distant("a.txt")))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Scenario_Programme_Passe_La_Main_Au_Planificateur()
         Using e As New ExecutionScenario
             e.Sql("UPDATE SCENARIO SET PROGRAM='OUI', HEURE_LANCE='06:30' WHERE ID_SCENARIO=1;")
