@@ -248,23 +248,23 @@ Partial Module Classes_Teletransmission_EBICS
 
         Try
 
-            Dim StrX589CertificateAUT As String = ToBase64(MyCLSTeletransmissionEBICS.Client.X509Sign.X509Certificate)
+            Dim StrX589CertificateAUT As String = ToBase64(MyCLSTeletransmissionEBICS.Client.X509Auth.X509Certificate)
             Dim strHASHCertAUT As String
 
-            strHASHCertAUT = Generate_Hash_For_X509_Certificate(MyCLSTeletransmissionEBICS.Client.X509Sign.X509Certificate)
-            Dim StrX589CertificateENC As String = ToBase64(MyCLSTeletransmissionEBICS.Client.X509Sign.X509Certificate)
+            strHASHCertAUT = Generate_Hash_For_X509_Certificate(MyCLSTeletransmissionEBICS.Client.X509Auth.X509Certificate)
+            Dim StrX589CertificateENC As String = ToBase64(MyCLSTeletransmissionEBICS.Client.X509Encr.X509Certificate)
             Dim strHASHCertENC As String
 
-            strHASHCertENC = Generate_Hash_For_X509_Certificate(MyCLSTeletransmissionEBICS.Client.X509Sign.X509Certificate)
+            strHASHCertENC = Generate_Hash_For_X509_Certificate(MyCLSTeletransmissionEBICS.Client.X509Encr.X509Certificate)
             Dim StrX589Certificate As String = ToBase64(MyCLSTeletransmissionEBICS.Client.X509Sign.X509Certificate)
             Dim strHASHCert As String
 
             strHASHCert = Generate_Hash_For_X509_Certificate(MyCLSTeletransmissionEBICS.Client.X509Sign.X509Certificate)
 
             'Sauvegarde des certificats et des empreintes en base
-            Dim StrQuery As String = "UPDATE SERV_EBICS_PROFIL SET CERT_SIGN_X509 = '" & StrX589CertificateAUT & "', CERT_SIGN_HASH = '" & strHASHCertAUT &
-                "', CERT_AUTH_X509 = '" & StrX589CertificateENC & "', CERT_AUTH_HASH = '" & strHASHCertENC &
-                "', CERT_ENCR_X509 = '" & StrX589Certificate & "', CERT_ENCR_HASH = '" & strHASHCert &
+            Dim StrQuery As String = "UPDATE SERV_EBICS_PROFIL SET CERT_SIGN_X509 = '" & StrX589Certificate & "', CERT_SIGN_HASH = '" & strHASHCert &
+                "', CERT_AUTH_X509 = '" & StrX589CertificateAUT & "', CERT_AUTH_HASH = '" & strHASHCertAUT &
+                "', CERT_ENCR_X509 = '" & StrX589CertificateENC & "', CERT_ENCR_HASH = '" & strHASHCertENC &
                 "' WHERE USERID ='" & Replace(MyCLSTeletransmissionEBICS.Client.UserId, "'", "''") & "' AND PARTNERID ='" &
                 Replace(MyCLSTeletransmissionEBICS.Client.PartnerId, "'", "''") & "' AND ID_SERVEUR IN (SELECT ID_SERVEUR FROM SERV_EBICS WHERE HOSTID = '" &
                 Replace(MyCLSTeletransmissionEBICS.Serveur.HostId, "'", "''") & "' AND URL = '" & Replace(MyCLSTeletransmissionEBICS.Serveur.URL, "'", "''") & "');"
