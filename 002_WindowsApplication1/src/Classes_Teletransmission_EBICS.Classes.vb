@@ -342,10 +342,11 @@ Partial Module Classes_Teletransmission_EBICS 'module dans des namespaces pour Ã
                 End Try
             End If
 
+            Dim response As HttpWebResponse = Nothing
             Try
                 ' HttpWebRequest also raises WebException for HTTP error statuses. A bank error
                 ' page therefore lands in the Catch below, not in StrResponse as a body.
-                Dim response As HttpWebResponse = request.GetResponse()
+                response = request.GetResponse()
                 responseStream = New StreamReader(response.GetResponseStream())
 
                 StrResponse = responseStream.ReadToEnd()
@@ -355,13 +356,15 @@ Partial Module Classes_Teletransmission_EBICS 'module dans des namespaces pour Ã
             Catch ex As WebException
                 Dim Ecritlog As String = "Erreur Internet : " & ex.Message & "(code : " & ex.Status & ")"
                 Ecrit_Log_Exception(Ecritlog)
+                If ex.Response IsNot Nothing Then ex.Response.Close()
                 ' 90000 is the code for a network or HTTP failure. 0 means the response text was
                 ' read into StrResponse.
                 Nb_Erreurs = 90000
                 StrResponse = "Erreur Internet : " & ex.Message & "(code : " & ex.Status & ")"
 
             Finally
-
+                If responseStream IsNot Nothing Then responseStream.Close()
+                If response IsNot Nothing Then response.Close()
             End Try
 
             Return Nb_Erreurs
