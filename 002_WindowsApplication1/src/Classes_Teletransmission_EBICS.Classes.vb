@@ -454,9 +454,9 @@ Partial Module Classes_Teletransmission_EBICS 'module dans des namespaces pour �
             Dim rs As New XmlReaderSettings
             rs.ProhibitDtd = False
             rs.ValidationType = ValidationType.Schema
-            Dim r As XmlReader = XmlReader.Create(PathXSD, rs)
 
             Try
+                Dim r As XmlReader = XmlReader.Create(PathXSD, rs)
 
                 ' Lors du premier appel à cette méthode on instancie l'objet GlobalSchemaEBICS qui est partagé
                 ' il est réutilisé lors des prochaines validations, ce qui réduit le temps de validation
