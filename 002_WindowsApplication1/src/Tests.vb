@@ -261,8 +261,6 @@ Public Class Tests
             sXMLA006 = ""
             sXMLA006 = Classes_Teletransmission_EBICS.SerializeObjectToXML(ebicsUnsecuredRequestFact, GetType(ebicsUnsecuredRequest))
 
-            sXMLA006 = System.IO.File.ReadAllText("D:\Temp\test.xml")
-
             Dim XsdValidationFact As String
             XsdValidationFact = System.String.Empty
             Dim resultatValidation As Integer
