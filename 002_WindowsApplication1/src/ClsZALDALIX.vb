@@ -841,7 +841,7 @@ LecturePasswordOK:
                 For Each ObjPassword As Classes_Teletransmission_EBICS.CLSPassword In gListeClsPassword
                     Dim strConfig As String = ObjPassword.CertificateConfig
                     If strConfig.Contains(Params_Sign.Certificate) Then
-                        strPassword = gListeClsPassword(0).password
+                        strPassword = ObjPassword.password
                         blnPasswordTrouve = True
                         Exit For
                     End If
@@ -889,7 +889,7 @@ LecturePasswordOK:
                     For Each ObjPassword As Classes_Teletransmission_EBICS.CLSPassword In gListeClsPassword
                         Dim strConfig As String = ObjPassword.CertificateConfig
                         If strConfig.Contains(Params_Sign.Certificate) Then
-                            strPassword = gListeClsPassword(0).password
+                            strPassword = ObjPassword.password
                             blnPasswordTrouve = True
                             Exit For
                         End If

@@ -208,6 +208,24 @@ Public Class HardwareCertificateTests
         Assert.Equal(Convert.ToBase64String(New X509Certificate2(cle & "encr2.p12", "1234").RawData), CleBanque("E002"))
     End Sub
 
+    <Fact>
+    Public Sub SigningTakesTheTokenPinAmongTheCachedPasswords()
+        Environment.SetEnvironmentVariable("SOFTHSM2_CONF", Path.Combine(mJeton, "softhsm2.conf"))
+        General.IniFile = Path.Combine(mRun, "bp_etew.ini")
+        Dim config As String = "PKCS11;CN=Token Tests;SN=" & mCertificat.SerialNumber & ";Provider=" & Bibliotheque & ";PEM=" & Convert.ToBase64String(mCertificat.RawData)
+        ' Another certificate's password was cached first.
+        Classes_Teletransmission_EBICS.gListeClsPassword.Clear()
+        Classes_Teletransmission_EBICS.gListeClsPassword.Add(New Classes_Teletransmission_EBICS.CLSPassword With {.profil = "_DEFAULT_", .CertificateConfig = "PKCS12;" & Path.Combine(mRun, "key", "auth.p12"), .password = "autre"})
+        Classes_Teletransmission_EBICS.gListeClsPassword.Add(New Classes_Teletransmission_EBICS.CLSPassword With {.profil = "_DEFAULT_", .CertificateConfig = config, .password = "1234"})
+        Dim zaldalix As New ClsZALDALIX() With {.Params_Sign = New Classes_Teletransmission_EBICS.CLSParamCertificat(config)}
+        Dim donnees As Byte() = Text.Encoding.ASCII.GetBytes("0302    0000001  VIREMENT")
+        Assert.Equal(0, zaldalix.ZaldaLix_Generate_Signature(donnees))
+        Assert.True(CType(mCertificat.PublicKey.Key, Security.Cryptography.RSACryptoServiceProvider).VerifyData(donnees, "SHA256", zaldalix.Signature))
+        Dim fichier As String = Path.Combine(mDossier, "virement.txt")
+        File.WriteAllBytes(fichier, donnees)
+        Assert.Equal(0, zaldalix.ZaldaLix_Generate_Signature(fichier))
+    End Sub
+
     Public Sub Dispose() Implements IDisposable.Dispose
         If mProgramme IsNot Nothing Then
             If Not mProgramme.HasExited Then mProgramme.Kill()
