@@ -1139,7 +1139,8 @@ LecturePasswordOK:
                 lgClearData = Dechiffreur.GetOutputSize(InputEncryptedData.Length)
                 ClearData = New Byte(lgClearData - 1) {}
                 NbTraites = Dechiffreur.ProcessBytes(InputEncryptedData, ClearData, 0)
-                Dechiffreur.DoFinal(ClearData, NbTraites)
+                lgClearData = NbTraites + Dechiffreur.DoFinal(ClearData, NbTraites)
+                ReDim Preserve ClearData(lgClearData - 1)
                 blnDechiffre = True
             Catch ex As Exception
             End Try
@@ -1155,9 +1156,11 @@ LecturePasswordOK:
                     lgClearData = Dechiffreur.GetOutputSize(InputEncryptedData.Length)
                     ClearData = New Byte(lgClearData - 1) {}
                     NbTraites = Dechiffreur.ProcessBytes(InputEncryptedData, ClearData, 0)
-                    Dechiffreur.DoFinal(ClearData, NbTraites)
+                    lgClearData = NbTraites + Dechiffreur.DoFinal(ClearData, NbTraites)
+                    ReDim Preserve ClearData(lgClearData - 1)
                     blnDechiffre = True
                 Catch ex As Exception
+                    Throw ex
                 End Try
             End If
         Catch ex As Exception
@@ -1213,7 +1216,8 @@ LecturePasswordOK:
                 lgClearData = Dechiffreur.GetOutputSize(InputEncryptedData.Length)
                 ClearData = New Byte(lgClearData - 1) {}
                 NbTraites = Dechiffreur.ProcessBytes(InputEncryptedData, ClearData, 0)
-                Dechiffreur.DoFinal(ClearData, NbTraites)
+                lgClearData = NbTraites + Dechiffreur.DoFinal(ClearData, NbTraites)
+                ReDim Preserve ClearData(lgClearData - 1)
                 blnDechiffre = True
             Catch ex As Exception
             End Try
@@ -1229,9 +1233,11 @@ LecturePasswordOK:
                     lgClearData = Dechiffreur.GetOutputSize(InputEncryptedData.Length)
                     ClearData = New Byte(lgClearData - 1) {}
                     NbTraites = Dechiffreur.ProcessBytes(InputEncryptedData, ClearData, 0)
-                    Dechiffreur.DoFinal(ClearData, NbTraites)
+                    lgClearData = NbTraites + Dechiffreur.DoFinal(ClearData, NbTraites)
+                    ReDim Preserve ClearData(lgClearData - 1)
                     blnDechiffre = True
                 Catch ex As Exception
+                    Throw ex
                 End Try
             End If
         Catch ex As Exception
@@ -1288,7 +1294,8 @@ LecturePasswordOK:
                 lgClearData = Dechiffreur.GetOutputSize(btDonnees.Length)
                 ClearData = New Byte(lgClearData - 1) {}
                 NbTraites = Dechiffreur.ProcessBytes(btDonnees, ClearData, 0)
-                Dechiffreur.DoFinal(ClearData, NbTraites)
+                lgClearData = NbTraites + Dechiffreur.DoFinal(ClearData, NbTraites)
+                ReDim Preserve ClearData(lgClearData - 1)
                 blnDechiffre = True
             Catch ex As Exception
             End Try
@@ -1304,12 +1311,14 @@ LecturePasswordOK:
                     lgClearData = Dechiffreur.GetOutputSize(btDonnees.Length)
                     ClearData = New Byte(lgClearData - 1) {}
                     NbTraites = Dechiffreur.ProcessBytes(btDonnees, ClearData, 0)
-                    Dechiffreur.DoFinal(ClearData, NbTraites)
+                    lgClearData = NbTraites + Dechiffreur.DoFinal(ClearData, NbTraites)
+                    ReDim Preserve ClearData(lgClearData - 1)
                     blnDechiffre = True
                 Catch ex As Exception
                     Throw ex
                 End Try
             End If
+            File.WriteAllBytes(PathBuffer, ClearData)
         Catch ex As Exception
             TurboDLL.General.AddErreurSev2ToLog("Erreur lors du déchiffrement AES : " & ex.Message & ex.StackTrace)
             Return 61099
