@@ -240,9 +240,9 @@ Public Class PKCS11Helper
                             With infosToken.TokenFlags
                                 If .UserPinCountLow Then
                                     NbTentativesRestantes = 2
-                                ElseIf .SoPinFinalTry Then
+                                ElseIf .UserPinFinalTry Then
                                     NbTentativesRestantes = 1
-                                ElseIf .SoPinLocked Then
+                                ElseIf .UserPinLocked Then
 
                                     ' ToLower makes the label and manufacturer match
                                     ' case-insensitive.
