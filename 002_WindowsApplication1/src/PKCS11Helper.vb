@@ -708,7 +708,7 @@ Public Class PKCS11Helper
 
                 End If
 
-                If nbEssaisPIN = 3 Then
+                If Not codePinCorrect AndAlso nbEssaisPIN = 3 Then
                     Classes_Teletransmission_EBICS.GestionExceptionEBICS(100001, Traduire("Nombre maximum de tentatives atteint"))
                 End If
 
