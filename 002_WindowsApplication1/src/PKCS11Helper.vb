@@ -795,17 +795,16 @@ Public Class PKCS11Helper
 
                         Dim searchAttributes As New List(Of IObjectAttribute)()
                         searchAttributes.Add(Factories.ObjectAttributeFactory.Create(CKA.CKA_CLASS, CKO.CKO_PRIVATE_KEY))
+                        searchAttributes.Add(Factories.ObjectAttributeFactory.Create(CKA.CKA_ID, session.GetAttributeValue(cert, New List(Of CKA) From {CKA.CKA_ID})(0).GetValueAsByteArray()))
 
                         Dim keys As List(Of IObjectHandle) = session.FindAllObjects(searchAttributes)
 
                         Dim key As IObjectHandle = Nothing
 
-                        ' A key is chosen by position: the n-th certificate is paired with the
-                        ' n-th private key the token returns. If the token returns fewer keys, the
-                        ' first key is used. For example, the certificate at position 2 with three
-                        ' keys uses keys(2), and with one key it uses keys(0).
-                        If keys.Count > idcert Then
-                            key = keys(idcert)
+                        ' The private key is the one whose CKA_ID is the certificate's, whatever
+                        ' the order in which the token returns its objects.
+                        If keys.Count = 0 Then
+                            Throw New Exception("PRIVATE_KEY_NOT_FOUND")
                         Else
                             key = keys(0)
                         End If
