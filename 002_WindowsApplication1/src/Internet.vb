@@ -193,7 +193,7 @@ Module Internet
             donneesfichier = Replace(donneesfichier, "+", "~")
 
             ' Envoi par HTTP
-            strURLTrame = strURL & "&donneesfichier=" & donneesfichier
+            strURLTrame = strURL & "&donneesfichier=" & Uri.EscapeDataString(donneesfichier)
 
             Reponse = OpenUrl(strURLTrame)
 

@@ -112,7 +112,7 @@ Public Class Etebac3Tests
                 .Executer("INSERT INTO OPERATION (ID_OPERATION, ID_SERVEUR, NOM_OPERATION, NOM_FICHIER, TYPE_SERVEUR, SENS_TRANSFERT, PLAGE_HORAIRE, SEQUENCE) VALUES (?, ?, ?, ?, ?, ?, ?, ?)", operation(0), id, "OPE " & operation(0), operation(1), "ETEBAC3", Left(operation(2), 1), "non", "0")
                 .Executer("INSERT INTO OPE_ETEBAC (ID_OPERATION, CARTE_PARAM, TRAME, RANG, TAILLE) VALUES (?, ?, ?, ?, ?)", operation(0), operation(2), "non", "0", Mid(operation(2), 5, 4))
             Next
-            File.WriteAllText(remise, "0302" & New String("V"c, 156) & vbCrLf & "0602 " & New String("+"c, 155) & vbCrLf, System.Text.Encoding.GetEncoding(1252))
+            File.WriteAllText(remise, "0302" & New String("V"c, 156) & vbCrLf & "0602 100%41 #1 ?é" & New String("+"c, 143) & vbCrLf, System.Text.Encoding.GetEncoding(1252))
             Dim attente As String = Path.Combine(.DossierBanque, "etebac", "out", "REL" & id & ".txt")
             Directory.CreateDirectory(Path.GetDirectoryName(attente))
             File.WriteAllText(attente, "01" & New String("R"c, 118) & vbCrLf & "07 & '" & New String("S"c, 114) & vbCrLf)
