@@ -104,6 +104,7 @@ Friend Module SWIFT_Net
                     TurboDLL.GestionLogs.Ecrit_Log_Exception("Erreur lors de l'extraction du package SWIFTNEt : " & ex.Message)
                 End Try
             Next
+            If swiftNet_Params Is Nothing Then Throw New Exception("Problème lors de l'extraction du fichier " & Operation.Fichier_Package_SwiftNet & " : fichier PAR absent ou illisible")
 
             If swiftNet_Params.RequestDetails.FileInfo.ToLower IsNot Nothing Then
                 If InStr(swiftNet_Params.RequestDetails.FileInfo.ToLower, "SwCompression=Zip".ToLower) <> Nothing Then

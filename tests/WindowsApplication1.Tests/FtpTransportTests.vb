@@ -136,7 +136,8 @@ Public Class FtpTransportTests
     ''' <summary>
     ''' A SwiftNet server over SFTP from the program's start, in a run folder laid out by
     ''' runfolder/layout.sh: /ope+ sends the package (file, .par, .bic) into /duCLIENT, /ido+ of the
-    ''' reception fetches what waits in /versCLIENT and unpacks it into TempSwifnet.
+    ''' reception fetches what waits in /versCLIENT and unpacks it into TempSwifnet; a package
+    ''' without its .par ends the reception with that error.
     ''' </summary>
     <Fact>
     Public Sub SwiftNet_Envoi_Et_Reception_Depuis_Le_Demarrage()
@@ -156,6 +157,14 @@ Public Class FtpTransportTests
         Assert.Equal("<Document>releve</Document>", File.ReadAllText(Path.Combine(Run, "TempSwifnet", "releve.xml")))
         Assert.Contains("pain.xml envoyé avec succès", Journal(Run))
         Assert.Contains("recu.xml reçu avec succès", Journal(Run))
+
+        Dim SansPar As String = Path.Combine(DossierServeurs, "swift", "versCLIENT", "sans-par.zip")
+        Using Archive As New IO.Compression.ZipArchive(File.Create(SansPar), IO.Compression.ZipArchiveMode.Create)
+            Archive.CreateEntry("releve.xml").Open().WriteByte(60)
+        End Using
+        Lancer("mono", "WindowsApplication1.exe /ido+8 /profils+_DEFAULT_ /auto+ /service", Run)
+        File.Delete(SansPar)
+        Assert.Contains("fichier PAR absent ou illisible", Journal(Run))
         Directory.Delete(Run, True)
     End Sub
 
