@@ -588,7 +588,8 @@ Partial Public Module Communication
                 Return result
             End If
         End If
-        If objObject.GetType().ToString = GetType(System.DateTime).ToString Then Return CDec(objObject)
+        ' A date gives its OLE Automation day number (days since 30/12/1899, time as the fraction).
+        If objObject.GetType().ToString = GetType(System.DateTime).ToString Then Return CDec(CDate(objObject).ToOADate)
         If objObject.GetType().ToString = GetType(System.Int32).ToString Then Return CDec(objObject)
         If objObject.GetType().ToString = GetType(System.Double).ToString Then Return CDec(objObject)
         If objObject.GetType().ToString = GetType(System.Decimal).ToString Then Return CDec(objObject)
