@@ -168,9 +168,9 @@ Partial Public Module Classes_Teletransmission_EBICS
 
             Dim strSignatureDataResul As String = SerializeObjectToXML(obj_UserSignatureData, GetType(UserSignatureData))
 
-            ' The signature data goes through Generate_OrderData on its own. The request carries
-            ' the TransactionKey of this second call, while the key stored on the object above
-            ' comes from the first call.
+            ' The signature data goes through Generate_OrderData on its own. That call keeps the
+            ' TransactionKey stored on the object above, so both parts are encrypted with the key
+            ' the request carries.
             Dim obj_ClsEBICSOrderData2 As Classes_Teletransmission_EBICS.ClsEBICSOrderData = _
                 Generate_OrderData(System.Text.Encoding.UTF8.GetBytes(strSignatureDataResul), MyCLSTeletransmissionEBICS)
             .DataTransfer.DataEncryptionInfo.TransactionKey = obj_ClsEBICSOrderData2.TransactionKey
