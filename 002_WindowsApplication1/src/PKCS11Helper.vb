@@ -754,11 +754,7 @@ Public Class PKCS11Helper
                 ' Recherche des certificats avec cet objet comme critere
                 Dim certs As List(Of IObjectHandle) = session.FindAllObjects(certificateSearchAttributes)
 
-                Dim idcert As Integer = -1
-
                 For Each cert In certs
-
-                    idcert += 1
 
                     Dim valueAttributes As New List(Of CKA)()
                     valueAttributes.Add(CKA.CKA_VALUE)
